@@ -1,0 +1,7 @@
+Partial Class MultipleCirleButton
+
+    Private Sub InitializeComponent()
+
+    End Sub
+
+End Class

@@ -1,0 +1,5 @@
+Namespace My.Resources
+Partial Module MSG
+
+End Module
+End Namespace

@@ -1,0 +1,55 @@
+Partial Class frmBetriebsEinstellungen
+    Inherits BelneNix.Form_DK
+
+    Friend WithEvents btnSave As BelneNix.StandardButton_dk
+    Friend WithEvents btnCancel As BelneNix.StandardButton_dk
+    Friend WithEvents btnFarbeDR As BelneNix.Button_DK
+    Friend WithEvents rbDR_nZeit As BelneNix.RadioButton_DK
+    Friend WithEvents rbDR_nDistanz As BelneNix.RadioButton_DK
+    Friend WithEvents tbSchiffGroesse As System.Windows.Forms.TrackBar
+    Friend WithEvents Label_DK1 As BelneNix.Label_DK
+    Friend WithEvents lblDRValue As BelneNix.Label_DK
+    Friend WithEvents lblSchiffGroesse As BelneNix.Label_DK
+    Friend WithEvents Label_DK5 As BelneNix.Label_DK
+    Friend WithEvents panDistanzRinge As BelneNix.Panel_DK
+    Friend WithEvents Panel_DK2 As BelneNix.Panel_DK
+    Friend WithEvents Label_DK2 As BelneNix.Label_DK
+    Friend WithEvents panRoute As BelneNix.Panel_DK
+    Friend WithEvents btnFarbeRouten As BelneNix.Button_DK
+    Friend WithEvents Label_DK4 As BelneNix.Label_DK
+    Friend WithEvents btnFarbeVorauspeilung As BelneNix.Button_DK
+    Friend WithEvents Label_DK6 As BelneNix.Label_DK
+    Friend WithEvents btnFarbeFahne As BelneNix.Button_DK
+    Friend WithEvents Label_DK7 As BelneNix.Label_DK
+    Friend WithEvents Label_DK12 As BelneNix.Label_DK
+    Friend WithEvents chkVorauspeilung As BelneNix.CheckBox_DK
+    Friend WithEvents chkWendewinkel As BelneNix.CheckBox_DK
+    Friend WithEvents chkTrack As BelneNix.CheckBox_DK
+    Friend WithEvents btnFarbeTrack As BelneNix.Button_DK
+    Friend WithEvents Panel_DK3 As BelneNix.Panel_DK
+    Friend WithEvents Label_DK14 As BelneNix.Label_DK
+    Friend WithEvents Label_DK8 As BelneNix.Label_DK
+    Friend WithEvents chkTooltips As BelneNix.CheckBox_DK
+    Friend WithEvents chkPlanortControl As BelneNix.CheckBox_DK
+    Friend WithEvents cmbZeitZone As BelneNix.ComboBox_DK
+    Friend WithEvents Label_DK3 As BelneNix.Label_DK
+    Friend WithEvents chkDistanzringe As BelneNix.CheckBox_DK
+    Friend WithEvents tbDRValue As System.Windows.Forms.TrackBar
+    Friend WithEvents panDistanzRingeEinstell As BelneNix.Panel_DK
+    Friend WithEvents panel1 As BelneNix.Panel_DK
+    Friend WithEvents Panel_DK1 As BelneNix.Panel_DK
+    Friend WithEvents panPeilungShow As BelneNix.Panel_DK
+    Friend WithEvents btnFarbeKPeilung1 As BelneNix.Button_DK
+    Friend WithEvents btnFarbePeilung As BelneNix.Button_DK
+    Friend WithEvents Label_DK9 As BelneNix.Label_DK
+    Friend WithEvents Label_DK10 As BelneNix.Label_DK
+    Friend WithEvents panKPeilung1Show As BelneNix.Panel_DK
+    Friend WithEvents Label_DK11 As BelneNix.Label_DK
+    Friend WithEvents btnFarbeKPeilung2 As BelneNix.Button_DK
+    Friend WithEvents Label_DK13 As BelneNix.Label_DK
+    Friend WithEvents panKPeilung2Show As BelneNix.Panel_DK
+    Friend WithEvents tbDRLineWidth As System.Windows.Forms.TrackBar
+    Friend WithEvents tbTrackLineWidth As System.Windows.Forms.TrackBar
+    Friend WithEvents tbRoutenLineWidth As System.Windows.Forms.TrackBar
+    Friend WithEvents tbPeilungLineWidth As System.Windows.Forms.TrackBar
+End Class

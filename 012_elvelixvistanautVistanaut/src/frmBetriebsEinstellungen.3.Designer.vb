@@ -1,0 +1,54 @@
+Partial Class frmBetriebsEinstellungen
+    Inherits BelneNix.Form_DK
+
+    Friend WithEvents nudDRAnzahl As BelneNix.NumericUpDown_DK
+    Friend WithEvents Label_DK16 As BelneNix.Label_DK
+    Friend WithEvents Label_DK15 As BelneNix.Label_DK
+    Friend WithEvents nudBezugsgeschw As BelneNix.NumericUpDown_DK
+    Friend WithEvents panTrackShow As BelneNix.Panel_DK
+    Friend WithEvents panDRShow As BelneNix.Panel_DK
+    Friend WithEvents panVorauspeilungShow As BelneNix.Panel_DK
+    Friend WithEvents panRoutenShow As BelneNix.Panel_DK
+    Friend WithEvents panWPShow As BelneNix.Panel_DK
+    Friend WithEvents Panel_DK4 As BelneNix.Panel_DK
+    Friend WithEvents Panel_DK6 As BelneNix.Panel_DK
+    Friend WithEvents Panel_DK5 As BelneNix.Panel_DK
+    Friend WithEvents chkAlarmzonen As BelneNix.CheckBox_DK
+    Friend WithEvents chkTextmarkierungen As BelneNix.CheckBox_DK
+    Friend WithEvents lblObjektTransparenz As BelneNix.Label_DK
+    Friend WithEvents tbObjektTransparenz As System.Windows.Forms.TrackBar
+    Friend WithEvents btnTransparenzDefault As BelneNix.ButtonMenu_DK
+    Friend WithEvents panMenuButtonsGroesse As BelneNix.Panel_DK
+    Friend WithEvents chkWPErreichtDistanz As BelneNix.CheckBox_DK
+    Friend WithEvents nudWPErreichtDistanz As BelneNix.NumericUpDown_DK
+    Friend WithEvents chkWPErreichtOrtho As BelneNix.CheckBox_DK
+    Friend WithEvents Label_DK17 As BelneNix.Label_DK
+    Friend WithEvents Label_DK18 As BelneNix.Label_DK
+    Friend WithEvents btnMenu_1 As BelneNix.Button_DK
+    Friend WithEvents btnMenu_2 As BelneNix.Button_DK
+    Friend WithEvents btnMenu_3 As BelneNix.Button_DK
+    Friend WithEvents panNavionics As BelneNix.Panel_DK
+    Friend WithEvents grdNavionics As BelneNix.Grid_DK
+    Friend WithEvents chkNav_Kartenumrisse As BelneNix.CheckBox_DK
+    Friend WithEvents chkNav_Lichtsektoren As BelneNix.CheckBox_DK
+    Friend WithEvents chkNav_Tiefenbereiche As BelneNix.CheckBox_DK
+    Friend WithEvents chkNav_Tiefenlinien As BelneNix.CheckBox_DK
+    Friend WithEvents chkNav_TiefenbereicheAuto As BelneNix.CheckBox_DK
+    Friend WithEvents lblNav_TiefenwertInfo As BelneNix.Label_DK
+    Friend WithEvents lblNav_Tiefenwert As BelneNix.Label_DK
+    Friend WithEvents nudNav_Tiefenwert As BelneNix.NumericUpDown_DK
+    Friend WithEvents panGRIB As BelneNix.Panel_DK
+    Friend WithEvents chkGRIB_WaveMax As BelneNix.CheckBox_DK
+    Friend WithEvents chkGRIB_WindMax As BelneNix.CheckBox_DK
+    Friend WithEvents chkGRIB_Wind As BelneNix.CheckBox_DK
+    Friend WithEvents chkGRIB_Weather As BelneNix.CheckBox_DK
+    Friend WithEvents Label_DK19 As BelneNix.Label_DK
+    Friend WithEvents lblGRIBFile As BelneNix.Label_DK
+    Friend WithEvents btnFileSelect As BelneNix.Button_DK
+    Friend WithEvents ErrorProvider As System.Windows.Forms.ErrorProvider
+    Friend WithEvents OpenFileDialog As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents btnGRIBImport_Cancel As BelneNix.Button_DK
+    Friend WithEvents progGriBImport As System.Windows.Forms.ProgressBar
+    Friend WithEvents panGRIBImport As BelneNix.Panel_DK
+    Friend WithEvents rbWaether As BelneNix.RadioButton_DK
+End Class

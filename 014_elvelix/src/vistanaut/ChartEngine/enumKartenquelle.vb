@@ -1,0 +1,9 @@
+Namespace vistanaut.ChartEngine
+''' <summary>
+''' The default 0 selects vistanaut charts.
+''' </summary>
+Public Enum enumKartenquelle As Byte
+    vistanaut = 0
+    navionics = 1
+End Enum
+End Namespace

@@ -1,0 +1,13 @@
+Namespace vistanaut.ChartEngine
+''' <summary>
+''' The default 0 means no voyage status set.
+''' </summary>
+Public Enum enumNautikStatus As Byte
+    none = 0
+    fahrt = 1
+    ankern = 2
+    warten = 3
+    liegen = 4
+    sonstiges = 5
+End Enum
+End Namespace

@@ -1,0 +1,11 @@
+Namespace vistanaut.ChartEngine
+Public Enum enumSchifftyp As Byte
+    none = 0
+    segel = 1
+    ''' <summary>
+    ''' segel_motor's value 3 equals segel Or motor.
+    ''' </summary>
+    motor = 2
+    segel_motor = 3
+End Enum
+End Namespace

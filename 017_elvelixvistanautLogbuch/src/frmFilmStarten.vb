@@ -1,0 +1,102 @@
+Option Explicit On
+
+Public Class frmFilmStarten
+    ' Variablen '
+    Private datStart As Date = Date.Today
+    Private datTimstamp_Min As Date
+    Private datTimstamp_Max As Date
+    Private audtToern() As clsLogBuch.structToern
+    Private blnToernExists As Boolean = False
+
+    Private oLog As clsLogBuch
+
+
+    Public Sub New(ByVal oLogInit As clsLogBuch, ByVal datStartInit As Date)
+
+        InitializeComponent()
+
+        ' oLog must be set before Value, because setting Value can raise ValueChanged, which calls
+        ' GetFilm.
+        oLog = oLogInit
+        datStart = datStartInit
+
+        DateEdit_Datum.Value = datStart
+        GetFilm()
+
+    End Sub
+
+    Public ReadOnly Property StartDatum() As Date
+        Get
+            StartDatum = datStart
+        End Get
+    End Property
+
+    Private Sub DateEdit_Datum_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DateEdit_Datum.TextChanged
+        ' -- Use internal check --- '
+        DateEdit_Datum.ValidateText()
+
+
+    End Sub
+
+    Private Sub GetFilm()
+        audtToern = oLog.Aufzeichnung_Zeiten(datStart)
+        ' Only Nothing counts as no recordings, which disables OK and shows the no-film label.
+        blnToernExists = Not (audtToern Is Nothing)
+        btnOK.Enabled = blnToernExists
+        lblNoFilm.Visible = Not blnToernExists
+        panFilm.Invalidate()
+    End Sub
+
+    Private Sub DateEdit_Datum_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DateEdit_Datum.ValueChanged
+        ' Errors while reading the value or loading recordings are ignored without a message.
+        Try
+            datStart = DateEdit_Datum.Value
+            GetFilm()
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Private Sub panFilm_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles panFilm.Paint
+        If Not blnToernExists Then Exit Sub
+        Dim g As Drawing.Graphics = e.Graphics
+        Dim bru As New SolidBrush(Color.ForestGreen)
+        Dim lngSekStart, lngSekEnde As Long
+        Dim pen As Pen
+        Dim rctBar As New Rectangle
+        Dim posStart, posEnde As Integer
+        With panFilm
+            For i As Integer = 0 To audtToern.GetUpperBound(0)
+                ' Ticks are 100 ns, so dividing by 10^7 gives seconds since datStart; 06:00 gives
+                ' 21600.
+                lngSekStart = CType((audtToern(i).datStartLokal.Ticks - datStart.Ticks) / (10 ^ 7), Long)
+                lngSekEnde = CType((audtToern(i).datEndeLokal.Ticks - datStart.Ticks) / (10 ^ 7), Long)
+                ' A day's 86400 seconds span the panel width: 21600 s on a 480 px panel gives x =
+                ' 120.
+                posStart = CType(lngSekStart * panFilm.Width / 86400.0, Integer)
+                posEnde = CType(lngSekEnde * panFilm.Width / 86400.0, Integer)
+                ' Very short trips would round to zero width, so they get at least one pixel.
+                If posStart = posEnde Then posEnde += 1
+                rctBar = New Rectangle(posStart, 0, posEnde - posStart, .Height)
+                g.FillRectangle(bru, rctBar)
+
+            Next
+
+            ' Frame zeichnen '
+            rctBar = New Rectangle(CType(.BorderWidth, Integer) - 1, CType(.BorderWidth, Integer) - 1, .Width - CType(.BorderWidth, Integer), .Height - CType(.BorderWidth, Integer))
+            pen = New Pen(.BorderColor, .BorderWidth)
+            g.DrawRectangle(pen, rctBar)
+
+        End With
+
+
+        bru.Dispose()
+        pen.Dispose()
+        g.Dispose()
+
+    End Sub
+
+    Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
+        DialogResult = Windows.Forms.DialogResult.OK
+    End Sub
+End Class
