@@ -1380,6 +1380,22 @@ Public NotInheritable Class ControlPaint
         Convex
         Point
         Flat
+        ' Namen aus den Designern der Aufrufer (007, 012): zeichnen wie None bzw. Angle
+        Normal = [None]
+        Solid = [None]
+        Highlight = Angle
+        Glass = Angle
+        Building = Angle
+        PushButton = Angle
+        MousOver = Angle
+        Rotate180deg = Angle
+        Additive_50Percent = Angle
+        Overlay = Angle
+        Screen = Angle
+        ScreenMode = Angle
+        MultiplyMode = Angle
+        BW8 = Angle
+        bm27 = Angle
     End Enum
 
     ''' <summary>
@@ -1393,6 +1409,7 @@ Public NotInheritable Class ControlPaint
         Hover = 4
         Disabled = 16
         Checked = 32
+        CheckedDown = 64
     End Enum
 
     Public Enum enmOpenSide
@@ -1401,7 +1418,9 @@ Public NotInheritable Class ControlPaint
         Right
         Top
         Bootom
-
+        West = Left
+        South = Bootom
+        TopSide = Top
     End Enum
 
 End Class

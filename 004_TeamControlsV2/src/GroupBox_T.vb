@@ -196,6 +196,35 @@ Public Class GroupBox_T
     End Sub
 
     ''' <summary>
+    ''' Gibt die Überschrift nach TextAlign aus: Top über dem Rahmen, Middle auf der oberen Linie,
+    ''' Bottom unter ihr. rcText ist der Textbereich (mit TextAbstand/2 Rand) zum Ausschneiden.
+    ''' </summary>
+    Private Sub TextAusgeben(ByVal g As Graphics, ByVal rcRect As Rectangle, ByVal rcRound As Rectangle, ByRef rcText As Rectangle)
+        Dim szText As Size = Size.Ceiling(g.MeasureString(Me.Text, Me.Font))
+        Dim intX, intY As Integer
+        Select Case TextAlign
+            Case ContentAlignment.TopCenter, ContentAlignment.MiddleCenter, ContentAlignment.BottomCenter
+                intX = rcRect.X + (rcRect.Width - szText.Width) \ 2
+            Case ContentAlignment.TopRight, ContentAlignment.MiddleRight, ContentAlignment.BottomRight
+                intX = rcRound.Right - TextAbstand - szText.Width
+            Case Else
+                intX = rcRound.X + TextAbstand
+        End Select
+        Select Case TextAlign
+            Case ContentAlignment.TopLeft, ContentAlignment.TopCenter, ContentAlignment.TopRight
+                intY = Math.Max(0, rcRect.Y - BorderWidth - szText.Height)
+            Case ContentAlignment.MiddleLeft, ContentAlignment.MiddleCenter, ContentAlignment.MiddleRight
+                intY = rcRect.Y - szText.Height \ 2
+            Case Else
+                intY = rcRect.Y + BorderWidth + 1
+        End Select
+        Using objBrush As New SolidBrush(IIf(Me.Enabled, Me.ForeColor, SystemColors.GrayText))
+            g.DrawString(Me.Text, Me.Font, objBrush, intX, intY)
+        End Using
+        rcText = New Rectangle(intX - TextAbstand \ 2, intY, szText.Width + TextAbstand, szText.Height)
+    End Sub
+
+    ''' <summary>
     ''' For middle alignments the frame is clipped around rcText so the line does not cross the
     ''' caption.
     ''' </summary>
@@ -251,6 +280,8 @@ Public Class GroupBox_T
     Public Enum enmBorderStyle
         Style2D = 0
         Style3D = 1
+        None = 2
+        Raised = Style3D
     End Enum
 
 End Class

@@ -617,6 +617,19 @@ Partial Public Class MultipleCirleButton
         SetSectorImage(Nr, SectorImage, ImageSizeState, Color.Transparent, ShiftHorizontal, ShiftVertikal, DeltaWidth, DeltaHeight)
     End Sub
 
+    ''' <summary>
+    ''' Wie oben; TransparentColor (außer Color.Transparent) wird im Bitmap transparent gemacht.
+    ''' </summary>
+    Public Sub SetSectorImage(ByVal Nr As Integer, ByVal SectorImage As Image, ByVal ImageSizeState As ImageLocation.enmImageSizeState, ByVal TransparentColor As Color, _
+                              ByVal ShiftHorizontal As Single, ByVal ShiftVertikal As Single, ByVal DeltaWidth As Single, ByVal DeltaHeight As Single)
+        If Nr >= 0 And Nr <= _SectorNumber Then
+            If TransparentColor <> Color.Transparent AndAlso TypeOf SectorImage Is Bitmap Then CType(SectorImage, Bitmap).MakeTransparent(TransparentColor)
+            Sector(Nr).Image = SectorImage
+            Sector(Nr).ImageLocation = New ImageLocation(ImageSizeState, ShiftHorizontal, ShiftVertikal, DeltaWidth, DeltaHeight)
+            Invalidate()
+        End If
+    End Sub
+
 
     <Browsable(False)> _
     Default Public Property SectorChecked(ByVal Nr As Integer) As Boolean
@@ -1026,6 +1039,25 @@ Partial Public Class MultipleCirleButton
 
         Return ButtonState
     End Function
+
+    ''' <summary>
+    ''' Baut Innenkreis und Sektoren aus ButtonRectangle neu auf, wenn ES_Valid nicht gesetzt ist.
+    ''' Die Sektoren haben SectorMargin Abstand zum Innenkreis und zueinander.
+    ''' </summary>
+    Private Sub EllipseConstruct()
+        If ES_Valid Then Exit Sub
+        Dim rc As Rectangle = ButtonRectangle
+        Dim Mitte As New Vektor2D(rc.X + rc.Width / 2, rc.Y + rc.Height / 2)
+        Dim a As Double = rc.Width / 2, b As Double = rc.Height / 2
+        Dim Bogen As Double = 360 / _SectorNumber
+        Dim i As Integer
+        InsideEllipse = New Ellipse2D(Mitte, a * _InsideCircle / 100, b * _InsideCircle / 100)
+        For i = 1 To _SectorNumber
+            Sector(i).ES = EllipsenSektorStauchen(New EllipsenSektor(Mitte, _StartAngle + (i - 1) * Bogen, Bogen, a, b, _InsideCircle), _
+                                                  0, _SectorMargin, _SectorMargin / 2)
+        Next
+        ES_Valid = True
+    End Sub
 
     Private Function GetMousePosSectorNumber(ByVal pf As PointF) As Integer
         Dim i As Integer

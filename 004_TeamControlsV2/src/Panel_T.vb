@@ -154,11 +154,18 @@ Public Class Panel_T
         '///////////////////////////////////////////////////////////
         '//////////////////// Rand
         If Me.BorderStyle = BorderStyle.FixedSingle Then
-            ControlPaint.DrawBorder(g, New Rectangle(0, 0, Me.Width, Me.Height), colBorder, intBorderWidth, ButtonBorderStyle.Solid, colBorder, intBorderWidth, ButtonBorderStyle.Solid, colBorder, intBorderWidth, ButtonBorderStyle.Solid, colBorder, intBorderWidth, ButtonBorderStyle.Solid)
+            Windows.Forms.ControlPaint.DrawBorder(g, New Rectangle(0, 0, Me.Width, Me.Height), colBorder, intBorderWidth, ButtonBorderStyle.Solid, colBorder, intBorderWidth, ButtonBorderStyle.Solid, colBorder, intBorderWidth, ButtonBorderStyle.Solid, colBorder, intBorderWidth, ButtonBorderStyle.Solid)
         ElseIf Me.BorderStyle = BorderStyle.Fixed3D Then
             'Macht von allein
         End If
         MyBase.OnPaint(e)
     End Sub
+
+    ''' <summary>
+    ''' Tooltip-Text für ein Control des Panels; abgeleitete Panels überschreiben ihn.
+    ''' </summary>
+    Protected Overridable Function GetToolTipText(ByVal ctl As System.Windows.Forms.Control) As String
+        Return ""
+    End Function
 
 End Class

@@ -129,7 +129,7 @@ Public Class TitelBar_T
 
     Public Sub New()
 
-        brTitel = New SolidBrush(Me.BackColor)
+        brTitel = New SolidBrush(Me.ForeColor)
         pbIcon = New PictureBox()
 
         ' 
