@@ -16,6 +16,7 @@ Namespace System.Data.OleDb
         Private Class Zustand
             Public Anzahl As Integer
             Public ReadOnly Namen As New Dictionary(Of String, Integer)(StringComparer.OrdinalIgnoreCase)
+            Public ReadOnly Typen As New Dictionary(Of Integer, String)
             Public Abfragen As Dictionary(Of String, String)
             Public Tiefe As Integer
         End Class
@@ -23,17 +24,19 @@ Namespace System.Data.OleDb
 #Region "Übersetzung"
         ''' <summary>
         ''' Jet-SQL nach SQLite: [Namen] bleiben, "Text" wird 'Text', #Datum# wird 'yyyy-MM-dd HH:mm:ss',
-        ''' True/False werden 1/0, TOP n wird LIMIT n, &amp; wird ||, @@IDENTITY wird last_insert_rowid(),
+        ''' True/False werden 1/0, TOP n wird LIMIT n, &amp; wird ||, / teilt immer mit Nachkommastellen,
+        ''' @@IDENTITY wird last_insert_rowid(), UPDATE .. INNER JOIN .. SET wird UPDATE .. FROM,
         ''' ?, @Name und Namen aus PARAMETERS werden @p0, @p1 ... nach ihrer Reihenfolge; gespeicherte
         ''' Abfragen (Tabelle MSysAbfragen) nach FROM/JOIN werden als Unterabfrage eingesetzt.
         ''' </summary>
-        Public Function Uebersetzen(ByVal strSql As String, ByVal enTyp As CommandType, ByVal oAbfragen As Dictionary(Of String, String), ByRef intAnzahl As Integer) As String
+        Public Function Uebersetzen(ByVal strSql As String, ByVal enTyp As CommandType, ByVal oAbfragen As Dictionary(Of String, String), ByRef intAnzahl As Integer, ByRef dicTypen As Dictionary(Of Integer, String)) As String
             If enTyp <> CommandType.Text Then strSql = "SELECT * FROM [" & strSql.Trim().Trim("["c, "]"c) & "]"
             Dim m As Match = Regex.Match(strSql, "^\s*EXEC(UTE)?\s+\[?([^\]\s]+)\]?\s*(.*)$", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
             If m.Success Then strSql = "SELECT * FROM [" & m.Groups(2).Value & "]"
             Dim z As New Zustand With {.Abfragen = oAbfragen}
             Dim strErg As String = Text(strSql, z)
             intAnzahl = z.Anzahl
+            dicTypen = z.Typen
             Return UpdateJoin(strErg)
         End Function
 
@@ -92,6 +95,8 @@ Namespace System.Data.OleDb
                         i = j - 1
                     Case "&"c
                         sb.Append("||")
+                    Case "/"c
+                        sb.Append("* 1.0 /")
                     Case "("c
                         intKlammer += 1
                         lstFrom.Add(False)
@@ -126,7 +131,7 @@ Namespace System.Data.OleDb
                                     lstFrom(intKlammer) = False
                                     sb.Append(strWort)
                                 Case Else
-                                    sb.Append(Name(strWort, strWort, z, lstFrom(intKlammer)))
+                                    If i > 0 AndAlso strSql(i - 1) = "."c Then sb.Append(strWort) Else sb.Append(Name(strWort, strWort, z, lstFrom(intKlammer)))
                             End Select
                             i = j - 1
                         ElseIf Char.IsDigit(c) Then
@@ -161,10 +166,11 @@ Namespace System.Data.OleDb
         Private Function Parameterklausel(ByVal strSql As String, ByVal z As Zustand) As String
             Dim m As Match = Regex.Match(strSql, "^\s*PARAMETERS\s+([^;]*);", RegexOptions.IgnoreCase)
             If Not m.Success Then Return strSql
-            For Each mp As Match In Regex.Matches(m.Groups(1).Value, "(?:\[([^\]]+)\]|([^\s,\[]+))\s+[^,]+")
+            For Each mp As Match In Regex.Matches(m.Groups(1).Value, "(?:\[([^\]]+)\]|([^\s,\[]+))\s+([^,]+)")
                 Dim strName As String = If(mp.Groups(1).Success, mp.Groups(1).Value, mp.Groups(2).Value)
                 If Not z.Namen.ContainsKey(strName) Then
                     z.Namen(strName) = z.Anzahl
+                    z.Typen(z.Anzahl) = mp.Groups(3).Value.Trim().ToUpperInvariant()
                     z.Anzahl += 1
                 End If
             Next
@@ -199,10 +205,20 @@ Namespace System.Data.OleDb
 #End Region
 
 #Region "Parameterwerte"
-        ''' <summary>Wert eines OleDb-Parameters so, wie Jet ihn speichert: Datum als Text, Ja/Nein als 1/0.</summary>
-        Public Function Wert(ByVal p As OleDbParameter) As Object
+        ''' <summary>
+        ''' Wert eines OleDb-Parameters so, wie Jet ihn speichert: Datum als Text, Ja/Nein als 1/0. Wie Jet
+        ''' wandelt er den Wert in den Typ, den die PARAMETERS-Klausel der gespeicherten Abfrage nennt.
+        ''' </summary>
+        Public Function Wert(ByVal p As OleDbParameter, ByVal strTyp As String) As Object
             Dim v As Object = p.Value
             If v Is Nothing OrElse v Is DBNull.Value Then Return DBNull.Value
+            Select Case strTyp
+                Case "DATETIME", "DATE" : v = CDate(v)
+                Case "DOUBLE", "SINGLE", "FLOAT", "CURRENCY", "IEEEDOUBLE", "IEEESINGLE" : v = CDbl(v)
+                Case "LONG", "INTEGER", "SHORT", "BYTE" : v = CLng(v)
+                Case "BIT", "YESNO" : v = CBool(v)
+                Case "TEXT" : v = CStr(v)
+            End Select
             If p.TypGesetzt Then
                 Select Case p.OleDbType
                     Case OleDbType.Date, OleDbType.DBDate, OleDbType.DBTimeStamp : v = CDate(v)

@@ -144,13 +144,14 @@ Namespace System.Data.OleDb
             If oConn Is Nothing Then Throw New InvalidOperationException("Connection wurde nicht festgelegt.")
             If oConn.State <> ConnectionState.Open Then Throw New InvalidOperationException("Die Verbindung ist nicht geöffnet.")
             Dim intAnzahl As Integer
-            Dim strSql As String = JetSql.Uebersetzen(strText, enTyp, oConn.Abfragen(), intAnzahl)
+            Dim dicTypen As Dictionary(Of Integer, String) = Nothing
+            Dim strSql As String = JetSql.Uebersetzen(strText, enTyp, oConn.Abfragen(), intAnzahl, dicTypen)
             If intAnzahl > oParams.Count Then Throw New InvalidOperationException("Für mindestens einen erforderlichen Parameter wurde kein Wert angegeben.")
             Dim cmd As New SqliteCommand(strSql, oConn.oSqlite)
             cmd.CommandTimeout = intTimeout
             If oTrans IsNot Nothing Then cmd.Transaction = oTrans.oSqlite
             For i As Integer = 0 To intAnzahl - 1
-                cmd.Parameters.Add(New SqliteParameter("@p" & i.ToString(), JetSql.Wert(oParams(i))))
+                cmd.Parameters.Add(New SqliteParameter("@p" & i.ToString(), JetSql.Wert(oParams(i), If(dicTypen.ContainsKey(i), dicTypen(i), ""))))
             Next
             Return cmd
         End Function
