@@ -145,7 +145,7 @@ Public Class cGeoPos
     ' Course is clockwise from north: cos gives the northward share and sin the eastward one.
     ' Speed times seconds / 3600 is the distance, so 6 per hour for 600 s gives 1 mile.
     sngBreitengrad = 1 / sm_Per_Breitengrad * sngVueG * sngTimeSec / 3600 * CType(Cos(sngKueG * Math.PI / 180), Single)
-    sngLaengengrad = 1 / sm_Per_Breitengrad * sngVueG * sngTimeSec / 3600 * CType(Sin(sngKueG * Math.PI / 180), Single)
+    sngLaengengrad = 1 / sm_Per_Breitengrad * sngVueG * sngTimeSec / 3600 * CType(Sin(sngKueG * Math.PI / 180), Single) / CType(Cos(y * RadPerGrad), Single)
     x = x + sngLaengengrad
     y = y + sngBreitengrad
   End Sub
@@ -155,9 +155,18 @@ Public Class cGeoPos
     Dim sngBreitengrad As Single
 
     sngBreitengrad = 1 / sm_Per_Breitengrad * sngDistanzSm * CType(Cos(sngKueG * Math.PI / 180), Single)
-    sngLaengengrad = 1 / sm_Per_Breitengrad * sngDistanzSm * CType(Sin(sngKueG * Math.PI / 180), Single)
+    sngLaengengrad = 1 / sm_Per_Breitengrad * sngDistanzSm * CType(Sin(sngKueG * Math.PI / 180), Single) / CType(Cos(y * RadPerGrad), Single)
     x = x + sngLaengengrad
     y = y + sngBreitengrad
+  End Sub
+
+  ''' <summary>
+  ''' Legt die Position im WGS84-Wertebereich ab (Länge -180..180, Breite -90..90), so wie die
+  ''' Getter sie schon liefern. Die Karten rechnen bereits in WGS84.
+  ''' </summary>
+  Public Sub ToWGS84()
+    x = x
+    y = y
   End Sub
 
   Public Function Distanz_Sm(ByVal geoPos2 As cGeoPos) As Single

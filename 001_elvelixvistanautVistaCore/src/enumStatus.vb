@@ -8,4 +8,7 @@ Public Enum enumStatus
 	enBewegung
 	enOhneBewegung
 	enUnklar
+	enumStatus_InBewegung = enBewegung
+	enumStatus_VorAnker = enOhneBewegung
+	enumStatus_Unbekannt = enUnklar
 End Enum

@@ -596,6 +596,22 @@ Public Class clsDaten
             My.Settings.AISBaudrate = value
         End Set
     End Property
+    Public Shared Property AISKlasse_A() As Boolean
+        Get
+            Return My.Settings.AISKlasse_A
+        End Get
+        Set(ByVal value As Boolean)
+            My.Settings.AISKlasse_A = value
+        End Set
+    End Property
+    Public Shared Property AISKlasse_B() As Boolean
+        Get
+            Return My.Settings.AISKlasse_B
+        End Get
+        Set(ByVal value As Boolean)
+            My.Settings.AISKlasse_B = value
+        End Set
+    End Property
     Public Shared Property NavionicsLayer() As String
         Get
             Return My.Settings.NavionicsLayer

@@ -12,6 +12,18 @@ Public Class frmSchatztruhe
         enMenuPicto = 9
         enCopy = 10
         enWetterLegende = 11
+        ' Namen, unter denen 012 (frmSchatztruhe) die Seiten aufruft
+        frmVTGebiete = enTrennGebiete
+        frmWarn = enWarnGebiete
+        frmNetz = enFischerei
+        frmWettersender = enWetterStation
+        frmWetterKarte = enWetterkarte
+        frmWind = enWindtabelle
+        frmSeegang = enSeegang
+        frmFlaggen = enFraggen
+        frmWetterLegende = enWetterLegende
+        frmHafenhandbuch = enHafenPicto
+        frmCopyRight = enCopy
     End Enum
     Private udtTyp As enumSchatztruhe
     ''' <summary>

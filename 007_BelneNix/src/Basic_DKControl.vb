@@ -155,6 +155,60 @@ Public Class DKConst
         enUntenRechs = &H8
         enUntenLinks = &H10
         enImmer = enObenLinks + enObenRechts + enUntenRechs + enUntenLinks
+        ' Namen der Aufrufer für die vier Ecken
+        OL = enObenLinks
+        Top_left = enObenLinks
+        enMenu = enObenLinks
+        enRegatta = enObenLinks
+        [OR] = enObenRechts
+        Top_right = enObenRechts
+        enRichtung = enObenRechts
+        enNavigation = enObenRechts
+        UR = enUntenRechs
+        Bottom_right = enUntenRechs
+        enWeg = enUntenRechs
+        enKartographie = enUntenRechs
+        UL = enUntenLinks
+        Bottom_left = enUntenLinks
+        enMaximizeOL = enUntenLinks
+        enGPS = enUntenLinks
+        None = enNo
+        ' Menübereiche der Designer: ihr Bereich ist keine Ecke, sie gelten in allen
+        AnzeigeOptionen = enImmer
+        Charts = enImmer
+        GRIB = enImmer
+        GRIB_HSVCH = enImmer
+        IDLE = enImmer
+        Karte = enImmer
+        KarteMenu = enImmer
+        KartePosition = enImmer
+        Kartenansicht = enImmer
+        Kein_DK = enImmer
+        MASSBALKEN = enImmer
+        Main = enImmer
+        MenuInstrumente = enImmer
+        MenuKarte = enImmer
+        MenuManoever = enImmer
+        MenuMitte = enImmer
+        MenuOben = enImmer
+        MenuRechts = enImmer
+        NaviWerte = enImmer
+        NavigatorenMenu = enImmer
+        Peilung_Marker = enImmer
+        PilotNavigieren = enImmer
+        RADAR = enImmer
+        Routing = enImmer
+        STARTMENU = enImmer
+        StromMenu = enImmer
+        Track = enImmer
+        Track_HSVCH = enImmer
+        VuegUNTEN = enImmer
+        Wegpunkt = enImmer
+        c1_oberer_Bereich = enImmer
+        common = enImmer
+        gbEx1 = enImmer
+        gbEx2 = enImmer
+        rBuch = enImmer
     End Enum
 
     ''' <summary>
@@ -181,6 +235,20 @@ Public Class DKConst
 
         enRouten = enRoutenNoAktion + enRoutenWPVerschieben + enRoutenWPAnhaengen + enRoutenWPLoeschen + enRoutenWPEinfuegen
         enWegpunkte = enWegpunktNoAktion + enWegpunktWPSetzen
+        ' Namen aus den Designern der Aufrufer (Aktion wird nur gespeichert)
+        None = enNo
+        Keine = enNo
+        Aus = enNo
+        Kein_DK = enNo
+        unbestimmt = enNo
+        Unknow = enNo
+        IDLE = enNo
+        Normal = enDefault
+        normalerStart = enDefault
+        Automatic = enDefault
+        Manuell = enDefault
+        Menu = enDefault
+        frmMainBubendorf = enDefault
     End Enum
 
     Public Shared ReadOnly Property Sprache_DE_DE() As String
@@ -228,6 +296,14 @@ Public Class DKText
     Public Shared ReadOnly Property RWP() As String
         Get
             Return My.Resources.RWP
+        End Get
+    End Property
+    ''' <summary>
+    ''' Gradzeichen hinter Kurs- und Winkelwerten
+    ''' </summary>
+    Public Shared ReadOnly Property DG() As String
+        Get
+            Return "°"
         End Get
     End Property
 

@@ -41,6 +41,7 @@ Public Class PDFDokument
   Public Enum enumPaperOrientation As Byte
     hoch
     quer
+    Landscape = quer
   End Enum
   Public Enum enumPaperSize As Byte
     A4

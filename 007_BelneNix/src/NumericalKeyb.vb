@@ -75,7 +75,6 @@ Public Class NumericalKeyb
 
         Finally
             If Not f Is Nothing Then f.Dispose()
-            g.Dispose()
         End Try
 
     End Sub

@@ -67,6 +67,19 @@ Public Class PanelMenu_DK
         enNo
         enWorkArea
         enContainer
+        ' Namen aus den Designern der Aufrufer: Menüfarbe
+        Standard = enNo
+        Normal = enNo
+        Menu = enNo
+        NoHeader = enNo
+        Karte = enNo
+        MenuItemBox = enNo
+        Rand3D = enNo
+        Rechteckig = enNo
+        Farbe = enNo
+        menuA = enNo
+        panChart = enNo
+        std = enNo
     End Enum
 
     Public Property Typ As enumTyp

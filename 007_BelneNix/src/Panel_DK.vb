@@ -44,6 +44,22 @@ Public Class Panel_DK
         enNo
         enWorkArea
         enContainer
+        ' Namen aus den Designern der Aufrufer: Formularfarbe bzw. abgesetzter Container
+        Standard = enNo
+        enStandard = enNo
+        typStandard = enNo
+        standart = enNo
+        Normal = enNo
+        panNone = enNo
+        ohne = enNo
+        ohne_Farbverlauf = enNo
+        trnsp = enNo
+        panel = enNo
+        Farbe = enNo
+        Beveled_DoubleGradient = enNo
+        NonStandard = enContainer
+        OuterPanel = enContainer
+        Rahmen_Kopfdaten = enContainer
     End Enum
 
     ''' <summary>

@@ -19,6 +19,67 @@ Public Class StandardButton_dk
     enNeuerEintrag
     enInfo
     enEdit
+    ' Namen aus den Designern der Aufrufer: dieselben Knopftypen
+    Standard = enNo
+    Standard_Standard = enNo
+    enStandard = enNo
+    Normal = enNo
+    typSmall = enNo
+    typBreiteHoeheStandard = enNo
+    OK = enOk
+    btnOK = enOk
+    cmdOK = enOk
+    enAuswahlUebernehmen = enOk
+    [Resume] = enOk
+    Cancel = enCancel
+    Abbrechen = enCancel
+    Abbrechen_X = enCancel
+    Abbruch = enCancel
+    enAbbruch = enCancel
+    btnAbbrechen = enCancel
+    btnCancel = enCancel
+    button_cancel = enCancel
+    cmdAbbruch = enCancel
+    Standard_Abbrechen = enCancel
+    OK_Abbruch = enCancel
+    esc_Close = enCancel
+    Exit_Click = enCancel
+    Beenden = enCancel
+    Warning = enCancel
+    Weiter = enWeiter
+    Zurueck = enZurueck
+    back = enZurueck
+    Laden = enLaden
+    Load = enLaden
+    Save = enSpeichern
+    Speichern = enSpeichern
+    Sichern = enSpeichern
+    btnSpeichern = enSpeichern
+    button_save = enSpeichern
+    Drucken = enDrucken
+    Delete = enLoeschen
+    Del = enLoeschen
+    Löschen = enLoeschen
+    enDelete = enLoeschen
+    btnDelete = enLoeschen
+    enEintragLoeschen = enLoeschen
+    Add = enNeuerEintrag
+    Neu = enNeuerEintrag
+    [New] = enNeuerEintrag
+    btnInfo = enInfo
+    Edit = enEdit
+    Edit_Green = enEdit
+    Bearbeiten = enEdit
+    ' Knopftypen ohne eigenes Bild
+    enLeft
+    enRight
+    enHome
+    enSetReferenePos
+    enShowOnChart
+    btnSearchGPS
+    Stopp_Bestaetigung_Abbruch_CheckButton
+    [Custom]
+    Table
   End Enum
   Private udtTyp As enumButtonTyp
 
