@@ -153,6 +153,8 @@ Public Class PDFDokument
       grPdf = pdf.Canvas
       sngDpiX = grPdf.DpiX
       sngDpiY = grPdf.DpiY
+      ' Monos Metafile-Canvas meldet 0 dpi: dann gilt die Bildschirmauflösung
+      If sngDpiX = 0 Then sngDpiX = 96 : sngDpiY = 96
       ' Counted before the footer is drawn, so the first page prints as page 1.
       intPageNo += 1
       Call printKopfzeile()

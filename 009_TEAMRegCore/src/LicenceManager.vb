@@ -111,6 +111,12 @@ Public Class LicenceManager
         INVALID_DEMOMODE
         VALID_REGISTRATION
         INVALID_REGISTRATION
+        ' Namen der Aufrufer: 011 RegisterForm und 012 clsYNP4.CheckRegistrierung
+        noUserData = FIRSTSTART : LicenceNotFound_UnregisteredUse = FIRSTSTART
+        regTime = VALID_DEMOMODE : LicenceNotFound_RegisteredDemo = VALID_DEMOMODE
+        regTimeExpired = INVALID_DEMOMODE : Expired = INVALID_DEMOMODE
+        regOK = VALID_REGISTRATION : LicenceNotFound_RegisteredFull = VALID_REGISTRATION
+        invalid = INVALID_REGISTRATION : OK = INVALID_REGISTRATION
     End Enum
 
     Public Shared Function checkLicenceState(ByVal generalPwd As String, ByVal productDescription As String, Optional ByVal demoDays As Integer = DEMOPERIODE, Optional ByRef returnLicensee As String = "", Optional ByRef demoRestTage As Integer = 0) As enumRegState
@@ -141,6 +147,8 @@ Public Class LicenceManager
             sLicensee = CStr(Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\LegacyPorts\NetworkEmulator\" & key2, REG_VALUENAME_LICENSEE, ""))
             sLicenceString = CStr(Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\LegacyPorts\NetworkEmulator\" & key2, REG_VALUENAME_USERDATA, ""))
 
+            ' Mono liefert bei fehlendem Schlüssel den Vorgabewert "" statt Nothing wie .NET
+            If Registry.LocalMachine.OpenSubKey("SOFTWARE\LegacyPorts\NetworkEmulator\" & key2) Is Nothing Then sLicensee = Nothing
             If sLicensee Is Nothing Then
                 Return enumRegState.FIRSTSTART
             ElseIf sLicensee.CompareTo("") = 0 _

@@ -122,7 +122,7 @@ Public Class UserData
 
     Public Sub setUserData(ByVal seperatedString As String)
         Dim dataParts() As String = seperatedString.Split(SEPERATOR.ToCharArray())
-        If dataParts.Length < 6 Then
+        If dataParts.Length < 7 Then
             Throw New Exception("Benutzerdaten sind ungültig")
         End If
         Me.userName = dataParts(0)
@@ -134,7 +134,7 @@ Public Class UserData
         Me.userEmail = dataParts(6)
 
 
-        Me.userEmail = Me.userEmail.TrimEnd("0".ToCharArray())
+        Me.userEmail = Me.userEmail.TrimEnd(Chr(0))
     End Sub
 
 End Class

@@ -272,7 +272,7 @@ Public Class RegisterForm : Inherits BelneNix.Form_DK
             ' Write the licence to the Windows registry.
             Dim bytes As Byte() = System.Text.Encoding.Default.GetBytes(productDescription)
             Dim reg_key As String = Convert.ToBase64String(bytes)
-            If writeLicenceToReg(licence, productDescription) Then
+            If writeLicenceToReg(licence, reg_key) Then
                 blnRegOK = True
             End If
         End If
