@@ -5,4 +5,4 @@ cd "$(dirname "$0")"
 export MONO_IOMAP=all
 bash build/refs.sh
 dotnet build Vistanaut.sln
-xvfb-run -a dotnet test tests/Tests.vbproj --no-build
+xvfb-run -a dotnet test tests/Tests.vbproj --no-build --blame-hang-timeout 10m

@@ -2,11 +2,11 @@
 CREATE TABLE MSysAbfragen (Name TEXT PRIMARY KEY COLLATE NOCASE, SQL TEXT NOT NULL);
 
 CREATE TABLE hafen1 (Hafenname TEXT COLLATE NOCASE, Hafenkarte TEXT, SKZ TEXT, Hafenbild TEXT,
-  Ansteuerung TEXT, Information TEXT, Hafenmeister TEXT, Beschreibung TEXT, AS_Wasser TEXT, AS_Strom TEXT,
-  HN_Restaurant TEXT, HN_Kaufmann TEXT, HN_Bank TEXT, HN_Tankstelle TEXT, HN_Krankenhaus TEXT, HN_Apotheke TEXT,
-  HN_Post TEXT, HN_Segelmacher TEXT, IH_Telefon TEXT, IH_Waschhaus TEXT, IH_Zoll TEXT, [IH_Liegeplätze] TEXT,
-  IH_TankstelleDB TEXT, IH_TankstelleD TEXT, IH_Slipbahn TEXT, IH_Werkstatt TEXT, IH_Werft TEXT,
-  IH_Waschmaschine TEXT, IH_Kran TEXT, IH_Cycle TEXT,
+  Ansteuerung TEXT, Information TEXT, Hafenmeister TEXT, Beschreibung TEXT, AS_Wasser BIT DEFAULT 0, AS_Strom BIT DEFAULT 0,
+  HN_Restaurant BIT DEFAULT 0, HN_Kaufmann BIT DEFAULT 0, HN_Bank BIT DEFAULT 0, HN_Tankstelle BIT DEFAULT 0, HN_Krankenhaus BIT DEFAULT 0, HN_Apotheke BIT DEFAULT 0,
+  HN_Post BIT DEFAULT 0, HN_Segelmacher BIT DEFAULT 0, IH_Telefon BIT DEFAULT 0, IH_Waschhaus BIT DEFAULT 0, IH_Zoll BIT DEFAULT 0, [IH_Liegeplätze] BIT DEFAULT 0,
+  IH_TankstelleDB BIT DEFAULT 0, IH_TankstelleD BIT DEFAULT 0, IH_Slipbahn BIT DEFAULT 0, IH_Werkstatt BIT DEFAULT 0, IH_Werft BIT DEFAULT 0,
+  IH_Waschmaschine BIT DEFAULT 0, IH_Kran BIT DEFAULT 0, IH_Cycle BIT DEFAULT 0,
   BreiteDir TEXT, hbreitegrad DOUBLE, hbreiteminuten DOUBLE, LaengeDir TEXT, hlaengegrad DOUBLE, hlaengeminuten DOUBLE);
 
 CREATE TABLE Hafennotiz (Hafenname TEXT COLLATE NOCASE, Hafennotiz TEXT);

@@ -38,7 +38,7 @@ Public Class frmNotiz
             Dim row As New TeamKernel.clsDatabase.clsRow
             row.SetFields(New String() {"Hafenname", "Hafennotiz"})
             row.SetValues(New Object() {strHafenname, Me.txtNotiz.Text})
-            row.SetTypes(New TeamKernel.clsDatabase.clsRow.enumTyp() {TeamKernel.clsDatabase.clsRow.enumTyp.dbString, TeamKernel.clsDatabase.clsRow.enumTyp.dbString})
+            row.SetTypes(New TeamKernel.clsDatabase.clsRow.enumTyp() {TeamKernel.clsDatabase.clsRow.enumTyp.enText, TeamKernel.clsDatabase.clsRow.enumTyp.enText})
             ' UpdateRow returning zero or less means no note exists for this harbour yet, so a new
             ' row is inserted; quotes in the name are doubled to stay inside the SQL literal.
             If db.UpdateRow("Hafennotiz", "Hafenname='" & Replace(strHafenname, "'", "''") & "'", row, "") <= 0 Then db.InsertRow("Hafennotiz", row, "")

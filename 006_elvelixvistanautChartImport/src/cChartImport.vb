@@ -32,7 +32,7 @@ Public Class cChartImport
 
       If strSatzPfad.Length = 0 Then
         Dim strMsg As String = My.Resources.Msg_KeineKartenCD
-        Message(strMsg, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1)
+        BelneNix.Msg_DK.Message(strMsg, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1)
       Else
         blnExit = True
       End If
@@ -61,12 +61,12 @@ Public Class cChartImport
 
   Private Function getSatzpfad(ByVal strDrive As String) As String
     'Satzdatei im Root suchen
-    Dim strSatzFile As String = findSatzDB(strDrive & ":")
+    Dim strSatzFile As String = findSatzDB(cCDLaufwerk.Wurzel(strDrive))
     If strSatzFile.Length > 0 Then
-      Return strDrive & ":"
+      Return cCDLaufwerk.Wurzel(strDrive)
     End If
 
-    Dim datRoot As New DirectoryInfo(strDrive & ":\")
+    Dim datRoot As New DirectoryInfo(cCDLaufwerk.Wurzel(strDrive) & "\")
     Dim datDirs() As DirectoryInfo = datRoot.GetDirectories()
     Dim intDir As Integer
     Dim strDirFullname As String
@@ -100,8 +100,8 @@ Public Class cChartImport
     Try
       Dim blnStatus As Boolean = False
 
-      Dim datConn As OleDbConnection = Databases.dbKarten.Connection
       Databases.dbKarten.OpenConnection()
+      Dim datConn As OleDbConnection = Databases.dbKarten.Connection
 
       Dim datCommand As New OleDbCommand("SELECT * FROM V_Katalog", datConn)
       Dim datReader As OleDbDataReader = datCommand.ExecuteReader

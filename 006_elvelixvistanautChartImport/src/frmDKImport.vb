@@ -167,7 +167,7 @@ Public Class frmDKImport
             btnOk.Visible = False
 
             '== CHECK FOR SPECIAL FORMAT ==
-            Dim strFreischaltungExe As String = strPfad_Quelle.Substring(0, 1) & ":\" & cstrFreischaltungExe
+            Dim strFreischaltungExe As String = cCDLaufwerk.Wurzel(strPfad_Quelle) & "\" & cstrFreischaltungExe
             Dim fiDecrypt As New FileInfo(strFreischaltungExe)
             If fiDecrypt.Exists Then blnSpecial = True
 
@@ -210,8 +210,8 @@ Public Class frmDKImport
 
             If Directory.Exists(strPfad_Quelle & "\PHOTOS") Then
                 strQuellpfad_Hafenfotos = strPfad_Quelle & "\PHOTOS"
-            ElseIf Directory.Exists(strPfad_Quelle.Substring(0, 1) & ":\PHOTOS") Then
-                strQuellpfad_Hafenfotos = strPfad_Quelle.Substring(0, 1) & ":\PHOTOS"
+            ElseIf Directory.Exists(cCDLaufwerk.Wurzel(strPfad_Quelle) & "\PHOTOS") Then
+                strQuellpfad_Hafenfotos = cCDLaufwerk.Wurzel(strPfad_Quelle) & "\PHOTOS"
             End If
             If strQuellpfad_Hafenfotos.Length > 0 Then
                 Dim strBMPs() As String = Directory.GetFiles(strQuellpfad_Hafenfotos, "*.*")
@@ -1241,6 +1241,7 @@ Abbruch:    '== ERROR HANDLER ==
             Dim intKatalogNr As Integer
             Do While memReader.Read
                 Call Statuswert(lCnt + 1, intRecCount)
+                lCnt += 1
                 intKatalogNr = CInt(memReader("KatalogNr").ToString)
                 cmdZ.CommandText = "DELETE FROM Katalog WHERE KatalogNr=" & intKatalogNr
                 cmdZ.ExecuteNonQuery()
@@ -1419,7 +1420,7 @@ Abbruch:    '== ERROR HANDLER ==
             Dim fSuccess As Boolean
             Do
                 fSuccess = False
-                Dim strFreischaltungExe As String = strPfad_Quelle.Substring(0, 1) & ":\" & cstrFreischaltungExe
+                Dim strFreischaltungExe As String = cCDLaufwerk.Wurzel(strPfad_Quelle) & "\" & cstrFreischaltungExe
                 Dim fiDecrypt As New FileInfo(strFreischaltungExe)
                 If Not fiDecrypt.Exists Then Exit Do
                 Dim prDecrypt As System.Diagnostics.Process
@@ -1438,7 +1439,7 @@ Abbruch:    '== ERROR HANDLER ==
 
             Loop While Not fSuccess AndAlso Msg_DK.Message(My.Resources.Msg_FreischaltungFehlgeschlagen, MessageBoxButtons.YesNo, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.Yes
 
-            Return True
+            Return fSuccess
         Catch ex As Exception
             Return False
         End Try

@@ -8,13 +8,13 @@ Public Class frmSelectDrive
     End Property
 
     Private Sub frmDriveSelect_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        Dim drive As IO.DriveInfo
+        Dim drive As cCDLaufwerk
 
         ' Hinzufügen aller Laufwerke
         Me.cmbDrive.Items.Clear()
         ' Letters A to Z: i = 2 gives Chr(67), which is "C".
         For i As Integer = 0 To 25
-            drive = New System.IO.DriveInfo(Chr(i + 65).ToString)
+            drive = New cCDLaufwerk(Chr(i + 65).ToString)
             ' Optical drives always qualify; removable drives qualify only while cblnTestModus is
             ' set.
             If drive.DriveType = IO.DriveType.CDRom Or _
@@ -60,13 +60,13 @@ Public Class frmSelectDrive
 
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
         Dim strMessage As String
-        Dim drive As IO.DriveInfo
+        Dim drive As cCDLaufwerk
 
         ' Selektiertes Laufwerk auswerten 
         strSelectedDrive = getSelection()
         If strSelectedDrive = "" Then Exit Sub
 
-        drive = New System.IO.DriveInfo(strSelectedDrive)
+        drive = New cCDLaufwerk(strSelectedDrive)
         ' A drive with no disc reports not ready, so the dialog stays open for the user to insert
         ' one or pick another.
         If (drive.IsReady = False) Then

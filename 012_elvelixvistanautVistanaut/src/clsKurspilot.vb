@@ -82,7 +82,7 @@ Public Class clsKurspilot
 		timerSendGPS.Enabled = True
 
 		'  Status initialisieren
-		GPS_Status() = frmMain.enumGPSStatus.enKeinSignal
+		GPS_Status(clsGPS.enumGPSDatasource.enOffline) = frmMain.enumGPSStatus.enKeinSignal
 
 	End Sub
 
@@ -105,7 +105,7 @@ Public Class clsKurspilot
 			' one to be passed.
 			If blnSend2GPS_WPAktiv Then
 				With oEngine.Route
-					If .Aktiv AndAlso .AnsteuernWegpunkt <= .AnzahlWegpunkte And .AnsteuernWegpunkt >= 0 Then
+					If .Aktiv AndAlso .AnsteuernWegpunkt < .AnzahlWegpunkte And .AnsteuernWegpunkt >= 0 Then
 						oGPS.Send_Wegpunkt(.Wegpunkt(.AnsteuernWegpunkt).Position.y, .Wegpunkt(.AnsteuernWegpunkt).Position.x, .AnsteuernWegpunkt)
 					End If
 				End With
@@ -192,7 +192,7 @@ Public Class clsKurspilot
 								strName = .Wegpunkt(.AnsteuernWegpunkt).WPNummer.ToString
 							End If
 							oLog.NautikEintrag(My.Resources.WP_Passiert.Replace("%1", strName))
-							If .AnsteuernWegpunkt <= .AnzahlWegpunkte Then
+							If .AnsteuernWegpunkt < .AnzahlWegpunkte Then
 								' The current position is passed as the property argument when the
 								' target moves on to the next waypoint.
 								.AnsteuernWegpunkt(oEngine.NavDaten.Position) = .AnsteuernWegpunkt + 1
@@ -369,7 +369,7 @@ Public Class clsKurspilot
 		UcAutobahnViewControl.NewData()
 	End Sub
 
-	Public WriteOnly Property GPS_Status(Optional ByVal gpsSource As clsGPS.enumGPSDatasource = clsGPS.enumGPSDatasource.enOffline) As frmMain.enumGPSStatus
+	Default Public WriteOnly Property GPS_Status(ByVal gpsSource As clsGPS.enumGPSDatasource) As frmMain.enumGPSStatus
 		Set(ByVal Value As frmMain.enumGPSStatus)
 			ucKPUnten.GPS_Status(gpsSource) = Value
 			ucKPNavData.GPS_Status(gpsSource) = Value

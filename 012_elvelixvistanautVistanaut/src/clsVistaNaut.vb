@@ -613,6 +613,186 @@ Public Class cToernOptimierung
     End Sub
 
     ''' <summary>
+    ''' Optimierung der Route: je Teilstück zwischen zwei Waypoints wird die Zustandsmatrix
+    ''' (Schritte entlang der Direktroute x Optionen quer dazu) Schritt für Schritt mit der
+    ''' kürzesten Fahrzeit gefüllt und der schnellste Weg zum Zielwaypoint zurückverfolgt.
+    ''' </summary>
+    ''' <param name="oEngine">Chartengine (für die Wetterklassen)</param>
+    ''' <param name="datStart">Startzeit am ersten Waypoint</param>
+    ''' <returns>True wenn die optimale Route berechnet wurde (OptRouten_Punkte)</returns>
+    Public Function Optimize(ByVal oEngine As cEngine, ByVal datStart As Date) As Boolean
+        Dim udtWind() As cWetter.structRoutenOptDaten = Nothing
+        Dim udtFlow() As cWetter.structRoutenOptDaten = Nothing
+        Dim lstRoute As New List(Of cRouteOpt_Punkt)
+        Dim oStart As New cZustand
+        Dim oZiel, oVon As cZustand
+        Dim intMitte, intFenster, intOpt, intDelta, intDeltaVorher, intLetzterWP As Integer
+        Dim sngDauer, sngVSchiff, sngRWKZumWind As Single
+
+        Try
+            aoRoute_Optimal = Nothing
+            If intWP < 2 Then Return False
+
+            'Polardiagramm laden
+            '-------------------
+            oPolardiagramm = New clsPolarDiagramm(Config.clsDaten.PolardiagrammID, "")
+            oPolardiagramm.LoadDB()
+            If oPolardiagramm.intID = -1 Or oPolardiagramm.intAnzahlParameter = 0 Then
+                BelneNix.Msg_DK.Message(My.Resources.RouteOpt_Polardiagramm_fehlt, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1)
+                Return False
+            End If
+            oPolardiagramm.Sort()
+            oPolardiagramm.InitSpline(True)
+
+            'Wetter (GRIB) prüfen, wenn nicht konstant
+            '------------------------------------------
+            RaiseEvent ProcessStatusGesamt(My.Resources.RoutenOpt_Wetter, 0)
+            If Not blnWindConstant Then
+                oWetterWind = New cWetter(oEngine, False)
+                If Not CheckWetter(oWetterWind, datStart) Then Return False
+            End If
+            If Not blnFlowConstant Then
+                oWetterFlow = New cWetter(oEngine, True)
+                If Not CheckWetter(oWetterFlow, datStart) Then Return False
+            End If
+
+            'Startzustand = erster Waypoint
+            oStart.oGeoPos = New cGeoPos(aPosWP(0).Position.x, aPosWP(0).Position.y)
+            oStart.datTime = datStart
+            oStart.blnValid = True
+            lstRoute.Add(New cRouteOpt_Punkt With {.geoPos = New cGeoPos(oStart.oGeoPos.x, oStart.oGeoPos.y)})
+
+            For intTeil As Integer = 0 To intWP - 2
+
+                If Not InitTeilstueck(intTeil, oEngine) Then Return False
+                If sngDistanz_Direkt = 0 Then Continue For
+                intMitte = (nOptionen - 1) \ 2
+                ' Seitlicher Versatz je Schritt höchstens bis ca. 80 Grad quer zur Direktroute
+                intFenster = CInt(Math.Ceiling(5.7 * sngDistanz_Direkt / nSchritte / Math.Max(getMaxLen_Vertikal() * 2 / Math.Max(nOptionen - 1, 1), 0.0001)))
+                intFenster = Math.Max(1, Math.Min(intFenster, nOptionen - 1))
+
+                For intSchritt As Integer = 0 To nSchritte - 1
+
+                    If Not calcPosVertikal(intSchritt) Then Return False
+                    If Not LoadWetter(udtWind, udtFlow) Then
+                        BelneNix.Msg_DK.Message(My.Resources.RoutenOpt_nichtmoeglich, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1)
+                        Return False
+                    End If
+                    If intTeil = 0 And intSchritt = 0 Then CalcWetter(oStart.oGeoPos, oStart, udtWind, udtFlow)
+
+                    For intZiel As Integer = 0 To nOptionen - 1
+                        ' Im letzten Schritt zählt nur der Zielwaypoint (mittlere Option)
+                        If intSchritt = nSchritte - 1 And intZiel <> intMitte Then Continue For
+                        oZiel = aoZustand(intSchritt, intZiel)
+                        oZiel.oGeoPos = New cGeoPos(aPosVertikal(intZiel).x, aPosVertikal(intZiel).y)
+                        If intSchritt = nSchritte - 1 Then oZiel.oGeoPos = New cGeoPos(geoEnde.x, geoEnde.y)
+
+                        For intVon As Integer = Math.Max(0, intZiel - intFenster) To Math.Min(nOptionen - 1, intZiel + intFenster)
+                            If intSchritt = 0 Then
+                                ' Erster Schritt: einziger Vorgänger ist der Startzustand
+                                If intVon <> intMitte Then Continue For
+                                oVon = oStart
+                            Else
+                                oVon = aoZustand(intSchritt - 1, intVon)
+                            End If
+                            If Not oVon.blnValid Then Continue For
+
+                            sngDauer = 0
+                            If calcZustandswechsel(oVon.oGeoPos, oZiel.oGeoPos, intSchritt, intZiel, oVon.datTime, _
+                                    oVon.sngRWK_ZumWind, sngDauer, sngVSchiff, sngRWKZumWind, _
+                                    oVon.sngWindV, oVon.sngWindRWK, oVon.sngFlowV, oVon.sngFlowRWK) Then
+                                ' Kosten = kumulative Dauer in Stunden
+                                If Not oZiel.blnValid Or oVon.sngKosten_Summe + sngDauer < oZiel.sngKosten_Summe Then
+                                    oZiel.blnValid = True
+                                    oZiel.intZustand_Von = intVon
+                                    oZiel.sngKosten_Summe = oVon.sngKosten_Summe + sngDauer
+                                    oZiel.datTime = oVon.datTime.AddHours(sngDauer)
+                                    oZiel.sngRWK_ZumWind = sngRWKZumWind
+                                    oZiel.sngV_Schiff = sngVSchiff
+                                End If
+                            End If
+                        Next intVon
+
+                        If oZiel.blnValid Then CalcWetter(oZiel.oGeoPos, oZiel, udtWind, udtFlow)
+                    Next intZiel
+
+                    If blnCancel Then Return False
+                    RaiseEvent ProcessStatusGesamt(My.Resources.SchrittNr & " " & (intTeil + 1).ToString, _
+                        CSng((intTeil + (intSchritt + 1) / nSchritte) / (intWP - 1) * 100))
+                Next intSchritt
+
+                'Zielwaypoint erreichbar?
+                If Not aoZustand(nSchritte - 1, intMitte).blnValid Then
+                    BelneNix.Msg_DK.Message(My.Resources.RoutenOpt_nichtmoeglich, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1)
+                    Return False
+                End If
+
+                'Weg vom Ziel zurückverfolgen
+                '----------------------------
+                Dim aoWeg(nSchritte - 1) As cZustand
+                Dim aintDelta(nSchritte - 1) As Integer
+                intOpt = intMitte
+                For intSchritt As Integer = nSchritte - 1 To 0 Step -1
+                    aoWeg(intSchritt) = aoZustand(intSchritt, intOpt)
+                    If intSchritt = 0 Then
+                        aintDelta(intSchritt) = intOpt - intMitte
+                    Else
+                        aintDelta(intSchritt) = intOpt - aoWeg(intSchritt).intZustand_Von
+                        intOpt = aoWeg(intSchritt).intZustand_Von
+                    End If
+                Next
+
+                'Punkte der optimalen Route; Schritte gleicher Richtung und Fahrt zusammenfassen
+                intDeltaVorher = Integer.MinValue
+                For intSchritt As Integer = 0 To nSchritte - 1
+                    Dim oVorher As cRouteOpt_Punkt = lstRoute(lstRoute.Count - 1)
+                    Dim oPkt As New cRouteOpt_Punkt
+                    intDelta = aintDelta(intSchritt)
+                    With oPkt
+                        .geoPos = New cGeoPos(aoWeg(intSchritt).oGeoPos.x, aoWeg(intSchritt).oGeoPos.y)
+                        .sngDistanz = oVorher.geoPos.Distanz_Sm(.geoPos)
+                        .sngVSchiff = aoWeg(intSchritt).sngV_Schiff
+                        .sngKursZumWind = aoWeg(intSchritt).sngRWK_ZumWind
+                        .sngDauer = aoWeg(intSchritt).sngKosten_Summe
+                    End With
+                    If lstRoute.Count - 1 > intLetzterWP And intDelta = intDeltaVorher _
+                            AndAlso Math.Abs(oPkt.sngVSchiff - oVorher.sngVSchiff) < 0.1 Then
+                        oVorher.sngDistanz += oPkt.sngDistanz
+                        oVorher.sngDauer = oPkt.sngDauer
+                        oVorher.geoPos = oPkt.geoPos
+                    Else
+                        lstRoute.Add(oPkt)
+                    End If
+                    intDeltaVorher = intDelta
+                Next
+
+                ' Kurs über Grund je Punkt aus der zusammengefassten Strecke
+                For i As Integer = Math.Max(intLetzterWP, 1) To lstRoute.Count - 1
+                    lstRoute(i).sngKurs = lstRoute(i - 1).geoPos.Rwk(lstRoute(i).geoPos)
+                Next
+                intLetzterWP = lstRoute.Count - 1
+
+                'Zielzustand ist Startzustand des nächsten Teilstücks
+                oStart = aoZustand(nSchritte - 1, intMitte)
+            Next intTeil
+
+            sngGesamt_Dauer = oStart.sngKosten_Summe
+            aoRoute_Optimal = lstRoute.ToArray
+            Return True
+
+        Catch ex As Exception
+            TeamKernel.AppError.Message(ex, True)
+            Return False
+        Finally
+            If Not oWetterWind Is Nothing Then oWetterWind.Dispose()
+            If Not oWetterFlow Is Nothing Then oWetterFlow.Dispose()
+            oWetterWind = Nothing
+            oWetterFlow = Nothing
+        End Try
+
+    End Function
+
+    ''' <summary>
     ''' Initialisierung eines Abschnitts - QuasiKonstruktor für einen Abschnitt zw. 2 Waypoints
     ''' </summary>
     ''' <param name="intWP_Von">Nummer des ersten Waypoints</param>
@@ -680,7 +860,7 @@ Public Class cToernOptimierung
             For nZähler_Schritt = 0 To nSchritte - 1
 
                 ' DirektRoute als Linie entlang der Direktstrecke
-                aPosDirekt(nZähler_Schritt) = geoStart.Add_Sm(vecStep.X * (nZähler_Schritt + 1), vecStep.Y * (nZähler_Schritt + 1))
+                aPosDirekt(nZähler_Schritt) = New cGeoPos(geoStart.x + (geoEnde.x - geoStart.x) * (nZähler_Schritt + 1) / nSchritte, geoStart.y + (geoEnde.y - geoStart.y) * (nZähler_Schritt + 1) / nSchritte)
             Next nZähler_Schritt
 
             'Matrix Zustände initialisieren
@@ -703,7 +883,7 @@ Public Class cToernOptimierung
     ''' Evtl Ladedaten von Streckenwetter aus GeoTime laden
     ''' </summary>
     ''' <returns>Fehlercode</returns>
-    Private Function LoadWetter(ByRef udtRoutenOptParam() As cWetter.structRoutenOptDaten) As Boolean
+    Private Function LoadWetter(ByRef udtRoutenOptParam() As cWetter.structRoutenOptDaten, ByRef udtRoutenOptFlow() As cWetter.structRoutenOptDaten) As Boolean
 
         'Boxstreckenausdehujng anpassen für GeoTime
         '------------------------------------------
@@ -714,24 +894,24 @@ Public Class cToernOptimierung
 
             ' Without loaded time data nothing is requested and False is returned.
             If oWetterWind.Time Is Nothing Then Return False
-            Return oWetterWind.LoadRoutenOptDaten(oBoxVon, oBoxBis, udtRoutenOptParam)
+            If Not oWetterWind.LoadRoutenOptDaten(oBoxVon, oBoxBis, udtRoutenOptParam) Then Return False
 
-        ElseIf Not blnFlowConstant Then
+        End If
+        If Not blnFlowConstant Then
 
             If oWetterFlow.Time Is Nothing Then Return False
-            Return oWetterFlow.LoadRoutenOptDaten(oBoxVon, oBoxBis, udtRoutenOptParam)
-
-        Else
-
-            ' When wind and flow are both constant there is nothing to load, and the result is
-            ' True.
-            Return True
+            ' Eigene Box, LoadRoutenOptDaten erweitert die übergebene um die Gitterweite
+            Return oWetterFlow.LoadRoutenOptDaten(New cGeoPos(oBoxVon.x, oBoxVon.y), New cGeoPos(oBoxBis.x, oBoxBis.y), udtRoutenOptFlow)
 
         End If
 
+        ' When wind and flow are both constant there is nothing to load, and the result is
+        ' True.
+        Return True
+
     End Function
 
-    Private Sub CalcWetter(ByVal oGeoPos As cGeoPos, ByRef oZustand As cZustand, ByRef udtRoutenOptParam() As cWetter.structRoutenOptDaten)
+    Private Sub CalcWetter(ByVal oGeoPos As cGeoPos, ByRef oZustand As cZustand, ByRef udtRoutenOptParam() As cWetter.structRoutenOptDaten, ByRef udtRoutenOptFlow() As cWetter.structRoutenOptDaten)
 
         If blnWindConstant Then
 
@@ -755,7 +935,7 @@ Public Class cToernOptimierung
 
             If oWetterFlow.Time Is Nothing Then Exit Sub
 
-            oWetterFlow.Calc(udtRoutenOptParam, oGeoPos, oZustand.datTime, oZustand.sngFlowV, oZustand.sngFlowRWK)
+            oWetterFlow.Calc(udtRoutenOptFlow, oGeoPos, oZustand.datTime, oZustand.sngFlowV, oZustand.sngFlowRWK)
 
         End If
         ' DoEvents lets the UI process input during the calculation, including setting Cancel.

@@ -120,22 +120,22 @@ Public Class frmAlarmzonen
                     Continue For
                 End If
 
-                ' Row position is Fixed plus the list index, so the zone at EditIndex lands on row
-                ' Fixed + EditIndex.
-                .Rows.Count = .Rows.Fixed + idx + 1
+                ' Each saved zone gets the next row, so zones left out leave no blank rows.
+                .Rows.Count += 1
+                Dim intRow As Integer = .Rows.Count - 1
                 ' UserData carries DB_ID, and delete and load find the zone by it rather than by
                 ' row position.
-                .Rows(.Rows.Fixed + idx).UserData = oZone.DB_ID
+                .Rows(intRow).UserData = oZone.DB_ID
                 If idx = oEngine.Alarmzonen.EditIndex Then
-                    EdititemIndex = .Rows.Fixed + idx
+                    EdititemIndex = intRow
                 End If
                 ' CR LF becomes a space so a multi-line name shows on one grid line.
-                .Item(.Rows.Fixed + idx, 0) = oZone.Name.Replace(Chr(13) & Chr(10), " ")
+                .Item(intRow, 0) = oZone.Name.Replace(Chr(13) & Chr(10), " ")
                 ' Hidden columns 1 and 2 hold the first point's x and y, which btnKarte reads to
                 ' centre the chart.
-                .Item(.Rows.Fixed + idx, 1) = oZone.PunktGeo(0).x
-                .Item(.Rows.Fixed + idx, 2) = oZone.PunktGeo(0).y
-                .Item(.Rows.Fixed + idx, 3) = oZone.AnzahlPunkte
+                .Item(intRow, 1) = oZone.PunktGeo(0).x
+                .Item(intRow, 2) = oZone.PunktGeo(0).y
+                .Item(intRow, 3) = oZone.AnzahlPunkte
             Next
             .AutoSizeCols()
             ' Overrides the auto-size for the name column. The last column takes the remaining

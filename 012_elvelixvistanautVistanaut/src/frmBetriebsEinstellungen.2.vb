@@ -108,6 +108,7 @@ Partial Public Class frmBetriebsEinstellungen
     End Sub
 
     Protected Overrides Sub OnLoad(ByVal e As System.EventArgs)
+        blnLoad = True
         chkTextmarkierungen.Checked = Config.clsDaten.Textmarkierungen
         chkAlarmzonen.Checked = Config.clsDaten.Alarmzonen
         'Autopilot

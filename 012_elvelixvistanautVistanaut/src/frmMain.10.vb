@@ -614,6 +614,8 @@ Partial Public Class frmMain
 
     End Sub
 
+    Private i As Boolean
+
     Private Sub btnKurspilot_CheckedChange(ByVal sender As TeamControls_V2.Button_T, ByVal blnChecked As Boolean) Handles btnKurspilot.CheckedChange
         Const conDebugKlasse As String = "Hauptfenster"
         Const conDebugProzedure As String = "btnKurspilot_CheckedChange"

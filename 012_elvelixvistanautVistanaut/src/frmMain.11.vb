@@ -468,7 +468,7 @@ Partial Public Class frmMain
     ''' Both the engine and the window go to standby, and the window is minimized.
     ''' </summary>
     Private Sub btnStandby_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStandby.Click
-        oEngine.set_Standby(True, True)
+        oEngine.Standby(True) = True
 
         Me.WindowState = FormWindowState.Minimized
 
@@ -552,9 +552,9 @@ Partial Public Class frmMain
             Dim oNav As New frmNavionicsInit(oEngine.Navionics, strChartFile)
             oNav.ShowDialog()
             If oNav.DialogResult = DialogResult.OK Then
-                oEngine.set_NavionicsChartfile(True, oNav.strChartFile)
+                oEngine.NavionicsChartfile(True) = oNav.strChartFile
             ElseIf strChartFile.Length > 0 Then
-                oEngine.set_NavionicsChartfile(False, strChartFile)
+                oEngine.NavionicsChartfile(False) = strChartFile
             End If
             oNav.Dispose()
         End If

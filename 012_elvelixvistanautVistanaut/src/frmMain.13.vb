@@ -44,7 +44,7 @@ Partial Public Class frmMain
         btnKoppelNav.Enabled = False
         'Der Track muss auch neu aufgezogen werden...
         oEngine.Track.Reset()
-        oGPS.set_NavDatasource(datFilmStart, clsGPS.enumGPSDatasource.Filmwiedergabe)
+        oGPS.NavDatasource(datFilmStart) = clsGPS.enumGPSDatasource.Filmwiedergabe
         KartenausrichtungGPS = True
 
         UpdateMenu(oProgSettings.udtSubmenu)
@@ -435,7 +435,7 @@ Partial Public Class frmMain
                             oKreuzPeilung.x = CSng(x1)
                             oKreuzPeilung.y = CSng(y1)
 
-                            Dim oGeo As cGeoPos = oEngine.get_Geo_mapPix(oKreuzPeilung)
+                            Dim oGeo As cGeoPos = oEngine.Geo_mapPix(oKreuzPeilung)
                             lblKreuzPeilungPosBg.Text = oGeo.y_Text
                             lblKreuzPeilungPosLg.Text = oGeo.x_Text
                             If blnWarning = True Then
@@ -500,7 +500,7 @@ lblAusstieg:
         Dim zahl As Integer = 1
         Cursor = Cursors.WaitCursor
         If sender Is btnGRIB_Time_Minus Then zahl = -1
-        oEngine.Wetter.set_TimeID(oEngine.MapRegionGeoOL, oEngine.MapRegionGeoUR, oEngine.Wetter.TimeID + zahl)
+        oEngine.Wetter.TimeID(oEngine.MapRegionGeoOL, oEngine.MapRegionGeoUR) = oEngine.Wetter.TimeID + zahl
         UpdateGRIBMenue()
 
         Cursor = Cursors.Default
@@ -552,9 +552,9 @@ lblAusstieg:
             End With
 
         Else
-            Dim oGeoPos As cGeoPos = oEngine.get_geoPos_dispPix(oPixPos)
+            Dim oGeoPos As cGeoPos = oEngine.geoPos_dispPix(oPixPos)
 
-            SetGribInfoItem(intZ, True, My.Resources.GRIB_Position, oGeoPos.x_Text & " " & oGeoPos.y_Text, False)
+            SetGribInfoItem(intZ, True, My.Resources.GRIB_Position, oGeoPos.y_Text & " " & oGeoPos.x_Text, False)
             SetGribInfoItem(intZ, True, "", My.Resources.GRIB_DatenNotExist, False)
 
         End If

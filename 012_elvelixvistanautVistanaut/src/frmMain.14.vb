@@ -86,6 +86,13 @@ Partial Public Class frmMain
 
 #Region "Methoden"
 
+    ''' <summary>
+    ''' Nach dem Timeout-Check der AIS-Schiffe wird das offene Infofeld neu gezeichnet.
+    ''' </summary>
+    Private Sub ShowInfoSchiff_Refresh()
+        If panMoveInfo.Visible Then panMoveInfo.Refresh()
+    End Sub
+
     Private Sub InfoPanelAnpassen(ByVal oPixPos As cPixPos, ByVal blnButtons As Boolean)
         Dim intRowHeight As Integer = 23
         With grdInfo

@@ -18,7 +18,7 @@ Partial Public Class frmMain
     ''' </summary>
     Private WithEvents oGPS As GPS.clsGPS
     Private WithEvents oEngine As ChartEngine.cEngine
-    Private WithEvents oLog As Logbuch.clsLogBuch
+    Private WithEvents oLog As New Logbuch.clsLogBuch
     Private WithEvents oKurspilot As clsKurspilot
 
 End Class

@@ -21,7 +21,6 @@ Partial Public Class frmMain
 
     Private blnKurspilotRechts As Boolean = False
 
-    Private oLog As New elvelix.vistanaut.Logbuch.clsLogBuch
     Private oProgSettings As New clsProgramSettings
 
     Private intVal As Integer = 0 'Int32 - Zwischenwert für die Übergabe an progressbars
@@ -67,7 +66,7 @@ Partial Public Class frmMain
         panIntro.Visible() = True
         panIntro.BringToFront()
 
-        setMainForm(Me)
+        clsYNP4.setMainForm(Me)
 
         elvelix.vistanaut.VistaCore.Databases.Init()
 
@@ -183,8 +182,8 @@ Partial Public Class frmMain
         panTextmarkierungen.Visible = (udtNewSubmenu = enumSubmenu.enTextmarkierungen)
 
         ' These two panels follow the data source, not the chosen submenu.
-        panKoppelNav.Visible = (oGPS.get_NavDatasource(Nothing) = clsGPS.enumGPSDatasource.enKoppelNav)
-        panFilm.Visible = (oGPS.get_NavDatasource(Nothing) = clsGPS.enumGPSDatasource.Film)
+        panKoppelNav.Visible = (oGPS.NavDatasource(Nothing) = clsGPS.enumGPSDatasource.enKoppelNav)
+        panFilm.Visible = (oGPS.NavDatasource(Nothing) = clsGPS.enumGPSDatasource.Film)
 
     End Sub
 
@@ -251,7 +250,7 @@ Partial Public Class frmMain
                 Dim strZusatz As String = ""
                 udtGPSStatus = udtGPS
 
-                If oGPS.get_NavDatasource(Nothing) = clsGPS.enumGPSDatasource.enGPS Then
+                If oGPS.NavDatasource(Nothing) = clsGPS.enumGPSDatasource.enGPS Then
 
                     Select Case udtGPS
                         Case enumGPSStatus.enKeinSignal
@@ -267,11 +266,11 @@ Partial Public Class frmMain
                             btnGPS.Image = My.Resources.GPS_Akt
                     End Select
                     oKurspilot(clsGPS.enumGPSDatasource.enGPS) = udtGPS
-                ElseIf oGPS.get_NavDatasource(Nothing) = clsGPS.enumGPSDatasource.enKoppelNav Then
+                ElseIf oGPS.NavDatasource(Nothing) = clsGPS.enumGPSDatasource.enKoppelNav Then
                     strZusatz = ""
                     btnGPS.Image() = My.Resources.GPS_NoSign
                     oKurspilot(clsGPS.enumGPSDatasource.enKoppelNav) = enumGPSStatus.enValidGPSDaten
-                ElseIf oGPS.get_NavDatasource(Nothing) = clsGPS.enumGPSDatasource.Film Then
+                ElseIf oGPS.NavDatasource(Nothing) = clsGPS.enumGPSDatasource.Film Then
                     strZusatz = ""
                     btnGPS.Image = My.Resources.GPS_NoSign
                     oKurspilot(clsGPS.enumGPSDatasource.Film) = enumGPSStatus.enValidGPSDaten
@@ -295,7 +294,7 @@ Partial Public Class frmMain
                 ' This runs for every data source and passes the status that was handed in, not
                 ' the valid status set for the course pilot in the dead-reckoning and film
                 ' branches.
-                oEngine.Route.set_AnsteuerungAktiv(oEngine.NavDaten.Position, clsDaten.WPErreicht_nach_Ortho, clsDaten.WPErreicht_nach_Distanz, clsDaten.WPErreichtDistanz_sm, udtGPSStatus = enumGPSStatus.enValidGPSDaten)
+                oEngine.Route.AnsteuerungAktiv(oEngine.NavDaten.Position, clsDaten.WPErreicht_nach_Ortho, clsDaten.WPErreicht_nach_Distanz, clsDaten.WPErreichtDistanz_sm) = udtGPSStatus = enumGPSStatus.enValidGPSDaten
                 If blnZustand_neu Then
                     UpdateInstrumente()
                     If btnKurspilot.Checked Then PositioniereInstrumente()
@@ -315,7 +314,7 @@ Partial Public Class frmMain
 
     Private Function GeoPosFromPixel(ByVal intX As Integer, ByVal intY As Integer) As elvelix.vistanaut.VistaCore.cGeoPos
         Dim oPI_aktuell As New elvelix.vistanaut.VistaCore.cPixPos(CType(intX, Single), CType(intY, Single))
-        Return oEngine.get_geoPos_dispPix(oPI_aktuell)
+        Return oEngine.geoPos_dispPix(oPI_aktuell)
     End Function
 
 #Region "Init"
@@ -372,7 +371,7 @@ Partial Public Class frmMain
         End If
 
         If Not oGPS.PortGPS.PortName = "-1" Then
-            oGPS.set_NavDatasource(Nothing, clsGPS.enumGPSDatasource.enGPS)
+            oGPS.NavDatasource(Nothing) = clsGPS.enumGPSDatasource.enGPS
             btnKarteZentr.Checked = True
         End If
 
@@ -397,7 +396,7 @@ Partial Public Class frmMain
         ' Resets the forecast to the first time step for the current map region before the menu is
         ' refreshed.
         If oEngine.Wetter.Exist Then
-            oEngine.Wetter.set_TimeID(oEngine.MapRegionGeoOL, oEngine.MapRegionGeoUR, 0)
+            oEngine.Wetter.TimeID(oEngine.MapRegionGeoOL, oEngine.MapRegionGeoUR) = 0
         End If
 
 
@@ -415,15 +414,15 @@ Partial Public Class frmMain
         'Schiff ausblenden
         btnChartObjekteAnAus.Checked = clsDaten.SchiffsobjekteAnzeige
 
-        If oGPS.get_NavDatasource(Nothing) = clsGPS.enumGPSDatasource.enGPS Then btnGPS.Checked = True
+        If oGPS.NavDatasource(Nothing) = clsGPS.enumGPSDatasource.enGPS Then btnGPS.Checked = True
 
-        oEngine.set_Standby(True, False)
+        oEngine.Standby(True) = False
 
         elvelix.vistanaut.ChartEngine.cKatalog.NrAuswahl = clsDaten.KatalogNr
 
 
         ' Centering on the ship is possible only when some navigation source exists.
-        btnKarteZentr.Enabled = Not (oGPS.get_NavDatasource(Nothing) = clsGPS.enumGPSDatasource.enKeinSignal)
+        btnKarteZentr.Enabled = Not (oGPS.NavDatasource(Nothing) = clsGPS.enumGPSDatasource.enKeinSignal)
 
 
         If Not elvelix.vistanaut.ChartEngine.cKatalog.Auswahl Is Nothing Then

@@ -444,14 +444,14 @@ Public Class frmRouten
                     ' Wegpunkt-Nummer
                     grdPunkte.Item(i, 0) = i
                     ' rechtweisender Kurs = KaK zum Erreichen des Wegpunktes
-                    grdPunkte.Item(i, 1) = .get_RWK(i - 1).ToString("0.0")
+                    grdPunkte.Item(i, 1) = .RWK(i - 1).ToString("0.0")
                     ' Steering correction is the change of course from the incoming leg to the
                     ' next leg, folded into -180..180. Example: 350.0 then 10.0 gives -340, and
                     ' Mod keeps the sign, so +360 turns it into +20, shown as starboard 20.0. Only
                     ' rows between the first and the last waypoint get a value; those two stay
                     ' empty.
                     If i > 1 And i < .AnzahlWegpunkte Then
-                        dblWK = .get_RWK(i - 1) - .get_RWK(i - 2)
+                        dblWK = .RWK(i - 1) - .RWK(i - 2)
                         dblWK = dblWK Mod 360
                         If dblWK > 180 Then dblWK -= 360
                         If dblWK < -180 Then dblWK += 360
@@ -466,37 +466,37 @@ Public Class frmRouten
                         grdPunkte.Item(i, 2) = ""
                     End If
                     ' Strecke bis zu diesem Wegpunkt aufsummieren
-                    fltStrecke += .get_Distanz(i - 1)
+                    fltStrecke += .Distanz(i - 1)
 
                     ' Strecke gerundet zwischen den beiden Wegpunkten im Grid eintragen
-                    grdPunkte.Item(i, 3) = .get_Distanz(i - 1).ToString("0.0") & " " & DKText.sm
+                    grdPunkte.Item(i, 3) = .Distanz(i - 1).ToString("0.0") & " " & DKText.sm
 
                     ' gerundete Strecke vom Start bis zu diesem Wegpunkt im Grid eintragen
                     grdPunkte.Item(i, 4) = fltStrecke.ToString("0.0") & " " & DKText.sm
 
                     ' Position in %° als Breitengrad in das Grid eintragen
-                    grdPunkte.Item(i, 5) = Math.Abs(.get_Wegpunkt(i - 1).Position.y_g).ToString("00") & "° " & .get_Wegpunkt(i - 1).Position.y_m.ToString("00.0000") & "' "
+                    grdPunkte.Item(i, 5) = Math.Abs(.Wegpunkt(i - 1).Position.y_g).ToString("00") & "° " & .Wegpunkt(i - 1).Position.y_m.ToString("00.0000") & "' "
                     ' Math.Abs drops the sign above; the hemisphere letter is put in front
                     ' instead.
-                    grdPunkte.Item(i, 5) = .get_Wegpunkt(i - 1).Position.y_dir & " " & grdPunkte.Item(i, 5).ToString
+                    grdPunkte.Item(i, 5) = .Wegpunkt(i - 1).Position.y_dir & " " & grdPunkte.Item(i, 5).ToString
                     ' Position in %° als Längengrad in das Grid eintragen
-                    grdPunkte.Item(i, 6) = Math.Abs(.get_Wegpunkt(i - 1).Position.x_g).ToString("000") & "° " & .get_Wegpunkt(i - 1).Position.x_m.ToString("00.0000") & "' "
-                    grdPunkte.Item(i, 6) = .get_Wegpunkt(i - 1).Position.x_dir & " " & grdPunkte.Item(i, 6).ToString
+                    grdPunkte.Item(i, 6) = Math.Abs(.Wegpunkt(i - 1).Position.x_g).ToString("000") & "° " & .Wegpunkt(i - 1).Position.x_m.ToString("00.0000") & "' "
+                    grdPunkte.Item(i, 6) = .Wegpunkt(i - 1).Position.x_dir & " " & grdPunkte.Item(i, 6).ToString
 
                     If i > 1 Then
                         ' When no value is set, the default of 20 is written into the waypoint
                         ' itself, so filling the grid changes the route. Without it, CSng on
                         ' Nothing would show 0.0.
-                        If .get_Wegpunkt(i - 1).ZusatzInfo Is Nothing Then .get_Wegpunkt(i - 1).ZusatzInfo = 20
+                        If .Wegpunkt(i - 1).ZusatzInfo Is Nothing Then .Wegpunkt(i - 1).ZusatzInfo = 20
 
-                        grdPunkte.Item(i, 7) = Format(CSng(.get_Wegpunkt(i - 1).ZusatzInfo), "0.0")
+                        grdPunkte.Item(i, 7) = Format(CSng(.Wegpunkt(i - 1).ZusatzInfo), "0.0")
                     Else
                         ' The first waypoint has no incoming leg, so it shows a placeholder.
                         ' BeforeEdit blocks editing column 7 in that row.
                         grdPunkte.Item(i, 7) = "-----"
                     End If
                     ' Name des Wegpunktes eintragen
-                    grdPunkte.Item(i, 8) = .get_Wegpunkt(i - 1).Name
+                    grdPunkte.Item(i, 8) = .Wegpunkt(i - 1).Name
                 Next
             End With
             If udtTyp <> enumTyp.enLoad Then
@@ -545,7 +545,7 @@ Public Class frmRouten
             ' row per waypoint. Names typed into the grid live only there until this copy. Run it
             ' before Inverse or before refilling, because the refill overwrites the grid from the
             ' route.
-            oRoute.get_Wegpunkt(i).Name = grdPunkte.Item(grdPunkte.Rows.Fixed + i, 8).ToString
+            oRoute.Wegpunkt(i).Name = grdPunkte.Item(grdPunkte.Rows.Fixed + i, 8).ToString
         Next
     End Sub
 
@@ -658,7 +658,7 @@ Public Class frmRouten
             If IsNumeric(grdPunkte.Item(e.Row, 7)) Then
                 ' Rows are shifted by Rows.Fixed to get the waypoint index. Text that is not
                 ' numeric leaves the stored value unchanged.
-                oRoute.get_Wegpunkt(e.Row - grdPunkte.Rows.Fixed).ZusatzInfo = CSng(grdPunkte.Item(e.Row, 7))
+                oRoute.Wegpunkt(e.Row - grdPunkte.Rows.Fixed).ZusatzInfo = CSng(grdPunkte.Item(e.Row, 7))
             End If
         End If
 
@@ -826,6 +826,8 @@ Public Class frmRouten
             ' Decimal to Int32 rounds, but the up-down values are whole numbers anyway.
             intWPNummer = Convert.ToInt32(nudWPNummer.Value)        'Raymarine, Garmin
             intRNummer = Convert.ToInt32(nudRoutenNummer.Value)     'Furuno, Raymarine
+            ' Die Start-Wegpunktnummer bleibt die eingestellte, auch wenn die Schleife ihre Zeile erreicht.
+            iRoute = intWPNummer
 
             Select Case oGPS.GPSTyp
                 Case clsGPSTyp.enumGPSTyp.Furuno1623, clsGPSTyp.enumGPSTyp.Garmin, clsGPSTyp.enumGPSTyp.ComNavGPS710
@@ -837,8 +839,8 @@ Public Class frmRouten
                         ReDim y(0)
                         ReDim x(0)
                         ' I >= Von  bis  i <= Bis
-                        y(0) = oRoute.get_Wegpunkt(iVon).Position.y
-                        x(0) = oRoute.get_Wegpunkt(iVon).Position.x
+                        y(0) = oRoute.Wegpunkt(iVon).Position.y
+                        x(0) = oRoute.Wegpunkt(iVon).Position.x
 
                         ' wird überschrieben in TeamKurspilot
                         oKurspilot.Send2GPS_WPAktiv = True
@@ -852,8 +854,8 @@ Public Class frmRouten
 
                         For i = grdPunkte.Rows.Fixed To grdPunkte.Rows.Count - 1
                             If i = intWPNummer Then intWPNummer = iRoute
-                            y(i - grdPunkte.Rows.Fixed) = oRoute.get_Wegpunkt(i - grdPunkte.Rows.Fixed).Position.y
-                            x(i - grdPunkte.Rows.Fixed) = oRoute.get_Wegpunkt(i - grdPunkte.Rows.Fixed).Position.x
+                            y(i - grdPunkte.Rows.Fixed) = oRoute.Wegpunkt(i - grdPunkte.Rows.Fixed).Position.y
+                            x(i - grdPunkte.Rows.Fixed) = oRoute.Wegpunkt(i - grdPunkte.Rows.Fixed).Position.x
                         Next
 
                         ' wird überschrieben in TeamKurspilot
@@ -882,7 +884,7 @@ Public Class frmRouten
                         End If
                     ElseIf oGPS.GPSTyp = clsGPSTyp.enumGPSTyp.Raymarine Then
                         If oRoute.AnzahlWegpunkte > 30 Then
-                            strMsg = strMsg.Replace("%GPSTyp", clsGPSTyp.Typname(clsGPSTyp.enumGPSTyp.AISPilot))
+                            strMsg = strMsg.Replace("%GPSTyp", clsGPSTyp.Typname(clsGPSTyp.enumGPSTyp.Raymarine))
                             strMsg = strMsg.Replace("%i ", "30")
                             GoTo anzeigen
                         End If
@@ -939,8 +941,8 @@ Public Class frmRouten
                         If i = intWPNummer Then intWPNummer = iRoute
                         ' Grid row i maps to waypoint i - 1, which holds only while InitGridPunkte
                         ' sets Rows.Fixed to 1.
-                        y(i - 1) = oRoute.get_Wegpunkt(i - 1).Position.y
-                        x(i - 1) = oRoute.get_Wegpunkt(i - 1).Position.x
+                        y(i - 1) = oRoute.Wegpunkt(i - 1).Position.y
+                        x(i - 1) = oRoute.Wegpunkt(i - 1).Position.x
                     Next
                     clsDaten.SendToGPS_Route_Nr = Convert.ToInt32(nudRoutenNummer.Value)
             End Select

@@ -40,6 +40,7 @@ Partial Public Class ucAutobahnView
             ' the sngPixProSM it sets.
             CalcScale()
             CreatePixRoute()
+            blnValid = True
             ' Only a positive correction reads as starboard; zero and negative values get the port
             ' text.
             If dblSKK > 0 Then
@@ -199,11 +200,65 @@ Partial Public Class ucAutobahnView
 
         AddHandler panBild.SizeChanged, AddressOf panBild_SizeChanged
         AddHandler panBild.Paint, AddressOf panBild_Paint
+        rect = panBild.ClientRectangle
     End Sub
 
 #End Region
 
 #Region "Form Events"
+
+    Private Sub panBild_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        ' Ausgabefeld übernehmen und die Route neu skalieren
+        rect = panBild.ClientRectangle
+        If blnValid Then
+            CalcScale()
+            CreatePixRoute()
+        End If
+        panBild.Invalidate()
+    End Sub
+
+    Private Sub panBild_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+        ' Ohne gültige Daten bleibt das Bild leer
+        If Not blnValid Or apntRoute Is Nothing Then Exit Sub
+        Dim g As Graphics = e.Graphics
+        Dim pntSchiff As New Point(rect.Width \ 2, rect.Height)
+        Dim i As Integer
+        Dim sngY As Single
+
+        Try
+            g.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
+            ' Maßstab: ein Strich je sngScalaUnitSM vom Schiff nach oben
+            For i = 1 To cintUnitsCount * 2
+                sngY = rect.Height - i * sngScalaUnitSM * sngPixProSM
+                g.DrawLine(Pens.Gray, 0, sngY, 8, sngY)
+            Next i
+            g.DrawString(My.Resources.AutobahnMass1Strich & " = " & sngScalaUnitSM.ToString("0.00") & " " & BelneNix.DKText.sm, panBild.Font, Brushes.Gray, 10, 2)
+
+            ' Route mit der angesteuerten Teilstrecke
+            If apntRoute.Length > 1 Then
+                Using penRoute As New Pen(Color.Blue, 2)
+                    g.DrawLines(penRoute, apntRoute)
+                End Using
+            End If
+            If oRoute.AnsteuernWegpunkt > 0 And oRoute.AnsteuernWegpunkt < apntRoute.Length Then
+                Using penAktiv As New Pen(Color.Magenta, 4)
+                    g.DrawLine(penAktiv, apntRoute(oRoute.AnsteuernWegpunkt - 1), apntRoute(oRoute.AnsteuernWegpunkt))
+                End Using
+            End If
+            For Each pnt As Point In apntRoute
+                g.FillEllipse(Brushes.Blue, pnt.X - 3, pnt.Y - 3, 6, 6)
+            Next pnt
+
+            ' Kurslinie und Schiff (unten in der Mitte)
+            Using penKurs As New Pen(Color.Red, 2)
+                g.DrawLine(penKurs, pntSchiff, pntKurs)
+            End Using
+            g.FillPolygon(Brushes.Black, New Point() {New Point(pntSchiff.X, pntSchiff.Y - 12), New Point(pntSchiff.X - 5, pntSchiff.Y), New Point(pntSchiff.X + 5, pntSchiff.Y)})
+
+        Catch ex As Exception
+            TeamKernel.AppError.Message(ex, True)
+        End Try
+    End Sub
 
     Private Sub pan_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles pan.SizeChanged
         ' Größe und Position von Label und Box anpassen

@@ -59,7 +59,6 @@ Public Class ucKurspilot
             Return blnVisibleSolldaten
         End Get
         Set(ByVal value As Boolean)
-            blnVisibleSolldaten = value
             If blnVisibleSolldaten <> value And value = True Then
                 InitSoll()
             End If
@@ -75,7 +74,6 @@ Public Class ucKurspilot
             Return blnVisibleWegpunkt
         End Get
         Set(ByVal value As Boolean)
-            blnVisibleWegpunkt = value
             If blnVisibleWegpunkt <> value And value = True Then
                 InitWP()
             End If
@@ -94,7 +92,7 @@ Public Class ucKurspilot
             Return blnVisibleRoute
         End Get
         Set(ByVal value As Boolean)
-            If blnVisibleWegpunkt <> value And value = True Then
+            If blnVisibleRoute <> value And value = True Then
                 InitRouten()
             End If
 

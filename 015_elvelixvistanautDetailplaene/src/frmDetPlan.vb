@@ -313,7 +313,7 @@ Public Class frmDetPlan
                 ButtonAnpassen(btnFoto2, Not .Item(intRow, 5).ToString.Length = 0, intLeft)
                 ButtonAnpassen(btnFoto1, Not .Item(intRow, 4).ToString.Length = 0, intLeft)
                 ButtonAnpassen(btnFotoText, Not .Item(intRow, 7).ToString.Length = 0, intLeft)
-                btnShow.Enabled = Not .Item(intRow, 0).ToString.Length = 0
+                btnShow.Enabled = Not .Item(intRow, 2).ToString.Length = 0
                 btnZurKarte.Enabled = True
 
                 If Not .Item(intRow, 3).ToString.Length = 0 Then
@@ -492,7 +492,7 @@ Public Class frmDetPlan
 
         If grd.Row < grd.Rows.Fixed Then Exit Sub
 
-        If grd.Item(grd.Row, 12).ToString = "" Or grd.Item(grd.Row, 10).ToString = "" Then Exit Sub
+        If Convert.ToString(grd.Item(grd.Row, 12)) = "" Or Convert.ToString(grd.Item(grd.Row, 10)) = "" Then Exit Sub
 
         Me.sngLgRet = CSng(grd.Item(grd.Row, 12).ToString)
         Me.sngBgRet = CSng(grd.Item(grd.Row, 10).ToString)

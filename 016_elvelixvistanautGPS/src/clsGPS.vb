@@ -27,6 +27,11 @@ Public Class clsGPS
         enGPS = 1
         enKoppelNav = 2
         enTrack = 3
+        ' Namen, unter denen 012 dieselben vier Quellen setzt und liest
+        Keine = enNo : enNone = enNo : Keine_Navigation = enNo : enStandby = enNo : enOffline = enNo : enKeinSignal = enNo : gpsIntern = enNo : Original_Datensatz = enNo
+        gpsExtern = enGPS : Standalone_GPS = enGPS : SerieICom = enGPS : Shared_Memory = enGPS : GeraeteGuid = enGPS
+        Koppelnavigation = enKoppelNav : gpsKoppelnavigation = enKoppelNav : enKoppelnavigtation = enKoppelNav
+        Film = enTrack : Filmwiedergabe = enTrack : enuTrack = enTrack : Toern_nachfahren = enTrack : Simulation = enTrack
     End Enum
     ''' <summary>
     ''' Selects which nav data set NavDaten returns and which timers run.
@@ -96,8 +101,8 @@ Public Class clsGPS
     Private WithEvents oNMEAConverter As clsNMEAConverter
     Private datLetzterGPSEmpfang As DateTime
     Private datLetzterAISEmpfang As DateTime
-    Private strInputGPSConverter As String  'für Aufruf von oNMEAConvert
-    Private strInputAISConverter As String  'für Aufruf von oNMEAConvert
+    Private strInputGPSConverter As String = ""  'für Aufruf von oNMEAConvert
+    Private strInputAISConverter As String = ""  'für Aufruf von oNMEAConvert
     Private strInputGPSPort As String        'für oPortGPS.InputBuffer
     Private strInputAISPort As String        'für oPortAIS.InputBuffer
     Private blnNewGPSInput As Boolean
@@ -244,6 +249,7 @@ Public Class clsGPS
         enInvalid = 0
         enValid_GPS = 1
         enValid_DGPS = 2
+        Unguelitg = enInvalid : Undefiniert = enError
     End Enum
     Public Event NewData(ByVal oDaten As clsNavData)
 
@@ -559,6 +565,13 @@ Public Class clsGPS
         ' AIS starts active when class A or class B is configured.
         blnAIS_Active = Config.clsDaten.AISKlasse_A = True OrElse Config.clsDaten.AISKlasse_B = True
         intAIS_CheckValidCounter = 0
+        TimerTrack.Interval = cintTrackTime_Default
+        clsInterfaces.GPS = Me
+    End Sub
+    Public Sub New(ByVal strGPSPortName As String, ByVal intGPSBaudrate As Integer, ByVal strAISPortName As String, ByVal intAISBaudrate As Integer)
+        Me.New()
+        oPortGPS.PortName = strGPSPortName : oPortGPS.BaudRate = intGPSBaudrate
+        oPortAIS.PortName = strAISPortName : oPortAIS.BaudRate = intAISBaudrate
     End Sub
     Public Sub ReadSettings()
         ' Sending always is forced off and stored that way before the settings are copied.
@@ -588,7 +601,7 @@ Public Class clsGPS
         ' Port name "1000" means the internal GPS port, as opposed to a real AIS port.
         If oPortAIS.PortName = "1000" Then ' interner GPS-Port
             If blnAIS_Active Then
-                If Not oPortGPS.IsOpen Then oPortGPS.Close()  'immer schliessen
+                If Not oPortGPS.IsOpen Then oPortGPS.Open()  'immer schliessen
             End If
 
         Else  'echter AIS-Port

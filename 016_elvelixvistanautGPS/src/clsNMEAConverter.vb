@@ -104,6 +104,7 @@ Public Class clsNMEAConverter
             While CheckComplete(strInput, strSatz, strRest) And nRecord < 100
                 strInput = strRest
                 nRecord += 1
+                blnTempNMEA = False : strKennung = ""
                 If CheckSatz(strSatz) Then
                     ' Characters 4 to 6 hold the type after the start sign and the two-letter
                     ' talker. "$GPRMC,..." gives "RMC" and "!AIVDM,..." gives "VDM", so any talker

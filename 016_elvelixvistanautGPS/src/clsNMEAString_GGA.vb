@@ -100,7 +100,7 @@ Public Class clsNMEAString_GGA
 
             ' GGA carries only the time of day, so the date is the current UTC date of the system
             ' clock.
-            Me.oDatumZeit_UTC.Value = ConvertToDatum(Year(DateTime.UtcNow), Month(DateTime.UtcNow), Day(DateTime.UtcNow), Mid(strStrings(1), 1, 2), Mid(strStrings(1), 3, 2), Mid(strStrings(1), 5, 2), DateTime.UtcNow)
+            Me.oDatumZeit_UTC.Value = ConvertToDatum(Year(DateTime.UtcNow), Month(DateTime.UtcNow), Microsoft.VisualBasic.Day(DateTime.UtcNow), Mid(strStrings(1), 1, 2), Mid(strStrings(1), 3, 2), Mid(strStrings(1), 5, 2), DateTime.UtcNow)
 
             Me.oHDOP.ValueFromString = strStrings(8)
             Me.oHoehe.ValueFromString = strStrings(9)

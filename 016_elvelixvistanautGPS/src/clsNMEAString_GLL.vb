@@ -102,7 +102,7 @@ Public Class clsNMEAString_GLL
                 Else
                     'DATUMSPROBLEM: Fehlt Datum und Zeit ist äusserst gefaehrlich. Nimm zumindeest das aktuelle Datum. der Fehler kommt dann zum Vorschein bei Mitternacht!!!
 
-                    Me.oDatumZeit_UTC.Value = ConvertToDatum(Year(DateTime.UtcNow), Month(DateTime.UtcNow), Day(DateTime.UtcNow), Mid(strStrings(5), 1, 2), Mid(strStrings(5), 3, 2), Mid(strStrings(5), 5, 2), DateTime.UtcNow)
+                    Me.oDatumZeit_UTC.Value = ConvertToDatum(Year(DateTime.UtcNow), Month(DateTime.UtcNow), Microsoft.VisualBasic.Day(DateTime.UtcNow), Mid(strStrings(5), 1, 2), Mid(strStrings(5), 3, 2), Mid(strStrings(5), 5, 2), DateTime.UtcNow)
 
                 End If
             ElseIf UBound(strStrings) = 4 Then

@@ -351,7 +351,6 @@ Public Class frmSatellitenInfo
 
         Finally
             If Not f Is Nothing Then f.Dispose()
-            g.Dispose()
         End Try
 
     End Sub
@@ -421,7 +420,6 @@ Public Class frmSatellitenInfo
 
         Finally
             If Not f Is Nothing Then f.Dispose()
-            g.Dispose()
         End Try
 
     End Sub

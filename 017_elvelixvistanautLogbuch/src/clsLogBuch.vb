@@ -28,6 +28,12 @@ Public Class clsLogBuch
         enKoppelNav
         enLogNachfahren
         enNo
+        ' Namen, unter denen 012 (frmMain.SetLogbuchNavStatus) den Status setzt. Ausser GPS,
+        ' Standby und Koppelnavigation liefert clsGPS dort nur die Filmwiedergabe.
+        enGPSstandby = enGPSNoSignal
+        enStandby = enNo
+        enKoppelnavigation = enKoppelNav
+        enUnknown = enLogNachfahren
     End Enum
 
     Public Enum enumToernStatus
@@ -295,6 +301,15 @@ Public Class clsLogBuch
 
             udtNavStatus = Value
 
+        End Set
+    End Property
+
+    Default Public Property Item(ByVal datFilmstart As Date) As enumNavStaus
+        Get
+            Return NavStatus(datFilmstart)
+        End Get
+        Set(ByVal Value As enumNavStaus)
+            NavStatus(datFilmstart) = Value
         End Set
     End Property
 

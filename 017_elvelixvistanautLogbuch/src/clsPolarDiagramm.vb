@@ -117,7 +117,7 @@ Public Class clsPolarDiagramm
                     adblX(j + 1) = aoParameter(i).Values(j).sngPhi_Wind
                     adblY(j + 1) = aoParameter(i).Values(j).sngV_Schiff
                 Next
-                adblX(j + 1) = Math.PI
+                adblX(j + 1) = 180
                 adblY(j + 1) = aoParameter(i).Values(j - 1).sngV_Schiff
             End If
             aoSpline(i) = New clsSpline(adblX, adblY)
@@ -174,7 +174,7 @@ Public Class clsPolarDiagramm
             If i <> 0 Then
                 dblV_Icut = Me.CalcVFromSpline(i - 1, sngPhiWind)
                 ' Interpolation zwischen den Polarebenen für V_Schiff
-                sngQuotient = (aoParameter(i).sngV_Wind - sngVWind) / (aoParameter(i).sngV_Wind - aoParameter(i - 1).sngV_Wind)
+                sngQuotient = (sngVWind - aoParameter(i - 1).sngV_Wind) / (aoParameter(i).sngV_Wind - aoParameter(i - 1).sngV_Wind)
                 dblV_Schiff = dblV_Icut + (dblV_Iplus1 - dblV_Icut) * sngQuotient
             ElseIf i = 0 Then
                 ' Below the lowest wind speed the result scales from zero: wind 5 with a lowest
@@ -374,7 +374,7 @@ Public Class clsPolarDiagramm
             With oRow
                 .SetFields(New String() {"Name", "Laenge", "Kommentar"})
                 .SetValues(New Object() {strName, sngLaenge, strKommentar})
-                .SetTypes(New clsDatabase.clsRow.enumTyp() {clsDatabase.clsRow.enumTyp.AlsText, clsDatabase.clsRow.enumTyp.AlsZahl, clsDatabase.clsRow.enumTyp.AlsText})
+                .SetTypes(New clsDatabase.clsRow.enumTyp() {clsDatabase.clsRow.enumTyp.enText, clsDatabase.clsRow.enumTyp.enDecimal, clsDatabase.clsRow.enumTyp.enText})
             End With
             If intID <> -1 Then
                 oDB.UpdateRow(strTable, "ID=" & intID, oRow)
@@ -412,7 +412,7 @@ Public Class clsPolarDiagramm
                         For j = 0 To 4
                             oRow(i * 5 + j) = New clsDatabase.clsRow
                             oRow(i * 5 + j).SetFields(New String() {"DiagrammID", "Nr", "V_Wind", "Phi_Wind", "V_Schiff"})
-                            oRow(i * 5 + j).SetTypes(New clsDatabase.clsRow.enumTyp() {clsDatabase.clsRow.enumTyp.AlsDaten, clsDatabase.clsRow.enumTyp.AlsDaten, clsDatabase.clsRow.enumTyp.AlsZahl, clsDatabase.clsRow.enumTyp.AlsZahl, clsDatabase.clsRow.enumTyp.AlsZahl})
+                            oRow(i * 5 + j).SetTypes(New clsDatabase.clsRow.enumTyp() {clsDatabase.clsRow.enumTyp.enInteger, clsDatabase.clsRow.enumTyp.enInteger, clsDatabase.clsRow.enumTyp.enDecimal, clsDatabase.clsRow.enumTyp.enDecimal, clsDatabase.clsRow.enumTyp.enDecimal})
                             ' Nr is a running count from 1: parameter 2, entry 3 gives 2 * 5 + 3 +
                             ' 1 = 14.
                             oRow(i * 5 + j).SetValues(New Object() {intID, i * 5 + j + 1, .sngV_Wind, .Values(j).sngPhi_Wind, .Values(j).sngV_Schiff})

@@ -471,10 +471,10 @@ Partial Public Class frmLogBuch
                                       })
                 rowEreignis.SetTypes(New clsDatabase.clsRow.enumTyp() _
                                   {
-                                  clsDatabase.clsRow.enumTyp.Text,
-                                  clsDatabase.clsRow.enumTyp.Text,
-                                  clsDatabase.clsRow.enumTyp.Text,
-                                  clsDatabase.clsRow.enumTyp.Text})
+                                  clsDatabase.clsRow.enumTyp.enText,
+                                  clsDatabase.clsRow.enumTyp.enText,
+                                  clsDatabase.clsRow.enumTyp.enText,
+                                  clsDatabase.clsRow.enumTyp.enText})
 
                 ' Any record already found for the day is overwritten, otherwise a new one is
                 ' added. This keeps one event entry per day. A failed update or insert leaves

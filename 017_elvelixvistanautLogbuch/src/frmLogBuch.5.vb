@@ -104,15 +104,15 @@ Partial Public Class frmLogBuch
                         ' the local date using the configured time zone.
                         datDatumUTC = TeamTools.DatesettingToUTC(datDatumLokal, CType(clsDaten.ZeitzoneKennung, TeamTools.enumTimezone))
                         .SetValues(clsLogBuch.DatumAuswahl(datDatumLokal), DateToDBTimestamp(datDatumUTC), DateToDBTimestamp(datDatumLokal), txtTechnikKommentar.Text)
-                        .SetTyp("[Datum]", clsDatabase.clsRow.enumTyp.Text)
-                        .SetTyp("[TimeStampUTC_T]", clsDatabase.clsRow.enumTyp.Text)
-                        .SetTyp("[TimeStamp_T]", clsDatabase.clsRow.enumTyp.Text)
-                        .SetTyp("[Kommentar]", clsDatabase.clsRow.enumTyp.Text)
+                        .SetTyp("[Datum]", clsDatabase.clsRow.enumTyp.enText)
+                        .SetTyp("[TimeStampUTC_T]", clsDatabase.clsRow.enumTyp.enText)
+                        .SetTyp("[TimeStamp_T]", clsDatabase.clsRow.enumTyp.enText)
+                        .SetTyp("[Kommentar]", clsDatabase.clsRow.enumTyp.enText)
                         With grdTechnikKontrolle
                             For i = .Rows.Fixed To .Rows.Count - 1
                                 ' Each check row becomes one Boolean field named by that row's
                                 ' UserData.
-                                row.Add(.Rows(i).UserData.ToString, DKTools.GridCellChecked2Boolean(.GetCellCheck(i, 1)), clsDatabase.clsRow.enumTyp.Boolean)
+                                row.Add(.Rows(i).UserData.ToString, DKTools.GridCellChecked2Boolean(.GetCellCheck(i, 1)), clsDatabase.clsRow.enumTyp.enBoolean)
                             Next
                         End With
                         With grdTechnikVerbrauch
@@ -123,7 +123,7 @@ Partial Public Class frmLogBuch
                                 ' "B"; empty cells are skipped and not written.
                                 For k = .Cols.Fixed To .Cols.Count - 1
                                     If Not .Item(i, k) Is Nothing Then
-                                        row.Add(.Cols(k).UserData.ToString & "_" & .Rows(i).UserData.ToString, TeamKernel.clsDatabase.ReplaceNumericalSeperators(.Item(i, k).ToString), clsDatabase.clsRow.enumTyp.Text)
+                                        row.Add(.Cols(k).UserData.ToString & "_" & .Rows(i).UserData.ToString, TeamKernel.clsDatabase.ReplaceNumericalSeperators(.Item(i, k).ToString), clsDatabase.clsRow.enumTyp.enText)
                                     End If
                                 Next
                             Next

@@ -292,12 +292,12 @@ Partial Public Class frmLogBuch
                         ' abort the export. c_P still advances, so the following rows stay
                         ' aligned.
                         Try
-                            ' Grid column 1 is skipped here too. PDF columns 0–3 take grid columns
-                            ' 0, 2, 3 and 4.
+                            ' Column 1 (Übertrag) is data here, so PDF column k takes grid column k.
                             curDoc.Table.ItemValue(c_P, 0) = .Item(r_P, 0).ToString
-                            curDoc.Table.ItemValue(c_P, 1) = .Item(r_P, 2).ToString
-                            curDoc.Table.ItemValue(c_P, 2) = .Item(r_P, 3).ToString
-                            curDoc.Table.ItemValue(c_P, 3) = .Item(r_P, 4).ToString
+                            curDoc.Table.ItemValue(c_P, 1) = .Item(r_P, 1).ToString
+                            curDoc.Table.ItemValue(c_P, 2) = .Item(r_P, 2).ToString
+                            curDoc.Table.ItemValue(c_P, 3) = .Item(r_P, 3).ToString
+                            curDoc.Table.ItemValue(c_P, 4) = .Item(r_P, 4).ToString
                         Catch ex As Exception
 
                         End Try

@@ -240,18 +240,18 @@ Public Class frmLogNautik
                                   txtBemerkung.Text _
                                   )
 
-            myDatensatz.SetTypes(clsDatabase.clsRow.enumTyp.DB_TEXT, clsDatabase.clsRow.enumTyp.DB_TEXT, clsDatabase.clsRow.enumTyp.DB_TEXT, clsDatabase.clsRow.enumTyp.DB_TEXT, clsDatabase.clsRow.enumTyp.DB_TEXT, clsDatabase.clsRow.enumTyp.DB_TEXT, clsDatabase.clsRow.enumTyp.DB_TEXT, clsDatabase.clsRow.enumTyp.DB_TEXT, clsDatabase.clsRow.enumTyp.DB_TEXT, clsDatabase.clsRow.enumTyp.DB_TEXT, clsDatabase.clsRow.enumTyp.DB_TEXT, clsDatabase.clsRow.enumTyp.DB_TEXT, clsDatabase.clsRow.enumTyp.DB_TEXT)
+            myDatensatz.SetTypes(clsDatabase.clsRow.enumTyp.enText, clsDatabase.clsRow.enumTyp.enText, clsDatabase.clsRow.enumTyp.enText, clsDatabase.clsRow.enumTyp.enText, clsDatabase.clsRow.enumTyp.enText, clsDatabase.clsRow.enumTyp.enText, clsDatabase.clsRow.enumTyp.enText, clsDatabase.clsRow.enumTyp.enText, clsDatabase.clsRow.enumTyp.enText, clsDatabase.clsRow.enumTyp.enText, clsDatabase.clsRow.enumTyp.enText, clsDatabase.clsRow.enumTyp.enText, clsDatabase.clsRow.enumTyp.enText)
 
             ' The sail setting is stored and remembered only under sail. Choosing motor clears the
             ' remembered setting.
             If rbMotor.Checked Then
-                myDatensatz.Add("[Art]", "M", clsDatabase.clsRow.enumTyp.DB_TEXT)
+                myDatensatz.Add("[Art]", "M", clsDatabase.clsRow.enumTyp.enText)
                 Config.clsDaten.NautikSegelMotor = "M"
                 oLog.FahrtSegel = ""
             Else
-                myDatensatz.Add("[Art]", "S", clsDatabase.clsRow.enumTyp.DB_TEXT)
+                myDatensatz.Add("[Art]", "S", clsDatabase.clsRow.enumTyp.enText)
                 Config.clsDaten.NautikSegelMotor = "S"
-                myDatensatz.Add("[Segel]", txtSegelstellung.Text, clsDatabase.clsRow.enumTyp.DB_TEXT)
+                myDatensatz.Add("[Segel]", txtSegelstellung.Text, clsDatabase.clsRow.enumTyp.enText)
                 oLog.FahrtSegel = txtSegelstellung.Text
             End If
 
@@ -312,6 +312,6 @@ Public Class frmLogNautik
     End Sub
 
     Private Sub frmLogNautik_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        lblVueG_Einh.Text = BelneNix.DKText.sm
+        lblVueG_Einh.Text = BelneNix.DKText.kn
     End Sub
 End Class

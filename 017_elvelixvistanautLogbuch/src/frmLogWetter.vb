@@ -124,23 +124,23 @@ Public Class frmLogWetter
                 datDBUTC = TeamKernel.TeamTools.DatesettingToUTC(Me.datDatum_Lokal, CType(CByte(Config.clsDaten.ZeitzoneKennung), TeamKernel.TeamTools.enumTimezone))
                 rowData.SetValues(clsLogBuch.DatumAuswahl(Me.datDatum_Lokal), TeamKernel.TeamTools.DateToDBTimestamp(datDBUTC), TeamKernel.TeamTools.DateToDBTimestamp(Me.datDatum_Lokal), Me.sngWindStaerke, Me.sngWindRichtung, strDBFeuchtigkeit, strDBLuftdruck, strDBTemperatur, txtSeegang.Text, txtSicht.Text, txtBewoelkung.Text, Me.txtBemerkung.Text)
 
-                rowData.SetTyp("[Datum]", clsDatabase.clsRow.enumTyp.ctString)
-                rowData.SetTyp("[TimeStampUTC_T]", clsDatabase.clsRow.enumTyp.ctString)
-                rowData.SetTyp("[TimeStamp_T]", clsDatabase.clsRow.enumTyp.ctString)
+                rowData.SetTyp("[Datum]", clsDatabase.clsRow.enumTyp.enText)
+                rowData.SetTyp("[TimeStampUTC_T]", clsDatabase.clsRow.enumTyp.enText)
+                rowData.SetTyp("[TimeStamp_T]", clsDatabase.clsRow.enumTyp.enText)
 
-                rowData.SetTyp("[Windstaerke_ms]", clsDatabase.clsRow.enumTyp.ctSingle)
-                rowData.SetTyp("[Windrichtung]", clsDatabase.clsRow.enumTyp.ctSingle)
+                rowData.SetTyp("[Windstaerke_ms]", clsDatabase.clsRow.enumTyp.enDecimal)
+                rowData.SetTyp("[Windrichtung]", clsDatabase.clsRow.enumTyp.enDecimal)
 
-                rowData.SetTyp("[Luftfeuchte]", clsDatabase.clsRow.enumTyp.ctSingle)
+                rowData.SetTyp("[Luftfeuchte]", clsDatabase.clsRow.enumTyp.enDecimal)
 
-                rowData.SetTyp("[Luftdruck]", clsDatabase.clsRow.enumTyp.ctDouble)
-                rowData.SetTyp("[Temperatur]", clsDatabase.clsRow.enumTyp.ctDouble)
+                rowData.SetTyp("[Luftdruck]", clsDatabase.clsRow.enumTyp.enDecimal)
+                rowData.SetTyp("[Temperatur]", clsDatabase.clsRow.enumTyp.enDecimal)
 
-                rowData.SetTyp("[Seegang]", clsDatabase.clsRow.enumTyp.ctString)
-                rowData.SetTyp("[Sicht]", clsDatabase.clsRow.enumTyp.ctString)
-                rowData.SetTyp("[Bewoelkung]", clsDatabase.clsRow.enumTyp.ctString)
+                rowData.SetTyp("[Seegang]", clsDatabase.clsRow.enumTyp.enText)
+                rowData.SetTyp("[Sicht]", clsDatabase.clsRow.enumTyp.enText)
+                rowData.SetTyp("[Bewoelkung]", clsDatabase.clsRow.enumTyp.enText)
 
-                rowData.SetTyp("[Kommentar]", clsDatabase.clsRow.enumTyp.ctString)
+                rowData.SetTyp("[Kommentar]", clsDatabase.clsRow.enumTyp.enText)
 
                 ' -1 means a new entry, as set by the constructor's default.
                 If Me.intID = -1 Then

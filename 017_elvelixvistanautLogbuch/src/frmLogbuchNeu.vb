@@ -5,6 +5,8 @@ Imports elvelix.vistanaut.VistaCore
 Imports elvelix.vistanaut.Config
 
 Public Class frmLogbuchNeu
+    ' Name der neuen Datei; frmService wählt sie aus, umgeschaltet wird erst mit dessen OK.
+    Public strLogbuchNeu As String = ""
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         ' The name goes into the file name unchecked. "Ostsee" gives "Log_Ostsee.mdb"; characters
@@ -44,7 +46,7 @@ Public Class frmLogbuchNeu
 
                 ' The new logbook becomes current only after the copy and the optional import have
                 ' run; on any exception the previous logbook stays selected.
-                clsDaten.LogbuchDB = strDB
+                strLogbuchNeu = strDB
 
                 DialogResult = Windows.Forms.DialogResult.OK
                 Me.Close()
@@ -92,10 +94,10 @@ Public Class frmLogbuchNeu
                 End With
 
                 With rowsPolar(pointer)
-                    .SetTypes(clsDatabase.clsRow.enumTyp.Integer, _
-                              clsDatabase.clsRow.enumTyp.Text, _
-                              clsDatabase.clsRow.enumTyp.Integer, _
-                              clsDatabase.clsRow.enumTyp.Text)
+                    .SetTypes(clsDatabase.clsRow.enumTyp.enInteger, _
+                              clsDatabase.clsRow.enumTyp.enText, _
+                              clsDatabase.clsRow.enumTyp.enInteger, _
+                              clsDatabase.clsRow.enumTyp.enText)
                 End With
 
                 pointer += 1
@@ -129,11 +131,11 @@ Public Class frmLogbuchNeu
                 End With
 
                 With rowsPolar(pointer)
-                    .SetTypes(clsDatabase.clsRow.enumTyp.Long, _
-                              clsDatabase.clsRow.enumTyp.Long, _
-                              clsDatabase.clsRow.enumTyp.Integer, _
-                              clsDatabase.clsRow.enumTyp.Integer, _
-                              clsDatabase.clsRow.enumTyp.Integer)
+                    .SetTypes(clsDatabase.clsRow.enumTyp.enInteger, _
+                              clsDatabase.clsRow.enumTyp.enInteger, _
+                              clsDatabase.clsRow.enumTyp.enInteger, _
+                              clsDatabase.clsRow.enumTyp.enInteger, _
+                              clsDatabase.clsRow.enumTyp.enInteger)
                 End With
 
                 With rowsPolar(pointer)

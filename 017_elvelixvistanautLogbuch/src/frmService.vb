@@ -40,6 +40,7 @@ Public Class frmService
 
         If frmL.ShowDialog() = Windows.Forms.DialogResult.OK Then
             FillListLogbuecher()
+            listLogbuecher.SelectedItem = frmL.strLogbuchNeu
         End If
 
         ' A form shown with ShowDialog is not disposed when it closes.
@@ -124,15 +125,15 @@ Public Class frmService
             oRow.SetFields("Name", "Yachtdaten", "Versicherung", "Eigner", "Motor", "nurMotor")
             oRow.SetValues(txtName.Text, txtYachtdaten.Text, txtVericherung.Text, txtEigner.Text, txtAusruestung.Text, _
                            rbMotor.Checked)
-            oRow.SetTypes(clsDatabase.clsRow.enumTyp.Text, clsDatabase.clsRow.enumTyp.Text, clsDatabase.clsRow.enumTyp.Text, _
-                    clsDatabase.clsRow.enumTyp.Text, clsDatabase.clsRow.enumTyp.Text, clsDatabase.clsRow.enumTyp.YesNo)
+            oRow.SetTypes(clsDatabase.clsRow.enumTyp.enText, clsDatabase.clsRow.enumTyp.enText, clsDatabase.clsRow.enumTyp.enText, _
+                    clsDatabase.clsRow.enumTyp.enText, clsDatabase.clsRow.enumTyp.enText, clsDatabase.clsRow.enumTyp.enBoolean)
 
             With grdYachtdaten
                 For i = .Rows.Fixed To .Rows.Count - 1
                     ' Field names come from the column's UserData plus the 1-based row number,
                     ' e.g. row 0 (Wasser) gives Medium_1 and row 6 gives Medium_7. The row order
                     ' in InitGrid must match these columns in Allgemein.
-                    oRow.Add(.Cols(1).UserData.ToString() & "_" & CType(i - .Rows.Fixed + 1, String), BelneNix.DKTools.GridCellChecked2Boolean(.GetCellCheck(i, 1)), clsDatabase.clsRow.enumTyp.YesNo)
+                    oRow.Add(.Cols(1).UserData.ToString() & "_" & CType(i - .Rows.Fixed + 1, String), BelneNix.DKTools.GridCellChecked2Boolean(.GetCellCheck(i, 1)), clsDatabase.clsRow.enumTyp.enBoolean)
                 Next
             End With
 

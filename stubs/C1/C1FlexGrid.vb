@@ -513,8 +513,16 @@ Namespace C1.Win.C1FlexGrid
             Return Font
         End Function
 
-        Public Sub AutoSizeCols(Optional ByVal intExtra As Integer = 0)
-            For c As Integer = 0 To oCols.Count - 1 : AutoSizeCol(c, intExtra) : Next
+        Public Sub AutoSizeCols()
+            AutoSizeCols(0, oCols.Count - 1, 0)
+        End Sub
+
+        Public Sub AutoSizeCols(ByVal intCol As Integer)
+            AutoSizeCol(intCol)
+        End Sub
+
+        Public Sub AutoSizeCols(ByVal intCol1 As Integer, ByVal intCol2 As Integer, ByVal intExtra As Integer)
+            For c As Integer = intCol1 To intCol2 : AutoSizeCol(c, intExtra) : Next
         End Sub
 
         Public Sub AutoSizeCol(ByVal c As Integer, Optional ByVal intExtra As Integer = 0)

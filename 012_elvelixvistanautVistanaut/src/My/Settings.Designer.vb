@@ -39,4 +39,15 @@ Namespace My
 End Namespace
 
 Namespace My
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute(),  _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute()>  _
+    Friend Module MySettingsProperty
+        <Global.System.ComponentModel.Design.HelpKeywordAttribute("My.Settings")>  _
+        Friend ReadOnly Property Settings() As Global.elvelix.vistanaut.Vistanaut.My.MySettings
+            Get
+                Return Global.elvelix.vistanaut.Vistanaut.My.MySettings.Default
+            End Get
+        End Property
+    End Module
 End Namespace

@@ -49,6 +49,19 @@ Public NotInheritable Class c2DObject
 #Region " CPrimObject ueberlagerte Methoden "
 
     ''' <summary>
+    '''   Konstruktor: leeres Objekt ohne Punkte, schwarze Linie (1 Pixel), ohne Fuellung
+    ''' </summary>
+    Public Sub New(ByVal oDXCore As cDXCore, ByVal pos_Pix As Microsoft.DirectX.Vector3, ByVal enCoordRef As ObjCoordRef)
+        MyBase.New(oDXCore, pos_Pix, enCoordRef)
+        colLine = Color.Black
+        sngLineWidth = 1
+        colFill = Color.DimGray
+        sngZoomfaktorWidth = 1 : sngZoomfaktorHeight = 1
+        udtPrimitiveTyp = Direct3D.PrimitiveType.TriangleList
+        Call InitDX()
+    End Sub
+
+    ''' <summary>
     '''   Wird aufgerufen, wenn der Core resettet wird
     ''' </summary>
     ''' <param name="sender"></param>

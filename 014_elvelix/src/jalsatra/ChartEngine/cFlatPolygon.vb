@@ -33,6 +33,14 @@ Public NotInheritable Class cFlatPolygon
 
 #Region " CPrimObject ueberlagerte Methoden "
 
+    ''' <summary>Konstruktor: ohne Punkte, schwarze Linie (1 Pixel)</summary>
+    Public Sub New(ByVal oDXCore As cDXCore, ByVal pos_Pix As Microsoft.DirectX.Vector3, ByVal enCoordRef As ObjCoordRef)
+        MyBase.New(oDXCore, pos_Pix, enCoordRef)
+        colLine = Color.Black
+        sngLineWidth = 1
+        Call InitDX()
+    End Sub
+
     ''' <summary>
     '''   Wird aufgerufen, wenn der Core resettet wird
     ''' </summary>

@@ -57,6 +57,38 @@ Public NotInheritable Class cText3D
     End Sub
 
     '-----------------------------------------------------------------------
+    Protected Overrides Sub InitDX()
+        ' Ein Mesh je Textzeile; leere Zeilen bekommen keins. Zeichenhöhe, Zeilenhöhe und die
+        ' breiteste Zeile (in Mesh-Einheiten) kommen aus den Glyphenmaßen.
+        DisposeDX()
+        ReInit = False
+        If _device Is Nothing Or astrTextLines Is Nothing Then Exit Sub
+
+        meshFont = New Mesh(astrTextLines.GetUpperBound(0)) {}
+        sizeMesh = New SizeF(astrTextLines.GetUpperBound(0)) {}
+        sngCharHeight = 0.0! : sngLineWidth = 0.0!
+
+        For intLine As Integer = 0 To astrTextLines.GetUpperBound(0)
+            If astrTextLines(intLine).Trim = "" Then Continue For
+            Dim udtMetric() As GlyphMetricsFloat = New GlyphMetricsFloat(astrTextLines(intLine).Length - 1) {}
+            meshFont(intLine) = Mesh.TextFromFont(_device, winFnt, astrTextLines(intLine), DrawTools.defaultFontDeviation, sngExtrusionZ, udtMetric)
+
+            Dim sngBreite As Single = 0.0!, sngHoehe As Single = 0.0!
+            For Each udtGlyph As GlyphMetricsFloat In udtMetric
+                sngBreite += udtGlyph.CellIncX
+                If udtGlyph.BlackBoxY > sngHoehe Then sngHoehe = udtGlyph.BlackBoxY
+            Next
+            sizeMesh(intLine) = New SizeF(sngBreite, sngHoehe)
+            If sngBreite > sngLineWidth Then sngLineWidth = sngBreite
+            If sngHoehe > sngCharHeight Then sngCharHeight = sngHoehe
+        Next
+
+        ' Ohne sichtbares Zeichen gilt die Höhe 1, damit Draw nicht durch 0 teilt.
+        If sngCharHeight = 0.0! Then sngCharHeight = 1.0!
+        sngLineHeight = sngCharHeight * 1.2!
+    End Sub
+
+    '-----------------------------------------------------------------------
     Protected Overrides Sub DisposeDX()
 
         If meshFont IsNot Nothing Then

@@ -215,8 +215,8 @@ Namespace jalsatra.ChartEngine
                 Dim intNr As Integer
                 For intNr = 0 To 3
                     With aoRahmen(intNr)
-                        If .udtTyp = enumMenuBereich.Top_left Or _
-                           .udtTyp = enumMenuBereich.Top_right Then
+                        If .udtTyp = enumMenuBereich.enUntenLinks Or _
+                           .udtTyp = enumMenuBereich.enUntenRechs Then
                             .sngPosY_Core = oEngine.ctlViewport.Height - intKPHeight
                             .sngPosY_Ctl = .sngPosY_Core - .sz.Height
                         End If
@@ -347,16 +347,16 @@ Namespace jalsatra.ChartEngine
                         ' corners are shifted by SpiegelnY.
                         For intNr_in = 0 To VecPoints.GetUpperBound(0)
                             Select Case .udtTyp
-                                Case enumMenuBereich.Bottom_left
+                                Case enumMenuBereich.enObenLinks
                                     VecPoints(intNr_in).X = oPath(intNr_in).X
                                     VecPoints(intNr_in).Y = oPath(intNr_in).Y * -1
-                                Case enumMenuBereich.Bottom_right
+                                Case enumMenuBereich.enObenRechts
                                     VecPoints(intNr_in).X = SpiegelnX(oPath(intNr_in).X * 1)
                                     VecPoints(intNr_in).Y = oPath(intNr_in).Y * -1
-                                Case enumMenuBereich.Top_left
+                                Case enumMenuBereich.enUntenLinks
                                     VecPoints(intNr_in).X = oPath(intNr_in).X * 1
                                     VecPoints(intNr_in).Y = SpiegelnY(oPath(intNr_in).Y * -1)
-                                Case enumMenuBereich.Top_right
+                                Case enumMenuBereich.enUntenRechs
                                     VecPoints(intNr_in).X = SpiegelnX(oPath(intNr_in).X * 1)
                                     VecPoints(intNr_in).Y = SpiegelnY(oPath(intNr_in).Y * -1)
                             End Select
@@ -436,13 +436,13 @@ Namespace jalsatra.ChartEngine
         ''' </summary>
         Private Function GetRahmen(ByVal udtTyp As enumMenuBereich) As cRamen
             Select Case udtTyp
-                Case enumMenuBereich.Bottom_left
+                Case enumMenuBereich.enObenLinks
                     Return aoRahmen(0)
-                Case enumMenuBereich.Bottom_right
+                Case enumMenuBereich.enObenRechts
                     Return aoRahmen(1)
-                Case enumMenuBereich.Top_left
+                Case enumMenuBereich.enUntenLinks
                     Return aoRahmen(2)
-                Case enumMenuBereich.Top_right
+                Case enumMenuBereich.enUntenRechs
                     Return aoRahmen(3)
             End Select
             Return Nothing

@@ -577,7 +577,7 @@ Public Class cDistanzringe
     Private Sub UpdateCircles()
         ' Pixel positions depend on the reference tile, so they are recomputed here from the
         ' stored geographic position.
-        posPix = oEngine.get_mapPix_Geo(posGeo)
+        posPix = oEngine.mapPix_Geo(posGeo)
 
         'Äußerer Punkt
         Dim i As Integer
@@ -593,7 +593,7 @@ Public Class cDistanzringe
             ' radius is the pixel Y offset of the shifted point from the centre, so only the Y
             ' axis of the projection sets it.
             posGeoWP.Add_Sm(New Vector2(0, (i + 1) * sngDistanz_sm))
-            posPixWP = oEngine.get_mapPix_Geo(posGeoWP)
+            posPixWP = oEngine.mapPix_Geo(posGeoWP)
 
             oCircles(i).Pos_Pixel = New Vector3(posPix.x, posPix.y, 0)
             oCircles(i).radius_Pixel = posPixWP.y - posPix.y
@@ -839,7 +839,7 @@ Public Class cVorauspeilung
 
     Private Sub UpdatePixelPos()
         Dim posPix As cPixPos
-        posPix = oEngine.get_mapPix_Geo(posGeo)
+        posPix = oEngine.mapPix_Geo(posGeo)
         ' All three lines share one pixel anchor, recomputed whenever the position or the
         ' reference tile changes.
         oLine_Quer_1.Pos_Pixel = posPix
@@ -1046,7 +1046,7 @@ Public Class cWendewinkel
 
     Private Sub UpdatePixelPos()
         Dim posPix As cPixPos
-        posPix = oEngine.get_mapPix_Geo(posGeo)
+        posPix = oEngine.mapPix_Geo(posGeo)
         oLine_1L.Pos_Pixel = posPix
         oLine_1R.Pos_Pixel = posPix
         oLine_2L.Pos_Pixel = posPix

@@ -6,6 +6,14 @@ Public Enum ObjCoordRef As Byte
     chart_coord = 0
     chart_refpoint = 1
     viewport_coord = 2
+    ' Andere Namen, unter denen die Aufrufer dieselben Bezüge verwenden
+    pixWorld = chart_coord
+    pixel = chart_coord
+    enuReverence_Pixel = chart_coord
+    pixScreen = viewport_coord
+    ClientArea = viewport_coord
+    Viewport_Pixel = viewport_coord
+    coreCoords = viewport_coord
 End Enum
 Public Enum ObjTransparency As Byte
     none = 0

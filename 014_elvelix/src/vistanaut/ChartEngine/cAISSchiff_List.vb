@@ -86,7 +86,7 @@ Namespace vistanaut.ChartEngine
         ''' Same create-or-update rule as for dynamic data. Only the voyage and identity fields are
         ''' touched.
         ''' </summary>
-        Public Sub Update_Schiff_StaticData(ByVal oData As cAIS_StaticData, ByRef blnSelectedChanged As Boolean)
+        Public Sub Update_Schiff_StaticData(ByVal oData As cAIS_StaticData, Optional ByRef blnSelectedChanged As Boolean = False)
             blnSelectedChanged = False
             Dim oSchiff As cAISSchiff = AISSchiff_ByID(oData.lngMMSIUserID)
             If oSchiff Is Nothing Then

@@ -210,8 +210,8 @@ Namespace vistanaut.ChartEngine
         Dim lngI As Integer
         For lngI = 0 To avecPunkte_rel2D.GetUpperBound(0)
           avecPunkte_rel2D(lngI).X = Me.aoPunktePix(lngI).x
-          ' Pixel y is negated in the vectors used for the edges.
-          avecPunkte_rel2D(lngI).Y = Me.aoPunktePix(lngI).y * -1
+          ' Same pixel space (map pixels) as the test line and the bounds.
+          avecPunkte_rel2D(lngI).Y = Me.aoPunktePix(lngI).y
         Next 'lngI
 
         'Schnittpunkte überprüfen
@@ -271,7 +271,7 @@ Namespace vistanaut.ChartEngine
         Dim lngI As Integer
         For lngI = 0 To avecPunkte_rel2D.GetUpperBound(0)
           avecPunkte_rel2D(lngI).X = Me.aoPunktePix(lngI).x
-          avecPunkte_rel2D(lngI).Y = Me.aoPunktePix(lngI).y * -1
+          avecPunkte_rel2D(lngI).Y = Me.aoPunktePix(lngI).y
         Next 'lngI
 
         'Schnittpunkte überprüfen
@@ -519,7 +519,7 @@ Namespace vistanaut.ChartEngine
             .SetFields(New String() {"Bezeichnung", "Typ"})
             ' Typ stores 1 for a closed zone and 0 for an open one.
             .SetValues(New Object() {Me.strName, CInt(IIf(blnClosed, 1, 0))})
-            .SetTypes(New clsDatabase.clsRow.enumTyp() {clsDatabase.clsRow.enumTyp.text, clsDatabase.clsRow.enumTyp.number})
+            .SetTypes(New clsDatabase.clsRow.enumTyp() {clsDatabase.clsRow.enumTyp.enText, clsDatabase.clsRow.enumTyp.enInteger})
           End With
           Dim strErr As String = ""
 
@@ -625,7 +625,7 @@ Namespace vistanaut.ChartEngine
 
     Public ReadOnly Property [OR]() As cGeoPos
       Get
-        Return oOL
+        Return oOR
       End Get
     End Property
 
@@ -737,19 +737,23 @@ Namespace vistanaut.ChartEngine
         oOL.x = Math.Min(oOL.x, aoPunkteGeo(i).x)
         oOL.y = Math.Max(oOL.y, aoPunkteGeo(i).y)
 
-        oUR.x = Math.Max(oOL.x, aoPunkteGeo(i).x)
-        oUR.y = Math.Min(oOL.y, aoPunkteGeo(i).y)
+        oUR.x = Math.Max(oUR.x, aoPunkteGeo(i).x)
+        oUR.y = Math.Min(oUR.y, aoPunkteGeo(i).y)
 
         'Pixelkoordinaten bestimmen
         aoPunktePix(i) = oEngine.mapPix_Geo(aoPunkteGeo(i))
+        ' Pixelgrenzen fuer Contains
+        If i = 0 Then sngXMin = aoPunktePix(0).x : sngXMax = sngXMin : sngYMin = aoPunktePix(0).y : sngYMax = sngYMin
+        sngXMin = Math.Min(sngXMin, aoPunktePix(i).x) : sngXMax = Math.Max(sngXMax, aoPunktePix(i).x)
+        sngYMin = Math.Min(sngYMin, aoPunktePix(i).y) : sngYMax = Math.Max(sngYMax, aoPunktePix(i).y)
         posPix.x += aoPunktePix(i).x
         posPix.y += aoPunktePix(i).y
       Next 'i
 
       ' oOL and oUR are changed in place, while oOR and oUL are new objects on every update. A
       ' reference taken earlier from UL therefore keeps its old value.
-      oOR = New cGeoPos(oOL.x, oUR.y)
-      oUL = New cGeoPos(oUR.x, oOL.y)
+      oOR = New cGeoPos(oUR.x, oOL.y)
+      oUL = New cGeoPos(oOL.x, oUR.y)
 
       Try
         If intAnzahlPunkte <> 0 Then
@@ -761,6 +765,17 @@ Namespace vistanaut.ChartEngine
         'NaN Exception durch Division Durch Null vermeiden ! :: 20.08.2009
       End Try
       txt3D.Pos_Pixel = New Microsoft.DirectX.Vector3(posPix.x, posPix.y, 0.2F)
+    End Sub
+
+    ' Uebertraegt die Pixelpunkte ins Polygon; eine geschlossene Zone endet wieder am ersten Punkt.
+    Private Sub UpdateLines()
+      If intAnzahlPunkte <= 0 Then oPolygon.NoPoints = 0 : Exit Sub
+      Dim intLetzter As Integer = intAnzahlPunkte - 1
+      If blnClosed And intAnzahlPunkte > 2 Then intLetzter += 1
+      oPolygon.NoPoints = intLetzter
+      For i As Integer = 0 To intLetzter
+        oPolygon.Point_Pos_Pixel(i) = aoPunktePix(i Mod intAnzahlPunkte)
+      Next
     End Sub
 
     Private Sub On_MapChanged(ByVal sender As Object)

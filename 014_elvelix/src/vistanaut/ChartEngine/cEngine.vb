@@ -106,6 +106,85 @@ Namespace vistanaut.ChartEngine
 #Region " De/Konstruktoren"
 
 		''' <summary>
+		''' Baut die 3D-Ansicht auf ctl auf: DirectX-Kern, Kartenberechnung, Positionskarten,
+		''' Navionics, Navigationsdaten, alle Überlagerungsobjekte und Listen, den Update-Timer und
+		''' die Ereignisse des Steuerelements. Die Datenbanken selbst kommen aus VistaCore.Databases.
+		''' Zum Schluss bekommen die dx-Steuerelemente auf ctl diese Engine.
+		''' </summary>
+		Public Sub New(ByVal strDB As String, ByVal strWorkgroup As String, ByVal strChartDirInit As String, ByVal ctl As Control)
+			ctlView = ctl
+			strChartDir = strChartDirInit
+			enKartenquelle = enumKartenquelle.vistanaut
+			sngZoomStep = 0.8!							' Zoom_Plus: / 0.8 -> 25% größer, Zoom_Minus: * 0.8
+
+			' ** Karten und 3D-Kern
+			oCalc = New cChartCalc
+			oDXCore = New cDXCore(ctlView, strChartDir)
+			AddHandler oDXCore.AfterCoreReset, AddressOf Core_AfterReset
+			posGeo_Refpunkt = New cGeoPos(0, 0)
+			posPix_NavReference = New cPixPos(0, 0)
+			ReDim astrKachelfeld(oDXCore.NoTiles_Max - 1, oDXCore.NoTiles_Max - 1)
+			oPosKarten = New cPosKarten
+			oNavionics = NavionicsCharts.getInstance
+
+			' ** Navigationsdaten, Modelle, Wegpunkt und Route
+			oNavDaten = New cNavDaten(Me)
+			oModelFahneWp3D = New cModelWPFahne3D(Me)
+			oModelFahneWpR3D = New cModelWPFahne3D(Me)
+			oModelRingWp3D = New cModelWPRing3D(Me)
+			oModelMarkierungWp3D = New cModelWPMarkierung3D(Me)
+			oModelAlarmzonenPkt3D = New cModelAlarmZonePunkt(Me)
+			oWP = New cPunkt_map(Me, oModelFahneWp3D, oModelRingWp3D)
+			oRoute = New cRoute_map(Me, oModelFahneWpR3D, oModelMarkierungWp3D)
+
+			' ** Überlagerungen
+			oTrack = New cTrack(Me)
+			oPeilung = New cPeilung(Me)
+			oKreuzPeilung1 = New cPeilung(Me)
+			oKreuzPeilung2 = New cPeilung(Me)
+			oMessStock = New cMessStock(Me)
+			oFadenkreuz = New cFadenkreuz(Me)
+			oDistanzringe = New cDistanzringe(Me)
+			oVorauspeilung = New cVorauspeilung(Me)
+			oWendewinkel = New cWendewinkel(Me)
+			oSchiff = New cSchiff_3D(Me)
+			oMenuArea = New dxMenuArea(Me)
+			If cblnLeuchttuerme Then CreateLeuchttuerme()
+
+			' ** Listen und Wetter
+			oTextmarkierungen = New cTextMark_List(Me)
+			oAlarmzonen = New cAlarmZone_List(Me)
+			oAISSchiffe = New cAISSchiff_List(Me)
+			oWetter = New cWetter(Me)
+
+			' ** Ereignisse des Steuerelements
+			AddHandler ctlView.Paint, AddressOf Ctl_Paint
+			AddHandler ctlView.Resize, AddressOf Ctl_Resize
+			AddHandler ctlView.MouseDown, AddressOf Ctl_MouseDown
+			AddHandler ctlView.MouseUp, AddressOf Ctl_MouseUp
+			AddHandler ctlView.MouseMove, AddressOf Ctl_MouseMove
+			AddHandler ctlView.MouseWheel, AddressOf Ctl_MouseWheel
+
+			' ** dx-Steuerelemente (Buttons, Labels, Panels) an die Engine binden
+			For Each ctlKind As Control In ctlView.Controls
+				If TypeOf ctlKind Is dxButton Then
+					DirectCast(ctlKind, dxButton).Engine = Me
+				ElseIf TypeOf ctlKind Is dxLabel Then
+					DirectCast(ctlKind, dxLabel).Engine = Me
+				ElseIf TypeOf ctlKind Is dxPanel Then
+					DirectCast(ctlKind, dxPanel).Engine = Me
+				End If
+			Next
+
+			' ** Update-Timer
+			timUpdate = New System.Windows.Forms.Timer
+			timUpdate.Interval = cintTimerUpdate_Interval
+			AddHandler timUpdate.Tick, AddressOf timUpdate_Tick
+			timUpdate.Enabled = True
+			setUpdateFlag()
+		End Sub
+
+		''' <summary>
 		''' After a device reset the Navionics texture must be fetched again; the Vistanaut source
 		''' needs nothing here.
 		''' </summary>
@@ -666,7 +745,7 @@ Namespace vistanaut.ChartEngine
 		''' </summary>
 		Public Function GetAISSchiff(ByVal posPix As cPixPos) As cAISSchiff
 			Dim posGeo As cGeoPos = Me.geoPos_dispPix(posPix)
-			Dim oEintrag As cAISSchiff = AISSchiffe.get_AISSchiff_ByGeoPos(posGeo)
+			Dim oEintrag As cAISSchiff = AISSchiffe.AISSchiff_ByGeoPos(posGeo)
 			If Not oEintrag Is Nothing Then
 				AISSchiffe.SelectedID = oEintrag.ID
 			End If
@@ -727,9 +806,9 @@ Namespace vistanaut.ChartEngine
 			Try
 
 				Dim intNewX, intNewY As Integer
-				' Pan tracking uses the cursor's screen position, not e.X/e.Y, so intXpos and
-				' intYpos are in screen coordinates.
-				Dim p As System.Drawing.Point = System.Windows.Forms.Cursor.Position
+				' Pan tracking reads the cursor position, turned into control coordinates like
+				' e.X/e.Y, so the geo position and the menu test below see the same pixel.
+				Dim p As System.Drawing.Point = ctlView.PointToClient(System.Windows.Forms.Cursor.Position)
 				intNewX = p.X
 				intNewY = p.Y
 
@@ -1044,7 +1123,7 @@ Namespace vistanaut.ChartEngine
 				If oPosKarten.Anzahl > 0 Then
 					For i = 0 To oPosKarten.Anzahl - 1
 
-						If oPosKarten.Item(i).strDateiname = strReferenzkachel Then								' *** Prüfen, ob der Kartenname gleich ist
+						If oPosKarten.Karte(i).strDateiname = strReferenzkachel Then								' *** Prüfen, ob der Kartenname gleich ist
 							intListIndex = i																					' -> Index übernehmen und abbrechen
 							Exit For
 						End If
@@ -1083,7 +1162,7 @@ Namespace vistanaut.ChartEngine
 					Dim i As Integer
 
 					For i = 0 To oPosKarten.Anzahl - 1
-						intDiff(i) = oPosKarten.Item(i).intMasszahl - intSollMasszahl
+						intDiff(i) = oPosKarten.Karte(i).intMasszahl - intSollMasszahl
 						intDiff(i) = System.Math.Abs(intDiff(i))
 					Next
 
@@ -1139,7 +1218,7 @@ Namespace vistanaut.ChartEngine
 					Dim i As Integer
 					If udtReferenzkachel.strKartenname <> "" Then
 						For i = 0 To oPosKarten.Anzahl - 1
-							If oPosKarten.Item(i).strKartenname = udtReferenzkachel.strKartenname Then		' *** Prüfen, ob der Kartenname gleich ist
+							If oPosKarten.Karte(i).strKartenname = udtReferenzkachel.strKartenname Then		' *** Prüfen, ob der Kartenname gleich ist
 								intListIndex = i																				' -> Index übernehmen und abbrechen
 								Exit For
 							End If
@@ -1308,7 +1387,7 @@ Namespace vistanaut.ChartEngine
 
 			Try
 				If intListIndex >= 0 Then
-					Dim udtKarteN As typKachel = oPosKarten.Item(intListIndex)
+					Dim udtKarteN As typKachel = oPosKarten.Karte(intListIndex)
 					strNeueKarte = udtKarteN.strDateiname
 				Else
 					strNeueKarte = ""
@@ -1327,7 +1406,7 @@ Namespace vistanaut.ChartEngine
 				End If
 
 				Dim blnMasszahlChanged As Boolean = False
-				If udtReferenzkachel.intMasszahl <> oPosKarten.Item(intListIndex).intMasszahl Then
+				If udtReferenzkachel.intMasszahl <> oPosKarten.Karte(intListIndex).intMasszahl Then
 					blnMasszahlChanged = True
 				End If
 
@@ -1351,11 +1430,11 @@ Namespace vistanaut.ChartEngine
 
 				' *** Kachelstruktur setzen
 				udtReferenzkachel.strDateiname = strNeueKarte
-				udtReferenzkachel.strKartenname = oPosKarten.Item(intListIndex).strKartenname
-				udtReferenzkachel.intMassstab = oPosKarten.Item(intListIndex).intMassstab
-				udtReferenzkachel.dblMassstab = oPosKarten.Item(intListIndex).dblMassstab
-				udtReferenzkachel.intMasszahl = oPosKarten.Item(intListIndex).intMasszahl
-				udtReferenzkachel.intGroessePix = oPosKarten.Item(intListIndex).intGroessePix
+				udtReferenzkachel.strKartenname = oPosKarten.Karte(intListIndex).strKartenname
+				udtReferenzkachel.intMassstab = oPosKarten.Karte(intListIndex).intMassstab
+				udtReferenzkachel.dblMassstab = oPosKarten.Karte(intListIndex).dblMassstab
+				udtReferenzkachel.intMasszahl = oPosKarten.Karte(intListIndex).intMasszahl
+				udtReferenzkachel.intGroessePix = oPosKarten.Karte(intListIndex).intGroessePix
 
 				' ** Listeneintrag aktuallisieren
 				oPosKarten.Aktuelle = intListIndex

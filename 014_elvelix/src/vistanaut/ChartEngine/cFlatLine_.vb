@@ -29,6 +29,12 @@ Namespace vistanaut.ChartEngine
 
 #Region "Device management"
 
+        Public Sub New(ByVal oDXCore As cDXCore, ByVal pos_Pix As Vector3, ByVal enCoordRef As ObjCoordRef)
+            MyBase.New(oDXCore, pos_Pix, enCoordRef)
+            Me.colLine = Color.Black
+            Me.InitDX()
+        End Sub
+
         ''' <summary>
         ''' The Pool.Default vertex buffer belongs to the old device, so it is released and rebuilt
         ''' on the current one.

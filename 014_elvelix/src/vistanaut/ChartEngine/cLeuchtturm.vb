@@ -105,7 +105,7 @@ Namespace vistanaut.ChartEngine
         '=== Private Funktionen
         '------------------------------------------
         Private Sub Update_PixelPos()
-            posPix = oEngine.get_mapPix_Geo(posGeo)
+            posPix = oEngine.mapPix_Geo(posGeo)
         End Sub
 
         Private Sub On_MapChanged(ByVal sender As Object)
@@ -114,7 +114,7 @@ Namespace vistanaut.ChartEngine
 
         Private Sub On_Render(ByVal sender As Object, ByVal intEbene As Integer)
             If intEbene <> cintEbene Then Exit Sub
-            If oEngine.get_isPositioninMap(posGeo) = False Then Exit Sub
+            If oEngine.isPositioninMap(posGeo) = False Then Exit Sub
             If oEngine.PosKarten.MasstabAktuell >= cintMassstabMax Then Exit Sub
 
             Dim PositionZ As Single

@@ -221,8 +221,8 @@ Public Class cMessStock
         ' Without an engine the previous pixel positions stay as they are.
         If oEngine Is Nothing = True Then Exit Sub
         ' umrechnen Geokoordinate
-        Me.posPix = Me.oEngine.get_mapPix_Geo(Me.posGeo)
-        Me.posPixBezug = Me.oEngine.get_mapPix_Geo(Me.posBezug)
+        Me.posPix = Me.oEngine.mapPix_Geo(Me.posGeo)
+        Me.posPixBezug = Me.oEngine.mapPix_Geo(Me.posBezug)
     End Sub
     Private Sub Update_RWKDistanz()
         If Me.posBezug Is Nothing Then
@@ -253,7 +253,7 @@ Public Class cMessStock
         If blnAktiv = False Then Exit Sub
         If oEngine Is Nothing = True Then Exit Sub
         If intEbene <> cintEbene Then Exit Sub
-        If Me.oEngine.get_isPositioninMap(Me.Position) = False Then Exit Sub
+        If Me.oEngine.isPositioninMap(Me.Position) = False Then Exit Sub
 
         ' Den Stock zeichnen
         oLine.Pos_Pixel = Me.posPix

@@ -20,6 +20,16 @@ Namespace vistanaut.ChartEngine
         End Enum
 
 		Private udtTyp As enumAISSchiff
+
+		Public Sub New(ByVal engine As cEngine, ByVal udtTypInit As enumAISSchiff)
+			MyBase.New(engine.dxCore, New Microsoft.DirectX.Vector3(0, 0, 0), My.Resources.Schiff_AIS_x, ObjCoordRef.chart_coord)
+			AlphaRotation = ObjAlphaRotation.chartUpDirection
+			Transparency = ObjTransparency.alphablend
+			' Die Textur hängt vom Typ ab; der Handler greift erst nach dem Basis-Konstruktor.
+			udtTyp = udtTypInit
+			Reload()
+		End Sub
+		
 		
 		Public Overrides Sub Dispose()
 			MyBase.Dispose()
@@ -29,7 +39,7 @@ Namespace vistanaut.ChartEngine
 		''' The texture is chosen by udtTyp, not by the requested name. All four kinds are drawn at
 		''' transparency 70, and a value outside the enum leaves img unchanged.
 		''' </summary>
-		Private Sub cModelAISSchiff_On_LoadTexture(ByRef img As System.Drawing.Image, ByVal strTextureName As String, ByVal intNr As Integer)
+		Private Sub cModelAISSchiff_On_LoadTexture(ByRef img As System.Drawing.Image, ByVal strTextureName As String, ByVal intNr As Integer) Handles MyBase.On_LoadTexture
 			Select Case udtTyp
                 Case enumAISSchiff.enBewegung
                     img = TeamTools.SetTransparency(My.Resources.Schiff_AIS_Text_Beweg, 70)

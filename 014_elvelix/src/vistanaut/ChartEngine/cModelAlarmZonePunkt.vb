@@ -10,6 +10,12 @@ Namespace vistanaut.ChartEngine
 	Public Class cModelAlarmZonePunkt
 		Inherits c3DObjekt
 		
+		Public Sub New(ByVal engine As cEngine)
+			MyBase.New(engine.dxCore, New Microsoft.DirectX.Vector3(0, 0, 0), My.Resources.AlarmZonePunkt_x, ObjCoordRef.chart_coord)
+			AlphaRotation = ObjAlphaRotation.chartUpDirection
+			Transparency = ObjTransparency.alphablend
+		End Sub
+		
 		Public Overrides Sub Dispose()
 			MyBase.Dispose()
 		End Sub

@@ -11,6 +11,14 @@ Namespace vistanaut.ChartEngine
 	Public Class cModelStockRouteOpt
 		Inherits c3DObjekt
 		
+		Public Sub New(ByVal engine As cEngine)
+			MyBase.New(engine.dxCore, New Microsoft.DirectX.Vector3(0, 0, 0), My.Resources.StockRouteOpt_x, ObjCoordRef.chart_coord)
+			AlphaRotation = ObjAlphaRotation.chartUpDirection
+			Transparency = ObjTransparency.alphablend
+			col = System.Drawing.Color.Black
+			Reload()
+		End Sub
+		
 		Public Overrides Sub Dispose()
 			MyBase.Dispose()
 		End Sub
@@ -32,7 +40,7 @@ Namespace vistanaut.ChartEngine
 		''' <summary>
 		''' Every request gets the same colour image at transparency 70, whatever the name or index.
 		''' </summary>
-		Private Sub cModelStockRouteOpt_On_LoadTexture(ByRef img As System.Drawing.Image, ByVal strTextureName As String, ByVal intNr As Integer)
+		Private Sub cModelStockRouteOpt_On_LoadTexture(ByRef img As System.Drawing.Image, ByVal strTextureName As String, ByVal intNr As Integer) Handles MyBase.On_LoadTexture
 			Dim imgNeu As System.Drawing.Image = cChartObject.CreateColorImage(col)
 			
 			img = TeamTools.SetTransparency(imgNeu, 70)

@@ -25,6 +25,16 @@ Namespace vistanaut.ChartEngine
 		Private colFlagge As System.Drawing.Color
 		Private colFuss As System.Drawing.Color
 		
+		Public Sub New(ByVal engine As cEngine)
+			MyBase.New(engine.dxCore, New Microsoft.DirectX.Vector3(0, 0, 0), My.Resources.Fahne_x, ObjCoordRef.chart_coord)
+			AlphaRotation = ObjAlphaRotation.chartUpDirection
+			Transparency = ObjTransparency.alphablend
+			colFlagge = System.Drawing.Color.Red
+			colFuss = System.Drawing.Color.Black
+			CreateBilder()
+			Reload()
+		End Sub
+		
 		Public Property FlaggeColor() As System.Drawing.Color
 			Get
 				FlaggeColor = colFlagge
@@ -108,7 +118,7 @@ Namespace vistanaut.ChartEngine
 		''' <summary>
 		''' Names are compared case-insensitively. An unknown name leaves img as it was.
 		''' </summary>
-		Private Sub cModelWPFahne_On_LoadTexture(ByRef img As System.Drawing.Image, ByVal strTextureName As String, ByVal intNr As Integer)
+		Private Sub cModelWPFahne_On_LoadTexture(ByRef img As System.Drawing.Image, ByVal strTextureName As String, ByVal intNr As Integer) Handles MyBase.On_LoadTexture
 			Select Case strTextureName.ToUpper
 				Case cstrFahneTexturFlagge_v.ToUpper
 					img = CType(imgFahneTexturFlagge_v, System.Drawing.Bitmap)

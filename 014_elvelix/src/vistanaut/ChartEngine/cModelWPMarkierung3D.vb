@@ -29,6 +29,15 @@ Namespace vistanaut.ChartEngine
             End Set
         End Property
 
+        Public Sub New(ByVal engine As cEngine)
+            MyBase.New(engine.dxCore, New Microsoft.DirectX.Vector3(0, 0, 0), My.Resources.WPMarkierung_x, ObjCoordRef.chart_coord)
+            AlphaRotation = ObjAlphaRotation.chartUpDirection
+            Transparency = ObjTransparency.alphablend
+            intOpacity = 100
+            CreateBilder()
+            Reload()
+        End Sub
+
         Private imgTextur_1 As System.Drawing.Image
         Private imgTextur_2 As System.Drawing.Image
 
@@ -53,7 +62,7 @@ Namespace vistanaut.ChartEngine
 		''' <summary>
 		''' Names are compared case-insensitively. Any other name leaves img unchanged.
 		''' </summary>
-		Private Sub cModelWPMarkierung_On_LoadTexture(ByRef img As System.Drawing.Image, ByVal strTextureName As String, ByVal intNr As Integer)
+		Private Sub cModelWPMarkierung_On_LoadTexture(ByRef img As System.Drawing.Image, ByVal strTextureName As String, ByVal intNr As Integer) Handles MyBase.On_LoadTexture
 			Select Case strTextureName.ToUpper
                 Case cstrTextur_1.ToUpper
                     img = CType(imgTextur_1, System.Drawing.Bitmap)

@@ -27,6 +27,12 @@ Namespace vistanaut.ChartEngine
 
 #Region "Device management"
 
+        Public Sub New(ByVal oDXCore As cDXCore, ByVal pos_Pix As Vector3, ByVal enCoordRef As ObjCoordRef)
+            MyBase.New(oDXCore, pos_Pix, enCoordRef)
+            Me.colLine = Color.Black
+            Me.InitDX()
+        End Sub
+
 
         Protected Overrides Sub On_CoreReset(ByVal sender As Object)
 

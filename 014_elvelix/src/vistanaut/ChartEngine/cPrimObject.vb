@@ -22,6 +22,16 @@ Public MustInherit Class cPrimObject
  Private _enObjAlign As System.Drawing.ContentAlignment
  Private _blnNewInit As Boolean
 
+ ' Die Position kommt in Pixeln und wird wie bei Pos_Pixel in 1/100 abgelegt. Neue Objekte sind
+ ' sichtbar.
+ Protected Sub New(ByVal oDXCore As cDXCore, ByVal pos_Pix As Vector3, ByVal enCoordRef As ObjCoordRef)
+  MyBase.New(oDXCore)
+  _posObject = pos_Pix
+  _posObject.Scale(0.01!)
+  _enCoordRef = enCoordRef
+  _blnVisible = True
+ End Sub
+
  ''' <summary>
  ''' Positions are stored at one hundredth of the pixel value, matching the /100 screen size in
  ''' calcWorldTransform: 250 px is stored as 2.5 and read back as 250.

@@ -308,7 +308,7 @@ Namespace vistanaut.ChartEngine
             If oEngine Is Nothing Then Exit Sub
             ' The pixel position must be refreshed after every position or map change, because the
             ' render step uses it as is.
-            posPix = oEngine.get_mapPix_Geo(MyBase.Position)
+            posPix = oEngine.mapPix_Geo(MyBase.Position)
         End Sub
         Private Sub On_MapChanged(ByVal sender As Object)
             Update_PixelPos()
@@ -324,7 +324,7 @@ Namespace vistanaut.ChartEngine
 
             If Not Aktiv Then Exit Sub
             ' nur, wenn im Umfeld
-            If Not oEngine.get_isPositioninMap(Position) Then Exit Sub
+            If Not oEngine.isPositioninMap(Position) Then Exit Sub
 
             ' Only points built with a ring take this branch. Their flag label never shows the
             ' number: it is empty while MOB is set and shows the WP resource text otherwise. The

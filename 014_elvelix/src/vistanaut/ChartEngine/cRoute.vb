@@ -324,9 +324,9 @@ Namespace vistanaut.ChartEngine
         Public Shared Function LoadDB(ByRef aoRouten() As cRoute, Optional ByVal intID As Integer = -1) As Integer
 
             ' DB öffnen
-            VC.dbWPRouten.OpenConnection()
+            VC.Databases.dbWPRouten.OpenConnection()
 
-            With VC.dbWPRouten
+            With VC.Databases.dbWPRouten
                 Try
 
                     Dim orecRoute As OleDb.OleDbDataReader
@@ -396,9 +396,9 @@ Namespace vistanaut.ChartEngine
             Dim orecPunkte As OleDb.OleDbDataReader
 
             ' DB öffnen
-            VC.dbWPRouten.OpenConnection()
+            VC.Databases.dbWPRouten.OpenConnection()
 
-            With VC.dbWPRouten
+            With VC.Databases.dbWPRouten
                 Try
 
                     Dim i As Int32 = 0
@@ -439,9 +439,9 @@ Namespace vistanaut.ChartEngine
         Public Function DeleteDB() As Boolean
 
             ' DB öffnen
-            VC.dbWPRouten.OpenConnection()
+            VC.Databases.dbWPRouten.OpenConnection()
 
-            With VC.dbWPRouten
+            With VC.Databases.dbWPRouten
                 Try
                     ' Points are removed before the route row they refer to.
                     .ExecuteCommand("DELETE FROM Routenpunkte WHERE RouteID=" & DB_ID, -1)
@@ -491,9 +491,9 @@ Namespace vistanaut.ChartEngine
             Dim strWHERE As String
 
             ' DB oeffnen
-            VC.dbWPRouten.OpenConnection()
+            VC.Databases.dbWPRouten.OpenConnection()
 
-            With VC.dbWPRouten
+            With VC.Databases.dbWPRouten
                 Try
                     oRouteRow = New clsDatabase.clsRow
                     Tab = "Routen"
@@ -502,7 +502,7 @@ Namespace vistanaut.ChartEngine
                     oRouteRow.SetFields("Bezeichnung", "Stand")
                     ' Stand is written as the current local time in dd.MM.yyyy HH:mm:ss form.
                     oRouteRow.SetValues(strName, Now.ToString("dd.MM.yyyy HH:mm:ss"))
-                    oRouteRow.SetTypes(clsDatabase.clsRow.enumTyp.Typ_String, clsDatabase.clsRow.enumTyp.Typ_DateTime)
+                    oRouteRow.SetTypes(clsDatabase.clsRow.enumTyp.enText, clsDatabase.clsRow.enumTyp.enText)
 
                     ' neue Route oder bestehende ueberschreiben?
                     If blnOverwrite Then
@@ -514,7 +514,7 @@ Namespace vistanaut.ChartEngine
                         .ExecuteCommand("DELETE FROM Routenpunkte WHERE RouteID=" & DB_ID, -1)
                     Else
                         ' Test, ob ein Eintrag mit gleichem Name schon existiert
-                        If CheckExist(VC.dbWPRouten) Then
+                        If CheckExist(VC.Databases.dbWPRouten) Then
                             ' A new route with an existing name is refused before anything is
                             ' written.
                             Msg_DK.Message(My.Resources.Route_exist.Replace("%i", Me.Name), MessageBoxButtons.OK, MessageBoxDefaultButton.Button1)

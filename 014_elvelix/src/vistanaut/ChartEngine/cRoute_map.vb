@@ -407,10 +407,14 @@ Namespace vistanaut.ChartEngine
 
         End Sub
 
-        Overrides ReadOnly Property Position(ByVal intNr As Integer) As cGeoPos
+        Overrides Property Position(ByVal intNr As Integer) As cGeoPos
             Get
-                Position = Me(intNr)
+                Position = MyBase.Position(intNr)
             End Get
+            Set(ByVal value As cGeoPos)
+                MyBase.Position(intNr) = value
+                Call UpdateLines()
+            End Set
         End Property
 
         'Optimaler Track

@@ -224,7 +224,7 @@ Namespace vistanaut.ChartEngine
             Get
                 Return enNautikStatus
             End Get
-            Private Set(ByVal value As enumNautikStatus)
+            Set(ByVal value As enumNautikStatus)
                 enNautikStatus = value
             End Set
         End Property
@@ -249,7 +249,7 @@ Namespace vistanaut.ChartEngine
         '=== Private Funktionen
         '------------------------------------------
         Private Sub Update_PixelPos()
-            posPix = oEngine.get_mapPix_Geo(posGeo)
+            posPix = oEngine.mapPix_Geo(posGeo)
         End Sub
 
         ''' <summary>
@@ -264,7 +264,7 @@ Namespace vistanaut.ChartEngine
             If intEbene <> cintEbene Then Exit Sub
             ' When inactive or outside the map, neither the model nor the symbol is drawn.
             If blnAktiv = False Then Exit Sub
-            If oEngine.get_isPositioninMap(posGeo) = False Then Exit Sub
+            If oEngine.isPositioninMap(posGeo) = False Then Exit Sub
 
             Dim Alpha As Single = sngKueG
             Alpha = elvelix.vistanaut.VistaCore.cGeoPos.Winkel_von_RWK(Alpha)

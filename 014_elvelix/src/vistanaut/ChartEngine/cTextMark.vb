@@ -195,7 +195,7 @@ Public Class cTextMark
                 With row
                     .SetFields({"Bezeichnung", "Lg", "Bg", "Typ"})
                     .SetValues({Me.Text, Me.Position.x, Me.Position.y, Me.Typ})
-                    .SetTypes({2, 1, 1, 5})
+                    .SetTypes(New clsDatabase.clsRow.enumTyp() {2, 1, 1, 5})
                 End With
 
                 ' A new entry gets its generated ID in both DB_ID and intNewDB_ID. Otherwise the

@@ -328,7 +328,7 @@ Partial Public Class dxButton
                 bmImage = SetTransparency(bmImage, intOpacity, colImageTransparentColor)
             End If
             '----------------------------------------------------------------------------
-            g.DrawImage(bmImage, (Me.Width - MyBase.Image.Width) / 2, (Me.Height - MyBase.Image.Height) / 2)
+            g.DrawImage(bmImage, (Me.Width - MyBase.Image.Width) \ 2, (Me.Height - MyBase.Image.Height) \ 2)
             Return True
             '----------------------------------------------------------------------------
         Catch ex As Exception

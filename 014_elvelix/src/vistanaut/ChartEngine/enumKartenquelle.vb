@@ -5,5 +5,10 @@ Namespace vistanaut.ChartEngine
 Public Enum enumKartenquelle As Byte
     vistanaut = 0
     navionics = 1
+    ' Namen der Aufrufer im Hauptprogramm
+    eKatalog = vistanaut
+    Vista = vistanaut
+    eNavionics = navionics
+    NAVdata = navionics
 End Enum
 End Namespace

@@ -9,5 +9,11 @@ Public Enum enumNautikStatus As Byte
     warten = 3
     liegen = 4
     sonstiges = 5
+    ' Namen der Aufrufer im Hauptprogramm
+    Unbekannt = none
+    Motorfahrt = fahrt
+    Segelfahrt = fahrt
+    Anker = ankern
+    Festgemacht = liegen
 End Enum
 End Namespace

@@ -7,5 +7,12 @@ Public Enum enumSchifftyp As Byte
     ''' </summary>
     motor = 2
     segel_motor = 3
+    ' Namen der Aufrufer im Hauptprogramm
+    Unbekannt = none
+    Segelyacht = segel
+    MotorYacht = motor
+    scSegel_Yacht = segel
+    scMotor_Yacht = motor
+    scFahr_Yacht = segel_motor
 End Enum
 End Namespace

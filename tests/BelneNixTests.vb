@@ -1,0 +1,108 @@
+Imports System.Windows.Forms
+Imports BelneNix
+
+' Tests für 007 BelneNix (Dialog, Grid, Diagramm, Layout, PDF) und 010 Layouts
+Public Class BelneNixTests
+
+    <Fact>
+    Public Sub MsgQuestion_LiefertGedrueckteTaste()
+        ' Sobald der Dialog gezeichnet ist, wird "Nein" geklickt wie vom Benutzer
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms
+                                   Dim btn As Control() = f.Controls.Find("Button2", True)
+                                   If btn.Length = 1 AndAlso btn(0).Visible AndAlso btn(0).Text = "Nein" Then t.Stop() : CType(btn(0), Button).PerformClick() : Exit For
+                               Next
+                           End Sub
+        t.Start()
+        Assert.Equal(DialogResult.No, Msg_DK.Question("Route löschen?"))
+    End Sub
+
+    <Fact>
+    Public Sub GridDK_HaeltDatenUndCheckzellen()
+        Using grd As New Grid_DK
+            With grd
+                .Rows.Fixed = 1 : .Cols.Fixed = 0 : .Cols.Count = 3 : .Rows.Count = 1
+                .Cols(2).DataType = GetType(Boolean)
+                .Cols(0).Caption = "Name"
+                .Rows.Count = 3
+                .SetData(1, 0, "Alpha") : .Item(2, 0) = "Beta"
+                .SetData(2, 2, "True")
+                .SetCellCheck(1, 2, DKTools.Boolean2GridCellChecked(False))
+                Assert.Equal("Name", .Item(0, 0))
+                Assert.True(DKTools.GridCellChecked2Boolean(.GetCellCheck(2, 2)))
+                Assert.False(DKTools.GridCellChecked2Boolean(.GetCellCheck(1, 2)))
+                Assert.Equal(2, .FindRow("be", 1, 0, False, False, False))
+                Assert.Equal(-1, .FindRow("be", 1, 0, False, True, False))
+                .SetEditCol(1)
+                Assert.Equal(DKConst.BackColorEdit, .GetCellRange(2, 1, 2, 1).StyleNew.BackColor)
+            End With
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ButtonDK_AlwaysDisabledBleibtGesperrt()
+        ' Funktion nicht in dieser Ausgabe: auch Enabled = True gibt den Knopf nicht frei
+        Using btn As New ButtonMenu_DK With {.AlwaysDisabled = True}
+            btn.Enabled = True
+            Assert.False(btn.Enabled)
+        End Using
+    End Sub
+
+    Private Class Diagramm
+        Inherits ucDiagrammNet_DK
+        Public Function Malen() As Bitmap
+            Dim bmp As New Bitmap(Width, Height)
+            Using g As Graphics = Graphics.FromImage(bmp)
+                OnPaint(New PaintEventArgs(g, ClientRectangle))
+            End Using
+            Return bmp
+        End Function
+    End Class
+
+    <Fact>
+    Public Sub Diagramm_ZeichnetKurve()
+        Using d As New Diagramm With {.Size = New Size(300, 200), .AxisVisible = False}
+            d.AddKurve("K", {0.0, 5, 10}, {0.0, 8, 10})
+            d.FormatKurve("K", New Pen(Color.Red, 3))
+            d.AutoSetXRange() : d.AutoSetYRange()
+            Dim bmp As Bitmap = d.Malen()
+            Dim n As Integer
+            For x As Integer = 0 To bmp.Width - 1
+                For y As Integer = 0 To bmp.Height - 1
+                    If bmp.GetPixel(x, y).ToArgb = Color.Red.ToArgb Then n += 1
+                Next
+            Next
+            Assert.True(n > 100, "rote Pixel: " & n)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LayoutWechsel_AendertFarbenUndNachtsicht()
+        Layouts.clsLayout.SetLayout(1)
+        Assert.Equal(Color.FromArgb(205, 212, 204), DKConst.BackColorForm)
+        Layouts.clsLayout.SetLayout(0)
+        Assert.Equal(Color.FromArgb(184, 185, 192), DKConst.BackColorForm)
+        DKConst.NachtsichtModus = True
+        Assert.NotEqual(Color.FromArgb(184, 185, 192), DKConst.BackColorForm)
+        DKConst.NachtsichtModus = False
+    End Sub
+
+    <Fact>
+    Public Sub PDFTabelle_SchreibtDatei()
+        Dim strDatei As String = IO.Path.Combine(IO.Path.GetTempPath, "bn_route.pdf")
+        Dim doc As New PDFTableDokument(strDatei, PDFDokument.enumPaperOrientation.Landscape, PDFDokument.enumPaperSize.A4, 2, "Route", "Test")
+        doc.Table.ColTitle(0) = "Nr" : doc.Table.ColTitle(1) = "Name"
+        doc.Table.ColWidth(0) = 20 : doc.Table.ColWidth(1) = 60
+        For i As Integer = 0 To 59
+            doc.Table.AddRow()
+            doc.Table.ItemValue(i, 0) = CStr(i) : doc.Table.ItemValue(i, 1) = "WP " & i
+        Next
+        Assert.True(doc.Print(True))
+        ' 60 Zeilen passen nicht auf eine Querseite: der Seitenumbruch gibt eine zweite Seite
+        Dim strPDF As String = IO.File.ReadAllText(strDatei)
+        Assert.StartsWith("%PDF", strPDF)
+        Assert.True(strPDF.Contains("/Count 2"))
+    End Sub
+
+End Class

@@ -1,0 +1,86 @@
+Imports System.Windows.Forms
+Imports TeamKernel
+Imports elvelix.vistanaut.VistaCore
+Imports elvelix.vistanaut.Hafenhandbuch
+Imports elvelix.vistanaut.Detailplaene
+Imports C1.Win.C1FlexGrid
+
+' Tests zu Hafenhandbuch (002) und Detailplänen (015) auf Kopien von HafHabu.mdb und DetPlan.mdb
+Public Class HafenTests
+
+    Private ReadOnly lstFehler As New List(Of String)
+
+    Public Sub New()
+        AppError.ErrorDialog = Function(ex As Exception, t As String, n As Integer, b As Boolean)
+                                   lstFehler.Add(ex.Message)
+                                   Return False
+                               End Function
+        Databases.dbHafenhandbuch = New clsDatabase(LogbuchTests.Kopie("HafHabu.mdb"))
+        Databases.dbDetailPlan = New clsDatabase(LogbuchTests.Kopie("DetPlan.mdb"))
+    End Sub
+
+    ''' <summary>Hafen auf 10° E in der angegebenen Breite, ohne Einrichtungen</summary>
+    Private Shared Sub Hafen(ByVal strName As String, ByVal intMinuten As Integer)
+        Dim r As New clsDatabase.clsRow
+        r.SetFields("Hafenname", "BreiteDir", "hbreitegrad", "hbreiteminuten", "LaengeDir", "hlaengegrad", "hlaengeminuten")
+        r.SetValues(strName, "N", 54, intMinuten, "E", 10, 0)
+        For Each c As DataColumn In Databases.dbHafenhandbuch.GetDataset("SELECT * FROM hafen1").Tables(0).Columns
+            If c.ColumnName Like "??_*" Then r.Add(c.ColumnName, "0", clsDatabase.clsRow.enumTyp.enText)
+        Next
+        Databases.dbHafenhandbuch.InsertRow("hafen1", r)
+    End Sub
+
+    Private Shared Function Namen(ByVal frm As Form) As String()
+        Dim grd As C1FlexGrid = CType(LogbuchTests.Ctl(frm, "grd"), C1FlexGrid)
+        Return Enumerable.Range(0, grd.Rows.Count).Select(Function(i) CStr(grd(i, 1))).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub Hafenliste_NachEntfernungNameUndUmkreis()
+        Hafen("Zeta", 10) : Hafen("Alpha", 20) : Hafen("Mitte", 50)
+        Using frm As New frmHafenhandbuch(10, 54)
+            Assert.Equal({"Zeta", "Alpha", "Mitte"}, Namen(frm))
+            CType(LogbuchTests.Ctl(frm, "rbSortAlph"), RadioButton).Checked = True
+            Assert.Equal({"Alpha", "Mitte", "Zeta"}, Namen(frm))
+            CType(LogbuchTests.Ctl(frm, "rb30sm"), RadioButton).Checked = True
+            Assert.Equal({"Alpha", "Zeta"}, Namen(frm))
+            LogbuchTests.Klick(frm, "btnZurKarte")
+            Assert.Equal(DialogResult.OK, frm.DialogResult)
+            Assert.Equal(54 + 10 / 60, frm.sngBgRet, 4)
+        End Using
+        Assert.Empty(lstFehler)
+    End Sub
+
+    <Fact>
+    Public Sub Hafennotiz_GespeichertUndGelesen()
+        Using frm As New frmNotiz("Alpha")
+            LogbuchTests.Ctl(frm, "txtNotiz").Text = "Gastplatz am Steg 3"
+            LogbuchTests.Klick(frm, "btnSave")
+        End Using
+        Using frm As New frmNotiz("Alpha")
+            Assert.Equal("Gastplatz am Steg 3", LogbuchTests.Ctl(frm, "txtNotiz").Text)
+        End Using
+        Assert.Empty(lstFehler)
+    End Sub
+
+    <Fact>
+    Public Sub Detailplan_OhnePositionNichtZurKarte()
+        Dim r As New clsDatabase.clsRow
+        r.SetFields("DetailKarteName", "DetailBezeichnung", "DetailBreiteDir", "DetailBreiteGrad", "DetailLaengeDir", "DetailLaengeGrad", "DetailPositionAnzeigen")
+        r.SetValues("nord.tgf", "Nord", "N", 54.5, "E", 10, 1)
+        Databases.dbDetailPlan.InsertRow("detail1", r)
+        r.SetValues("ohne.tgf", "Ohne", "N", DBNull.Value, "E", DBNull.Value, 0)
+        Databases.dbDetailPlan.InsertRow("detail1", r)
+        Using frm As New frmDetPlan(10, 54)
+            Dim grd As C1FlexGrid = CType(LogbuchTests.Ctl(frm, "grd"), C1FlexGrid)
+            grd.Row = grd.FindRow("Ohne", 0, 1, False, True, False)
+            LogbuchTests.Klick(frm, "btnZurKarte")
+            Assert.Equal(DialogResult.None, frm.DialogResult)
+            grd.Row = grd.FindRow("Nord", 0, 1, False, True, False)
+            LogbuchTests.Klick(frm, "btnZurKarte")
+            Assert.Equal(54.5!, frm.sngBgRet)
+        End Using
+        Assert.Empty(lstFehler)
+    End Sub
+
+End Class
