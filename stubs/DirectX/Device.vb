@@ -168,11 +168,9 @@ Namespace Microsoft.DirectX.Direct3D
         Private ReadOnly _lights As New Dictionary(Of Integer, Light)
         Private ReadOnly _samplers As New Dictionary(Of Integer, Sampler)
         Private ReadOnly _textures As New Dictionary(Of Integer, BaseTexture)
-        Private _ctl As Control
 
         Public ReadOnly RenderState As New RenderStateManager
         Public ReadOnly Transform As New Transforms
-        Public ReadOnly PresentationParameters As PresentParameters
         Public VertexFormat As VertexFormats
         Public Material As Material
 
@@ -182,10 +180,6 @@ Namespace Microsoft.DirectX.Direct3D
 
         Public Sub New(ByVal adapter As Integer, ByVal deviceType As DeviceType, ByVal renderWindow As Control, _
                        ByVal behaviorFlags As CreateFlags, ByVal ParamArray presentationParameters() As PresentParameters)
-            _ctl = renderWindow
-            If presentationParameters IsNot Nothing AndAlso presentationParameters.Length > 0 Then
-                Me.PresentationParameters = presentationParameters(0)
-            End If
         End Sub
 
         Public ReadOnly Property Lights(ByVal index As Integer) As Light

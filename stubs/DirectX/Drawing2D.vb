@@ -51,10 +51,7 @@ Namespace Microsoft.DirectX.Direct3D
     Public Class Font
         Inherits Resource
 
-        Public ReadOnly Description As System.Drawing.Font
-
         Public Sub New(ByVal device As Device, ByVal font As System.Drawing.Font)
-            Description = font
         End Sub
 
         Public Function DrawText(ByVal sprite As Sprite, ByVal text As String, ByVal rect As System.Drawing.Rectangle, _

@@ -18,12 +18,6 @@ Namespace Microsoft.DirectX
             End Get
         End Property
 
-        Public Shared ReadOnly Property Zero() As Matrix
-            Get
-                Return New Matrix
-            End Get
-        End Property
-
 #Region "Instanzmethoden (überschreiben die Matrix)"
         Private Sub CopyFrom(ByVal m As Matrix)
             M11 = m.M11 : M12 = m.M12 : M13 = m.M13 : M14 = m.M14
@@ -98,18 +92,6 @@ Namespace Microsoft.DirectX
         Public Shared Operator *(ByVal a As Matrix, ByVal b As Matrix) As Matrix
             Return Multiply(a, b)
         End Operator
-
-        Public Shared Function Translation(ByVal x As Single, ByVal y As Single, ByVal z As Single) As Matrix
-            Dim m As Matrix : m.Translate(x, y, z) : Return m
-        End Function
-
-        Public Shared Function RotationX(ByVal angle As Single) As Matrix
-            Dim m As Matrix : m.RotateX(angle) : Return m
-        End Function
-
-        Public Shared Function RotationZ(ByVal angle As Single) As Matrix
-            Dim m As Matrix : m.RotateZ(angle) : Return m
-        End Function
 
         ''' <summary>Kamera (linkshändig): Blick von eye nach at, up gibt die Hochrichtung.</summary>
         Public Shared Function LookAtLH(ByVal eye As Vector3, ByVal at As Vector3, ByVal up As Vector3) As Matrix

@@ -11,27 +11,13 @@ Namespace Microsoft.DirectX
             X = valueX : Y = valueY : Z = valueZ
         End Sub
 
-        Public Shared ReadOnly Property Empty() As Vector3
-            Get
-                Return New Vector3(0, 0, 0)
-            End Get
-        End Property
-
         ''' <summary>Skaliert diesen Vektor (wie MDX: verändert die Instanz).</summary>
         Public Sub Scale(ByVal s As Single)
             X *= s : Y *= s : Z *= s
         End Sub
 
-        Public Function Length() As Single
-            Return CSng(Math.Sqrt(X * X + Y * Y + Z * Z))
-        End Function
-
-        Public Function LengthSq() As Single
-            Return X * X + Y * Y + Z * Z
-        End Function
-
         Public Sub Normalize()
-            Dim l As Single = Length()
+            Dim l As Single = CSng(Math.Sqrt(X * X + Y * Y + Z * Z))
             If l <> 0 Then Scale(1.0F / l)
         End Sub
 
@@ -58,16 +44,8 @@ Namespace Microsoft.DirectX
             Return New Vector3(x, y, z)
         End Function
 
-        Public Shared Operator +(ByVal a As Vector3, ByVal b As Vector3) As Vector3
-            Return New Vector3(a.X + b.X, a.Y + b.Y, a.Z + b.Z)
-        End Operator
-
         Public Shared Operator -(ByVal a As Vector3, ByVal b As Vector3) As Vector3
             Return New Vector3(a.X - b.X, a.Y - b.Y, a.Z - b.Z)
-        End Operator
-
-        Public Shared Operator *(ByVal a As Vector3, ByVal s As Single) As Vector3
-            Return New Vector3(a.X * s, a.Y * s, a.Z * s)
         End Operator
 
         Public Shared Operator =(ByVal a As Vector3, ByVal b As Vector3) As Boolean
@@ -86,9 +64,6 @@ Namespace Microsoft.DirectX
             Return X.GetHashCode() Xor Y.GetHashCode() Xor Z.GetHashCode()
         End Function
 
-        Public Overrides Function ToString() As String
-            Return String.Format("X: {0} Y: {1} Z: {2}", X, Y, Z)
-        End Function
     End Structure
 
 End Namespace

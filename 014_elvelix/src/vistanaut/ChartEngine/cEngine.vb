@@ -1508,6 +1508,8 @@ Namespace vistanaut.ChartEngine
 							Dim oBmpChart As Image
 							Dim intNeededTileSizeWidth As Integer
 							Dim intNeededTileSizeHeight As Integer
+							' The out parameters are the reference pixel in the 2048 tile (read below as
+							' "needed tile size": 1024 or more means the second tile of the 2x2 set) and bOk.
 							oBmpChart = oNavionics.loadChartTile(posGeo_Refpunkt.x, posGeo_Refpunkt.y, udtReferenzkachel.dblMassstab, Me.ctlView.BackColor, intNeededTileSizeWidth, intNeededTileSizeHeight, blnFromCache, intErrorcode)
 							' On a tile error, a cached image is still used if one came back.
 							' Without one, the source falls back to the Vistanaut charts. The

@@ -446,7 +446,7 @@ Namespace vistanaut.ChartEngine
                     ' Points are removed before the route row they refer to.
                     .ExecuteCommand("DELETE FROM Routenpunkte WHERE RouteID=" & DB_ID, -1)
                     .ExecuteCommand("DELETE FROM Routen WHERE ID=" & DB_ID, -1)
-
+                    Return True
 
                 Catch ex As Exception
                     AppError.Message(ex, True)

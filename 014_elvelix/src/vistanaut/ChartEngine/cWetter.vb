@@ -769,7 +769,7 @@ Public Class cWetter
 
         SetAufloesung()
         oEngine.setUpdateFlag()
-
+        Return True
     End Function
 
     Public Structure structRoutenOptDaten
