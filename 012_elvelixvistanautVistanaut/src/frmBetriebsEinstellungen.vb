@@ -36,7 +36,7 @@ Partial Public Class frmBetriebsEinstellungen
 
     Private oEngine As cEngine
     Private oLog As Logbuch.clsLogBuch
-    Private blnLoad As Boolean
+    Private blnLoad As Boolean = True    ' auch während InitializeComponent (Minimum setzt Value)
 
     ''' <summary>
     ''' This is a public field rather than a property, so any code holding the form can read or

@@ -229,7 +229,12 @@ Public Class frmNavionicsInit
         'alle laufwerksbuchstaben durchprobieren um herauszufinden ob Laufwerk existiert!
         For i = 0 To 25
             ' Chr(i + 65) gives letters A to Z, so i = 0 is "A" and i = 25 is "Z".
-            drv = New System.IO.DriveInfo(Chr(i + 65).ToString)
+            Try
+                drv = New System.IO.DriveInfo(Chr(i + 65).ToString)
+            Catch ex As ArgumentException
+                ' Mono: Laufwerksbuchstaben gibt es nicht
+                Continue For
+            End Try
             If drv.DriveType = IO.DriveType.Removable AndAlso drv.IsReady Then
                 'prüfen, ob der Chart Ordner überhaupt vorhanden ist...
                 Dim strCheckDir As String = Chr(i + 65).ToString & cstrChartDir

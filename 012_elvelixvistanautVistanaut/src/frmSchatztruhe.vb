@@ -104,7 +104,9 @@ Public Class frmSchatztruhe
         ShowSchatztruhe(Schatztruhe.frmSchatztruhe.enumSchatztruhe.frmCopyRight)
     End Sub
     Private Sub ShowSchatztruhe(ByVal udtTyp As Schatztruhe.frmSchatztruhe.enumSchatztruhe)
-        Dim frmST As New Schatztruhe.frmSchatztruhe(udtTyp, elvelix.vistanaut.ChartEngine.cKatalog.Auswahl.Nummer, elvelix.vistanaut.ChartEngine.cKatalog.Auswahl.Name)
+        ' Ohne gewählten Katalog (noch keine Karten) melden die Wetterseiten "keine Info"
+        Dim oKat As elvelix.vistanaut.ChartEngine.cKatalog = elvelix.vistanaut.ChartEngine.cKatalog.Auswahl
+        Dim frmST As New Schatztruhe.frmSchatztruhe(udtTyp, If(oKat Is Nothing, 0, oKat.Nummer), If(oKat Is Nothing, "", oKat.Name))
         ' A page is shown only if it reports blnOK after construction, but it is disposed in
         ' either case.
         If frmST.blnOK Then

@@ -379,7 +379,6 @@ Public Class ucKurspilot
         End If
         g.DrawLine(p, LeftPoint, 2, LeftPoint, panAblageBild.Height - 3)
         p.Dispose()
-        g.Dispose()
     End Sub
 
     Private Sub ucKurspilot_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged

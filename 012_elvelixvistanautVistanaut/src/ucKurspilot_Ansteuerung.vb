@@ -154,7 +154,6 @@ Public Class ucKurspilot_Ansteuerung
     g.DrawLine(myPen, X, 2, X, panAblageBild.Height - 3)
 
     myPen.Dispose()
-    g.Dispose()
 
   End Sub
 

@@ -78,7 +78,6 @@ Public Class ucWindlupe
         gr.DrawLine(penSWR, CSng(Width / 2) - CInt(penSWR.Width / 2), CSng(Height * 0.24), CSng((Width / 2) - CInt(penSWR.Width / 2) + dblx), CSng((Height * 0.24) - dbly))
 
         penSWR.Dispose()
-        gr.Dispose()
     End Sub
     Private Sub pan_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles panBild.SizeChanged
         If Width < 100 Or Height < 100 Then Exit Sub
