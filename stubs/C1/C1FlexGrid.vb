@@ -355,7 +355,7 @@ Namespace C1.Win.C1FlexGrid
                 Return intRow
             End Get
             Set(ByVal value As Integer)
-                If value < -1 OrElse value >= oRows.Count Then value = -1
+                If value < -1 OrElse value >= oRows.Count Then Throw New ArgumentOutOfRangeException("Row")
                 If value = intRow Then Exit Property
                 intRow = value
                 If intRow >= 0 AndAlso intCol < 0 AndAlso oCols.Count > oCols.Fixed Then intCol = oCols.Fixed
