@@ -254,11 +254,11 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub btnZoomMinus_Press(ByVal sender As TeamControls_V2.Button_T, ByVal intTickCount As Integer) Handles btnZoomMinus.Press
-        oEngine.Zoom_Plus()
+        oEngine.Zoom_Minus()
     End Sub
 
     Private Sub btnZoomPlus_Press(ByVal sender As TeamControls_V2.Button_T, ByVal intTickCount As Integer) Handles btnZoomPlus.Press
-        oEngine.Zoom_Minus()
+        oEngine.Zoom_Plus()
     End Sub
 
     Private Sub btnKarteDrehen_Press(ByVal sender As TeamControls_V2.Button_T, ByVal intTickCount As Integer) Handles btnKarteDrehen_links.Press, btnKarteDrehen_rechts.Press
