@@ -124,4 +124,29 @@ Public Class LogbuchTests
         Assert.Empty(lstFehler)
     End Sub
 
+    <Fact>
+    Public Sub NeuesLogbuch_IstKopieDerVorlage()
+        Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\DK_Navigation\VistanautLight")
+        elvelix.vistanaut.VistaCore.Path.Init(IO.Path.GetTempPath())
+        Dim strOrdner As String = elvelix.vistanaut.VistaCore.Path.LogbuchRoot
+        File.Copy(Kopie("LogVorlage.mdb"), strOrdner & "\LogVorlage.mdb", True)
+        File.Delete(strOrdner & "\Log_TestNeu.mdb")
+        ' Die Frage nach dem Polardiagramm-Import wird mit "Nein" beantwortet
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms
+                                   Dim btn As Control() = f.Controls.Find("Button2", True)
+                                   If btn.Length = 1 AndAlso btn(0).Visible Then t.Stop() : CType(btn(0), Button).PerformClick() : Exit For
+                               Next
+                           End Sub
+        Using frm As New frmLogbuchNeu
+            frm.Show()
+            Ctl(frm, "txtName").Text = "TestNeu"
+            t.Start()
+            Klick(frm, "btnSave")
+            Assert.Equal("Log_TestNeu.mdb", frm.strLogbuchNeu)
+        End Using
+        Assert.Equal(New FileInfo(strOrdner & "\LogVorlage.mdb").Length, New FileInfo(strOrdner & "\Log_TestNeu.mdb").Length)
+    End Sub
+
 End Class
