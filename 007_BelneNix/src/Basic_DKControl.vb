@@ -350,10 +350,6 @@ Public Class DKTools
 
         ' Without Save the new colours last only for this session. The getters read My.Settings on
         ' each call, so later reads see the new values, dimmed when night mode is on.
-        ' Mono speichert Einstellungen, die noch ihren Vorgabewert haben, leer: sie werden vorher gesetzt.
-        For Each v As System.Configuration.SettingsPropertyValue In My.Settings.PropertyValues
-            If v.UsingDefaultValue AndAlso Not v.Property.IsReadOnly Then v.PropertyValue = v.PropertyValue
-        Next
         My.Settings.Save()
 
     End Sub

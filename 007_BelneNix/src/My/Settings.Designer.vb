@@ -26,6 +26,14 @@ Namespace My
     End Sub
 #End If
 #End Region
+
+        'Mono schreibt nie gelesene Werte leer in die user.config; so kommt jeder Wert mit.
+        Public Overrides Sub Save()
+            For Each p As Global.System.Configuration.SettingsProperty In Me.Properties
+                Me(p.Name) = Me(p.Name)
+            Next
+            MyBase.Save()
+        End Sub
         
         Public Shared ReadOnly Property [Default]() As MySettings
             Get
