@@ -22,6 +22,8 @@ CREATE TABLE Allgemein (Name TEXT, Yachtdaten TEXT, Versicherung TEXT, Eigner TE
 CREATE TABLE Polardiagramm (ID INTEGER PRIMARY KEY AUTOINCREMENT, Name TEXT, Laenge DOUBLE, Kommentar TEXT);
 CREATE TABLE Polarpunkte (DiagrammID INTEGER, Nr INTEGER, V_Wind DOUBLE, Phi_Wind DOUBLE, V_Schiff DOUBLE);
 
+-- Allgemein hat genau eine Zeile (Yachtdaten des Logbuchs), die frmService liest und fortschreibt
+INSERT INTO Allgemein DEFAULT VALUES;
 INSERT INTO MSysAbfragen VALUES ('V_GPRMC', 'PARAMETERS Datumauswahl Text; SELECT * FROM GPRMC WHERE Datum = [Datumauswahl] ORDER BY ID');
 INSERT INTO MSysAbfragen VALUES ('V_Nautik', 'PARAMETERS Datumauswahl Text; SELECT * FROM Nautik WHERE Datum = [Datumauswahl] ORDER BY ID');
 INSERT INTO MSysAbfragen VALUES ('V_Wetter', 'PARAMETERS Datumauswahl Text; SELECT * FROM Wetter WHERE Datum = [Datumauswahl] ORDER BY ID');

@@ -149,4 +149,46 @@ Public Class LogbuchTests
         Assert.Equal(New FileInfo(strOrdner & "\LogVorlage.mdb").Length, New FileInfo(strOrdner & "\Log_TestNeu.mdb").Length)
     End Sub
 
+    <Fact>
+    Public Sub FilmStarten_ZeigtAufzeichnungAufDerTagesleiste()
+        oLog.NavStatus = clsLogBuch.enumNavStaus.enGPS
+        Dim datTag As Date = Date.UtcNow.Date
+        ' Aufzeichnung 06:00 bis 12:00; das Logbuch übergibt den Tag mit der Uhrzeit (hier 18:00)
+        oLog.SetNavData(datTag.AddHours(6), 54.0, 10.0, "A", 0, 6, 0, 0, 0, 0, 0, 0)
+        oLog.Speichern = True
+        oLog.SetNavData(datTag.AddHours(12), 54.1, 10.0, "A", 0, 6, 0, 0, 0, 0, 0, 0)
+        oLog.Speichern = False
+        Using frm As New frmFilmStarten(oLog, TeamTools.UTCToDatesetting(datTag.AddHours(18), 1))
+            frm.Show()
+            Dim pan As Control = Ctl(frm, "panFilm")
+            Using bmp As New Bitmap(pan.Width, pan.Height)
+                pan.DrawToBitmap(bmp, New Rectangle(0, 0, bmp.Width, bmp.Height))
+                Dim lokal As Date = TeamTools.UTCToDatesetting(datTag.AddHours(9), 1)
+                Dim x As Integer = CInt(lokal.TimeOfDay.TotalSeconds * pan.Width / 86400)
+                Assert.Equal(Color.ForestGreen.ToArgb, bmp.GetPixel(x, pan.Height \ 2).ToArgb)
+            End Using
+        End Using
+        Assert.Empty(lstFehler)
+    End Sub
+
+    <Fact>
+    Public Sub Service_ZeigtDieYachtdatenDesGewaehltenLogbuchs()
+        Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\DK_Navigation\VistanautLight")
+        elvelix.vistanaut.VistaCore.Path.Init(IO.Path.GetTempPath())
+        Dim strOrdner As String = elvelix.vistanaut.VistaCore.Path.LogbuchRoot
+        File.Copy(Kopie("LogVorlage.mdb"), strOrdner & "\Log_Seestern.mdb", True)
+        File.Copy(Kopie("LogVorlage.mdb"), strOrdner & "\Log_Leer.mdb", True)
+        Databases.LogbuchDB = "Log_Seestern.mdb"
+        Dim r As New clsDatabase.clsRow
+        r.SetFields("Name") : r.SetValues("Seestern") : r.SetTypes(clsDatabase.clsRow.enumTyp.enText)
+        Assert.Equal(1, Databases.dbLogbuch.UpdateRow("Allgemein", "", r))
+        Using frm As New frmService(oLog)
+            frm.Show()
+            Assert.Equal("Seestern", Ctl(frm, "txtName").Text)
+            CType(Ctl(frm, "listLogbuecher"), ListBox).SelectedItem = "Log_Leer.mdb"
+            Assert.Equal("", Ctl(frm, "txtName").Text)
+        End Using
+        Assert.Empty(lstFehler)
+    End Sub
+
 End Class
