@@ -67,8 +67,8 @@ Public Class frmFilmStarten
         Dim posStart, posEnde As Integer
         With panFilm
             For i As Integer = 0 To audtToern.GetUpperBound(0)
-                ' Ticks are 100 ns, so dividing by 10^7 gives seconds since datStart; 06:00 gives
-                ' 21600.
+                ' Ticks are 100 ns, so dividing by 10^7 gives seconds since the start of datStart's
+                ' day; 06:00 gives 21600.
                 lngSekStart = CType((audtToern(i).datStartLokal.Ticks - datStart.Date.Ticks) / (10 ^ 7), Long)
                 lngSekEnde = CType((audtToern(i).datEndeLokal.Ticks - datStart.Date.Ticks) / (10 ^ 7), Long)
                 ' A day's 86400 seconds span the panel width: 21600 s on a 480 px panel gives x =
