@@ -191,4 +191,22 @@ Public Class LogbuchTests
         Assert.Empty(lstFehler)
     End Sub
 
+    <Fact>
+    Public Sub PolardiagrammListe_LoeschtDieGewaehlteZeile()
+        For Each s As String In {"Eins", "Zwei"}
+            Dim oPD As New clsPolarDiagramm(-1, "") With {.strName = s}
+            oPD.Parameter_Add(New clsSegelschiffParam(10))
+            Assert.True(oPD.SaveDB())
+        Next
+        Using frm As New frmPD_Liste(Nothing, "")
+            frm.Show()
+            Assert.True(Ctl(frm, "btnDelete").Enabled)
+            MainTests.Antworte("Button1")
+            Klick(frm, "btnDelete")
+            Dim grd As C1FlexGrid = CType(Ctl(frm, "grd"), C1FlexGrid)
+            Assert.Equal({2, "Zwei"}, {grd.Rows.Count, grd(1, 0)})
+        End Using
+        Assert.Empty(lstFehler)
+    End Sub
+
 End Class

@@ -471,6 +471,8 @@ Namespace C1.Win.C1FlexGrid
 
         Friend Sub PruefeCursor()
             If intRow >= oRows.Count Then intRow = If(oRows.Count > oRows.Fixed, oRows.Count - 1, -1)
+            ' Kommen Zeilen in ein Raster ohne Cursor, steht er auf der ersten Datenzeile
+            If intRow = -1 AndAlso oRows.Count > oRows.Fixed Then intRow = oRows.Fixed
             If intCol >= oCols.Count Then intCol = oCols.Count - 1
             Invalidate()
         End Sub
