@@ -153,13 +153,4 @@ Public Class DatabaseTests
         Assert.Empty(lstFehler)
     End Sub
 
-    <Fact>
-    Public Sub NurLesend_SchreibenScheitert()
-        ' wie Databases.Init die Kartendatenbank öffnet
-        Dim db As New clsDatabase(Datei("Vistanaut.mdb"), Datei("ynp3.mdw"), "dbuser", "<DB_PASSWORD>", True)
-        Assert.False(db.InsertRow("Katalog", Zeile("KatalogNr", 1, "KatalogName", "Ostsee")))
-        Assert.Equal(0, db.GetDataset("SELECT * FROM Katalog").Tables(0).Rows.Count)
-        Assert.Empty(lstFehler)
-    End Sub
-
 End Class

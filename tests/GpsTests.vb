@@ -182,4 +182,28 @@ Public Class ChartImportTests
             Next
         End Try
     End Sub
+
+    <Fact>
+    Public Sub Katalogkarten_TragenDieKachelgroesseEin()
+        Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "/DK_Navigation/VistanautLight")
+        elvelix.vistanaut.VistaCore.Path.Init(Path.GetTempPath())
+        Directory.CreateDirectory(elvelix.vistanaut.VistaCore.Path.Karten)
+        Dim strKachel As String = elvelix.vistanaut.VistaCore.Path.Karten & "/KK000001.bmp"
+        Using bmp As New Bitmap(256, 128), fs As FileStream = File.Create(strKachel) : bmp.Save(fs, Imaging.ImageFormat.Bmp) : End Using
+        Dim strDB As String = LogbuchTests.Kopie("Vistanaut.mdb")
+        Sql(strDB, "INSERT INTO Karten (KartenName, GesamtKartenname, Massstab, GroesseXinPix, GroesseYinPix, KarteAktiv) VALUES ('KK000001.bmp', 'KK', 50000, 0, 0, TRUE)",
+            "INSERT INTO Katalog VALUES (77, 'Kachel', '', 'KK000001.bmp')")
+        Dim dbKarten As TeamKernel.clsDatabase = elvelix.vistanaut.VistaCore.Databases.dbKarten
+        Try
+            ' geöffnet wie in Databases.Init ("Share Deny None", bei Jet Lesen und Schreiben)
+            elvelix.vistanaut.VistaCore.Databases.dbKarten = New TeamKernel.clsDatabase(strDB, "", "", "", True)
+            Assert.True(elvelix.vistanaut.ChartImport.cChartImport.Update_Katalogkarten())
+            elvelix.vistanaut.VistaCore.Databases.dbKarten.CloseConnection()
+            Assert.Equal(256, CInt(Wert(strDB, "SELECT GroesseXinPix FROM Karten WHERE KartenName = 'KK000001.bmp'")))
+        Finally
+            elvelix.vistanaut.VistaCore.Databases.dbKarten = dbKarten
+            File.Delete(strKachel)
+        End Try
+    End Sub
+
 End Class

@@ -21,7 +21,8 @@ Namespace System.Data.OleDb
         End Sub
 
 #Region "Verbindungszeichenfolge"
-        ' Jet-Schlüssel: Data Source ist die Datei, Mode=Read oder Mode ohne "Write" öffnet nur lesend.
+        ' Jet-Schlüssel: Data Source ist die Datei, Mode=Read (ohne Write) öffnet nur lesend;
+        ' wie bei Jet ist "Share Deny None" allein (ohne Read/Write) Lesen und Schreiben.
         ' User ID, Password, Jet OLEDB:System database und Sperroptionen haben in SQLite kein Gegenstück.
         Public Overrides Property ConnectionString As String
             Get
@@ -39,8 +40,9 @@ Namespace System.Data.OleDb
                     Select Case strTeil.Substring(0, i).Trim().ToLowerInvariant()
                         Case "data source" : strDatei = strWert
                         Case "mode"
-                            blnNurLesen = strWert.IndexOf("Write", StringComparison.OrdinalIgnoreCase) < 0 AndAlso
-                                          strWert.IndexOf("Exclusive", StringComparison.OrdinalIgnoreCase) < 0
+                            Dim astrMode() As String = strWert.Split("|"c).Select(Function(m) m.Trim()).ToArray()
+                            blnNurLesen = astrMode.Contains("Read", StringComparer.OrdinalIgnoreCase) AndAlso
+                                          Not astrMode.Contains("Write", StringComparer.OrdinalIgnoreCase)
                     End Select
                 Next
             End Set
