@@ -15,6 +15,8 @@ Public Class HafenTests
                                    lstFehler.Add(ex.Message)
                                    Return False
                                End Function
+        IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\DK_Navigation\VistanautLight")
+        Path.Init(IO.Path.GetTempPath())
         Databases.dbHafenhandbuch = New clsDatabase(LogbuchTests.Kopie("HafHabu.mdb"))
         Databases.dbDetailPlan = New clsDatabase(LogbuchTests.Kopie("DetPlan.mdb"))
     End Sub
@@ -79,6 +81,56 @@ Public Class HafenTests
             grd.Row = grd.FindRow("Nord", 0, 1, False, True, False)
             LogbuchTests.Klick(frm, "btnZurKarte")
             Assert.Equal(54.5!, frm.sngBgRet)
+        End Using
+        Assert.Empty(lstFehler)
+    End Sub
+
+    Private Shared Sub Bild(ByVal strDatei As String, ByVal fmt As Imaging.ImageFormat)
+        Using bmp As New Bitmap(40, 30, If(fmt Is Imaging.ImageFormat.Bmp, Imaging.PixelFormat.Format8bppIndexed, Imaging.PixelFormat.Format24bppRgb)), ms As New IO.MemoryStream
+            bmp.Save(ms, fmt)
+            IO.File.WriteAllBytes(strDatei, ms.ToArray)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Hafenfoto_AlsJpeg_ImDetailfenster()
+        Bild(Path.Photos & "\hafen.jpg", Imaging.ImageFormat.Jpeg)
+        Databases.dbHafenhandbuch.ExecuteCommand("INSERT INTO hafen1 (Hafenname, Hafenbild, BreiteDir, hbreitegrad, hbreiteminuten, LaengeDir, hlaengegrad, hlaengeminuten) " &
+                                                  "VALUES ('Kiel', 'hafen.jpg', 'N', 54, 20, 'E', 10, 10)")
+        Dim strGezeigt As String = ""
+        ' Schließt das Fotofenster oder die Fehlermeldung, je nachdem, was erscheint
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               Dim f As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) (x.GetType.Name = "frmDetails" OrElse x.GetType.Name = "frmDialog") AndAlso x.Visible)
+                               If f Is Nothing Then Exit Sub
+                               t.Stop()
+                               strGezeigt = f.GetType.Name
+                               f.BeginInvoke(New MethodInvoker(Sub() f.Close()))
+                           End Sub
+        Using frm As New frmHafenhandbuch(10, 54)
+            frm.Show()
+            Assert.True(LogbuchTests.Ctl(frm, "btnFoto").Visible)
+            t.Start()
+            LogbuchTests.Klick(frm, "btnFoto")
+        End Using
+        t.Dispose()
+        Assert.Equal("frmDetails", strGezeigt)
+        Assert.Empty(lstFehler)
+    End Sub
+
+    <Fact>
+    Public Sub Detailplan_MitInfoUndBild_KnoepfeUndPositionFrei()
+        Bild(Path.Detailplaene & "\hg.bmp", Imaging.ImageFormat.Bmp)
+        Databases.dbDetailPlan.ExecuteCommand("INSERT INTO detail1 (DetailKarteName, DetailBezeichnung, DetailHintergrundBild, DetailFoto1, DetailInfo, DetailBreiteDir, DetailBreiteGrad, DetailLaengeDir, DetailLaengeGrad, DetailPositionAnzeigen) " &
+                                               "VALUES ('plan.bmp', 'Schlei', 'hg.bmp', 'f1.jpg', 'Ansteuerung über die Tonne', 'N', 54.67, 'E', 10.03, 1)")
+        Using frm As New frmDetPlan(10, 54)
+            frm.Show()
+            Dim panText As Control = LogbuchTests.Ctl(frm, "panInfoText"), panBild As Control = LogbuchTests.Ctl(frm, "panInfo")
+            Assert.True(panText.Visible AndAlso panBild.Visible)
+            For Each s In {"panButtons", "lblBreite", "lblLaenge"}
+                Dim r As Rectangle = LogbuchTests.Ctl(frm, s).Bounds
+                Assert.False(r.IntersectsWith(panText.Bounds) OrElse r.IntersectsWith(panBild.Bounds), s)
+            Next
         End Using
         Assert.Empty(lstFehler)
     End Sub

@@ -510,9 +510,10 @@ Public Class cTGFLoader
             'LOAD BMP
             If intTF = 0 Then
                 Try
-                    ' Other formats are handed straight to Image.FromFile without any palette
+                    ' Other formats are handed straight to System.Drawing without any palette
                     ' conversion.
-                    texTemp = System.Drawing.Image.FromFile(strFilename)
+                    ' Über einen Datenstrom gelesen: libgdiplus liest den Pfad selbst und kennt MONO_IOMAP nicht
+                    texTemp = System.Drawing.Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(strFilename)))
                 Catch ex As Exception
                     Return Nothing
                 End Try
