@@ -18,16 +18,6 @@ CREATE TABLE Nachbarn (ID INTEGER, Karte TEXT COLLATE NOCASE, A TEXT, B TEXT, C 
   A_ID INTEGER, B_ID INTEGER, C_ID INTEGER, D_ID INTEGER, E_ID INTEGER, F_ID INTEGER, G_ID INTEGER, H_ID INTEGER);
 CREATE INDEX Nachbarn_Karte ON Nachbarn (Karte);
 
--- 7x7-Umgebung als eigene Tabelle (cEngine liest sie nur)
-CREATE TABLE Umgebung7 (KartenName TEXT COLLATE NOCASE,
-  O3L3 TEXT, O3L2 TEXT, O3L1 TEXT, O3MM TEXT, O3R1 TEXT, O3R2 TEXT, O3R3 TEXT,
-  O2L3 TEXT, O2L2 TEXT, O2L1 TEXT, O2MM TEXT, O2R1 TEXT, O2R2 TEXT, O2R3 TEXT,
-  O1L3 TEXT, O1L2 TEXT, O1L1 TEXT, O1MM TEXT, O1R1 TEXT, O1R2 TEXT, O1R3 TEXT,
-  MML3 TEXT, MML2 TEXT, MML1 TEXT, MMR1 TEXT, MMR2 TEXT, MMR3 TEXT,
-  U1L3 TEXT, U1L2 TEXT, U1L1 TEXT, U1MM TEXT, U1R1 TEXT, U1R2 TEXT, U1R3 TEXT,
-  U2L3 TEXT, U2L2 TEXT, U2L1 TEXT, U2MM TEXT, U2R1 TEXT, U2R2 TEXT, U2R3 TEXT,
-  U3L3 TEXT, U3L2 TEXT, U3L1 TEXT, U3MM TEXT, U3R1 TEXT, U3R2 TEXT, U3R3 TEXT);
-
 -- Kataloge, deren Referenzkachel als aktive Karte vorhanden ist
 INSERT INTO MSysAbfragen VALUES ('V_Katalog',
  'SELECT Katalog.* FROM Katalog WHERE KatalogRef IN (SELECT KartenName FROM Karten WHERE KarteAktiv = True) ORDER BY KatalogNr');
@@ -48,3 +38,27 @@ INSERT INTO MSysAbfragen VALUES ('Umgebung',
   FROM (((((((Nachbarn AS n LEFT JOIN Nachbarn AS na ON na.Karte = n.A) LEFT JOIN Nachbarn AS nb ON nb.Karte = n.B)
     LEFT JOIN Nachbarn AS nc ON nc.Karte = n.C) LEFT JOIN Nachbarn AS nd ON nd.Karte = n.D) LEFT JOIN Nachbarn AS ne ON ne.Karte = n.E)
     LEFT JOIN Nachbarn AS nf ON nf.Karte = n.F) LEFT JOIN Nachbarn AS ng ON ng.Karte = n.G) LEFT JOIN Nachbarn AS nh ON nh.Karte = n.H');
+
+-- 7x7-Umgebung einer Kachel: Nachbarn bis zum dritten Ring, jeder Schritt von der Mitte aus erst schräg, dann gerade
+INSERT INTO MSysAbfragen VALUES ('Umgebung7',
+ 'SELECT n.Karte AS KartenName, no2l2.H AS O3L3, no2l1.H AS O3L2, no2mm.H AS O3L1, no2mm.A AS O3MM, no2mm.B AS O3R1,
+    no2r1.B AS O3R2, no2r2.B AS O3R3, no1l2.H AS O2L3, no1l1.H AS O2L2, no1mm.H AS O2L1, no1mm.A AS O2MM,
+    no1mm.B AS O2R1, no1r1.B AS O2R2, no1r2.B AS O2R3, nmml2.H AS O1L3, nmml1.H AS O1L2, n.H AS O1L1, n.A AS O1MM,
+    n.B AS O1R1, nmmr1.B AS O1R2, nmmr2.B AS O1R3, nmml2.G AS MML3, nmml1.G AS MML2, n.G AS MML1, n.C AS MMR1,
+    nmmr1.C AS MMR2, nmmr2.C AS MMR3, nmml2.F AS U1L3, nmml1.F AS U1L2, n.F AS U1L1, n.E AS U1MM, n.D AS U1R1,
+    nmmr1.D AS U1R2, nmmr2.D AS U1R3, nu1l2.F AS U2L3, nu1l1.F AS U2L2, nu1mm.F AS U2L1, nu1mm.E AS U2MM,
+    nu1mm.D AS U2R1, nu1r1.D AS U2R2, nu1r2.D AS U2R3, nu2l2.F AS U3L3, nu2l1.F AS U3L2, nu2mm.F AS U3L1,
+    nu2mm.E AS U3MM, nu2mm.D AS U3R1, nu2r1.D AS U3R2, nu2r2.D AS U3R3
+  FROM (((((((((((((((((((((((Nachbarn AS n LEFT JOIN Nachbarn AS no1l1 ON no1l1.Karte = n.H)
+    LEFT JOIN Nachbarn AS no1mm ON no1mm.Karte = n.A) LEFT JOIN Nachbarn AS no1r1 ON no1r1.Karte = n.B)
+    LEFT JOIN Nachbarn AS nmml1 ON nmml1.Karte = n.G) LEFT JOIN Nachbarn AS nmmr1 ON nmmr1.Karte = n.C)
+    LEFT JOIN Nachbarn AS nu1l1 ON nu1l1.Karte = n.F) LEFT JOIN Nachbarn AS nu1mm ON nu1mm.Karte = n.E)
+    LEFT JOIN Nachbarn AS nu1r1 ON nu1r1.Karte = n.D) LEFT JOIN Nachbarn AS no2l2 ON no2l2.Karte = no1l1.H)
+    LEFT JOIN Nachbarn AS no2l1 ON no2l1.Karte = no1mm.H) LEFT JOIN Nachbarn AS no2mm ON no2mm.Karte = no1mm.A)
+    LEFT JOIN Nachbarn AS no2r1 ON no2r1.Karte = no1mm.B) LEFT JOIN Nachbarn AS no2r2 ON no2r2.Karte = no1r1.B)
+    LEFT JOIN Nachbarn AS no1l2 ON no1l2.Karte = nmml1.H) LEFT JOIN Nachbarn AS no1r2 ON no1r2.Karte = nmmr1.B)
+    LEFT JOIN Nachbarn AS nmml2 ON nmml2.Karte = nmml1.G) LEFT JOIN Nachbarn AS nmmr2 ON nmmr2.Karte = nmmr1.C)
+    LEFT JOIN Nachbarn AS nu1l2 ON nu1l2.Karte = nmml1.F) LEFT JOIN Nachbarn AS nu1r2 ON nu1r2.Karte = nmmr1.D)
+    LEFT JOIN Nachbarn AS nu2l2 ON nu2l2.Karte = nu1l1.F) LEFT JOIN Nachbarn AS nu2l1 ON nu2l1.Karte = nu1mm.F)
+    LEFT JOIN Nachbarn AS nu2mm ON nu2mm.Karte = nu1mm.E) LEFT JOIN Nachbarn AS nu2r1 ON nu2r1.Karte = nu1mm.D)
+    LEFT JOIN Nachbarn AS nu2r2 ON nu2r2.Karte = nu1r1.D');

@@ -43,18 +43,23 @@ Public Class EngineTests
     Private Function NeueEngine() As cEngine
         Databases.dbKarten = New clsDatabase(Datei("Vistanaut.mdb"))
         Databases.dbWPRouten = New clsDatabase(Datei("WPundRouten.mdb"))
+        Return Neustart()
+    End Function
+
+    ''' <summary>Engine auf den vorhandenen Datenbanken, wie beim nächsten Programmstart.</summary>
+    Private Function Neustart() As cEngine
         Return New cEngine("", "", strDir, New Panel With {.Size = New Size(800, 600)})
     End Function
 
-    ''' <summary>Eine Mercator-Kachel T1.BMP (256 x 256) bei 10..10,1 Ost / 54..54,1 Nord.</summary>
-    Private Sub KachelAnlegen()
+    ''' <summary>Eine Mercator-Kachel (256 x 256), 0,1° breit ab dblOst, 54..54,1 Nord.</summary>
+    Private Sub KachelAnlegen(Optional ByVal strName As String = "T1", Optional ByVal dblOst As Double = 10)
         Using bmp As New Bitmap(256, 256)
-            bmp.Save(IO.Path.Combine(strDir, "T1.BMP"), Imaging.ImageFormat.Bmp)
+            bmp.Save(IO.Path.Combine(strDir, strName & ".BMP"), Imaging.ImageFormat.Bmp)
         End Using
-        Databases.dbKarten.ExecuteCommand("INSERT INTO Karten (KartenName, GesamtKartenname, Projektion, Massstab, Masszahl, Aufloesung, " &
+        Databases.dbKarten.ExecuteCommand(String.Format(Globalization.CultureInfo.InvariantCulture, "INSERT INTO Karten (KartenName, GesamtKartenname, Projektion, Massstab, Masszahl, Aufloesung, " &
             "GeoLaengeOL, GeoBreiteOL, GeoLaengeUR, GeoBreiteUR, GeoLaengeOL_Nav, GeoBreiteOL_Nav, GeoLaengeUR_Nav, GeoBreiteUR_Nav, " &
-            "GradProPixelWO, KonstKO, GroesseXinPix, GroesseYinPix) VALUES ('T1.BMP', 'Test', 'MERCATOR', 50000, 50, 50, " &
-            "10, 54.1, 10.1, 54, 10, 54.1, 10.1, 54, 0.000390625, 4.42, 256, 256)")
+            "GradProPixelWO, KonstKO, GroesseXinPix, GroesseYinPix) VALUES ('{0}.BMP', 'Test', 'MERCATOR', 50000, 50, 50, " &
+            "{1}, 54.1, {2}, 54, {1}, 54.1, {2}, 54, 0.000390625, 4.42, 256, 256)", strName, dblOst, dblOst + 0.1))
     End Sub
 
     <Fact>
@@ -103,8 +108,23 @@ Public Class EngineTests
         Assert.False(oZone.Contains(pAus.x, pAus.y))
         Assert.Equal(10.08!, oZone.OR.x, 4)
         Assert.True(oZone.SaveDB())
-        Assert.Equal(1, oEngine.Alarmzonen.LoadDB())
-        Assert.True(oEngine.Alarmzonen(0).Aktiv)
+        With Neustart().Alarmzonen
+            Assert.Equal(1, .Anzahl)
+            Assert.Equal(3, .AlarmZone_ByIndex(0).AnzahlPunkte)
+        End With
+        Assert.Empty(lstFehler)
+    End Sub
+
+    <Fact>
+    Public Sub Kacheln256_NachbarkachelWirdMitGeladen()
+        Dim oEngine As cEngine = NeueEngine()
+        KachelAnlegen() : KachelAnlegen("T2", 10.1)
+        ' die Nachbarn trägt der Kartenimport so ein
+        Databases.dbKarten.ExecuteCommand("INSERT INTO Nachbarn (Karte, C) VALUES ('T1.BMP', 'T2.BMP')")
+        Databases.dbKarten.ExecuteCommand("INSERT INTO Nachbarn (Karte, G) VALUES ('T2.BMP', 'T1.BMP')")
+        Assert.True(oEngine.setReferencePos(New cGeoPos(10.05, 54.05), "T1.BMP"))
+        Assert.Equal(10.2!, oEngine.MapRegionGeoUR.x, 3)
+        Assert.True(oEngine.isPositioninMap(New cGeoPos(10.15, 54.05)))
         Assert.Empty(lstFehler)
     End Sub
 
@@ -143,7 +163,7 @@ Public Class EngineTests
         Assert.Equal(0, cPunkt.LoadDB(aWP, -1, True, True, New cGeoPos(10.125, 54.15), 4))
 
         Assert.True(oEngine.Textmarkierungen.AddNew(New cGeoPos(10.1, 54.1), "Tonne"))
-        Assert.Equal(1, oEngine.Textmarkierungen.LoadDB())
+        Assert.Equal(1, Neustart().Textmarkierungen.Anzahl)
         Assert.Empty(lstFehler)
     End Sub
 

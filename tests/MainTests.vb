@@ -39,8 +39,8 @@ Public Class MainStart
         blnNeu = Path.IsNewInstallation
         blnDateien = Path.CheckFiles()
         ' Kachel VNMAIN (10..10,1 Ost / 54..54,1 Nord) im Katalog "Testbucht", in der Kartendatenbank dieses Tests
-        Using bmp As New Bitmap(256, 256)
-            bmp.Save(Path.Karten & "\VNMAIN.BMP", Imaging.ImageFormat.Bmp)
+        Using bmp As New Bitmap(256, 256), fs As IO.FileStream = IO.File.Create(Path.Karten & "\VNMAIN.BMP")
+            bmp.Save(fs, Imaging.ImageFormat.Bmp)
         End Using
         With DB("Vistanaut.mdb")
             .ExecuteCommand("INSERT INTO Karten (KartenName, GesamtKartenname, Projektion, Massstab, Masszahl, Aufloesung, GeoLaengeOL, GeoBreiteOL, GeoLaengeUR, GeoBreiteUR, " &

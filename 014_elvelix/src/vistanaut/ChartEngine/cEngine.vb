@@ -156,6 +156,9 @@ Namespace vistanaut.ChartEngine
 			oAlarmzonen = New cAlarmZone_List(Me)
 			oAISSchiffe = New cAISSchiff_List(Me)
 			oWetter = New cWetter(Me)
+			' gespeicherte Textmarkierungen und Alarmzonen aus WPundRouten.mdb
+			oTextmarkierungen.LoadDB()
+			oAlarmzonen.LoadDB()
 
 			' ** Ereignisse des Steuerelements
 			AddHandler ctlView.Paint, AddressOf Ctl_Paint
