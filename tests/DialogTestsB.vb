@@ -221,8 +221,13 @@ Public Class DialogTestsB
 
         Dim oRoute As New cRoute
         oRoute.Add(New cGeoPos(10, 54)) : oRoute.Add(New cGeoPos(10.1, 54)) : oRoute.Add(New cGeoPos(10.1, 54.1))
+        Dim datStart As Date
         Using frm As New frmRoutenOptParam(oRoute, Nothing)
             frm.Show()
+            ' Startzeit: beim Verlassen des Feldes wird der gezeigte Text übernommen, die Uhrzeit bleibt
+            Dim datEdit As DateEdit_DK = CType(C(frm, "datStart"), DateEdit_DK)
+            datStart = CDate(datEdit.Value)
+            datEdit.ValidateText()
             CType(C(frm, "chkWindConst"), CheckBox).Checked = True
             CType(C(frm, "nudPhiWind"), NumericUpDown).Value = 180
             CType(C(frm, "nudVWind"), NumericUpDown).Value = 10
@@ -230,6 +235,7 @@ Public Class DialogTestsB
             Assert.Equal(DialogResult.OK, frm.DialogResult)
         End Using
         Assert.True(oRoute.OptimalTrack.blnConstantWind)
+        Assert.Equal(datStart.ToString("g"), oRoute.OptimalTrack.datStartDate.ToString("g"))
         Dim intPunkte As Integer = oRoute.OptimalTrack.aoPkt.Length
         Assert.True(intPunkte >= 3)
         Using frm As New frmRoutenOptmierung(oRoute, Nothing)

@@ -209,7 +209,7 @@ Namespace C1.Win.C1Input
         End Function
 
         Protected Overrides Function Zeigen(ByVal oWert As Object) As String
-            Return CDate(oWert).ToString("d", CultureInfo.CurrentCulture)
+            Return CDate(oWert).ToString("g", CultureInfo.CurrentCulture)
         End Function
     End Class
 
