@@ -7,6 +7,7 @@ Imports elvelix.vistanaut.GPS
 Imports elvelix.vistanaut.VistaCore
 Imports elvelix.vistanaut.Vistanaut
 Imports IO = System.IO
+Imports Tests.MainTests
 
 ' Tests der Dialoge aus 012: Routen, Wegpunkte, Alarmzonen, Textmarkierungen, AIS-Liste, Position, RWK.
 ' Jeder Dialog wird modal geöffnet wie vom Hauptfenster und über einen Timer bedient.
@@ -104,14 +105,6 @@ Public Class DialogTestsA
         Return New Resources.ResourceManager("elvelix.vistanaut.Vistanaut.Resources", GetType(frmRouten).Assembly).GetString(strName)
     End Function
 
-    Private Shared Function Ctl(Of T As Control)(ByVal f As Form, ByVal strName As String) As T
-        Return CType(f.Controls.Find(strName, True)(0), T)
-    End Function
-
-    Private Shared Sub Klick(ByVal f As Form, ByVal strName As String)
-        Ctl(Of Button)(f, strName).PerformClick()
-    End Sub
-
     Private Shared Function Zeile(ByVal grd As Grid_DK, ByVal strText As String, Optional ByVal intCol As Integer = 0) As Integer
         Return grd.FindRow(strText, grd.Rows.Fixed, intCol, False, True, False)
     End Function
@@ -152,8 +145,7 @@ Public Class DialogTestsA
 
     <Fact>
     Public Sub Routen_LadenUmkehrenDruckenLoeschen()
-        IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\DK_Navigation\VistanautLight")
-        Path.Init(strDir)
+        LogbuchTests.Benutzerordner(strDir)
         Route("Belt", 10.5, 54.2, 11, 54.6).SaveDB(False)
         Route("Ostsee", 10.5, 54.2, 11, 54.6, 11.5, 54.4).SaveDB(False)
         Dim frm As New frmRouten(frmRouten.enumTyp.enLoad, oEngine.Route, Nothing, oEngine, Nothing)

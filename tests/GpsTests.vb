@@ -121,9 +121,7 @@ Public Class ChartImportTests
 
     <Fact>
     Public Sub Import_DKSatz_UebernimmtZeilenUndDateien()
-        Dim strDocs As String = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
-        Directory.CreateDirectory(strDocs & "/DK_Navigation/VistanautLight")
-        elvelix.vistanaut.VistaCore.Path.Init(Path.GetTempPath())
+        LogbuchTests.Benutzerordner()
         Dim astrDB() As String = {elvelix.vistanaut.VistaCore.Path.DB_HafenHabu, elvelix.vistanaut.VistaCore.Path.DB_DetailPlan, elvelix.vistanaut.VistaCore.Path.DB_Karten, elvelix.vistanaut.VistaCore.Path.DB_WPRouten}
         For Each s In astrDB.Where(Function(d) File.Exists(d)) : File.Move(s, s & ".testbak") : Next
         Dim strSatz As String = Path.Combine(Path.GetTempPath(), "vn_cd_" & Guid.NewGuid.ToString("N"))
@@ -185,8 +183,7 @@ Public Class ChartImportTests
 
     <Fact>
     Public Sub Katalogkarten_TragenDieKachelgroesseEin()
-        Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "/DK_Navigation/VistanautLight")
-        elvelix.vistanaut.VistaCore.Path.Init(Path.GetTempPath())
+        LogbuchTests.Benutzerordner()
         Directory.CreateDirectory(elvelix.vistanaut.VistaCore.Path.Karten)
         Dim strKachel As String = elvelix.vistanaut.VistaCore.Path.Karten & "/KK000001.bmp"
         Using bmp As New Bitmap(256, 128), fs As FileStream = File.Create(strKachel) : bmp.Save(fs, Imaging.ImageFormat.Bmp) : End Using

@@ -15,8 +15,7 @@ Public Class HafenTests
                                    lstFehler.Add(ex.Message)
                                    Return False
                                End Function
-        IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\DK_Navigation\VistanautLight")
-        Path.Init(IO.Path.GetTempPath())
+        LogbuchTests.Benutzerordner()
         Databases.dbHafenhandbuch = New clsDatabase(LogbuchTests.Kopie("HafHabu.mdb"))
         Databases.dbDetailPlan = New clsDatabase(LogbuchTests.Kopie("DetPlan.mdb"))
     End Sub

@@ -34,6 +34,12 @@ Public Class LogbuchTests
         Return strKopie
     End Function
 
+    ''' <summary>Benutzerordner wie nach dem ersten Start (kein Willkommensfenster); Path.Init auf strApp</summary>
+    Friend Shared Sub Benutzerordner(Optional ByVal strApp As String = Nothing)
+        Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\DK_Navigation\VistanautLight")
+        elvelix.vistanaut.VistaCore.Path.Init(If(strApp, IO.Path.GetTempPath()))
+    End Sub
+
     Friend Shared Function Ctl(ByVal frm As Form, ByVal strName As String) As Control
         Return frm.Controls.Find(strName, True)(0)
     End Function
@@ -126,8 +132,7 @@ Public Class LogbuchTests
 
     <Fact>
     Public Sub NeuesLogbuch_IstKopieDerVorlage()
-        Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\DK_Navigation\VistanautLight")
-        elvelix.vistanaut.VistaCore.Path.Init(IO.Path.GetTempPath())
+        Benutzerordner()
         Dim strOrdner As String = elvelix.vistanaut.VistaCore.Path.LogbuchRoot
         File.Copy(Kopie("LogVorlage.mdb"), strOrdner & "\LogVorlage.mdb", True)
         File.Delete(strOrdner & "\Log_TestNeu.mdb")
@@ -173,8 +178,7 @@ Public Class LogbuchTests
 
     <Fact>
     Public Sub Service_ZeigtDieYachtdatenDesGewaehltenLogbuchs()
-        Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\DK_Navigation\VistanautLight")
-        elvelix.vistanaut.VistaCore.Path.Init(IO.Path.GetTempPath())
+        Benutzerordner()
         Dim strOrdner As String = elvelix.vistanaut.VistaCore.Path.LogbuchRoot
         File.Copy(Kopie("LogVorlage.mdb"), strOrdner & "\Log_Seestern.mdb", True)
         File.Copy(Kopie("LogVorlage.mdb"), strOrdner & "\Log_Leer.mdb", True)
