@@ -274,6 +274,30 @@ Public Class DialogTestsA
     End Sub
 
     <Fact>
+    Public Sub OhneKatalog_WegpunktDannMOB_MOBNachNeustartDa()
+        ' frische Installation: kein Kartensatz, also kein Katalog gewählt
+        Databases.dbKarten.ExecuteCommand("DELETE FROM Katalog")
+        Databases.dbKarten.OpenConnection() : cKatalog.CollectionFromDatabase()
+        oEngine.Wegpunkt.Position = New cGeoPos(10.5, 54.5)
+        Dim oNeu As cEngine = Nothing, blnMOB As Boolean
+        Dialog(Of frmWegpunkt)(Sub() Call New frmWegpunkt(frmWegpunkt.enumTyp.enSave, oEngine.Wegpunkt, oEngine, Nothing).ShowDialog(),
+            Sub(f)
+                Assert.Equal("??", Ctl(Of Label)(f, "lblKatalog").Text)
+                Ctl(Of TextBox)(f, "txtName").Text = "Boje"
+                Klick(f, "btnSave")
+                Assert.Equal(DialogResult.OK, f.DialogResult)
+                ' wie BtnMOB_Click, dann der nächste Start: die Frage nach dem MOB-Punkt wird mit Ja beantwortet
+                oEngine.Wegpunkt.Aktiv = True : oEngine.Wegpunkt.MOB = True : oEngine.Wegpunkt.Name = "MOB"
+                Assert.True(oEngine.Wegpunkt.SaveDB())
+                oNeu = New cEngine("", "", strDir, New Panel With {.Size = New Size(800, 600)})
+                blnMOB = oNeu.Load_MOBWP()
+            End Sub)
+        Assert.True(blnMOB)
+        Assert.Equal("MOB", oNeu.Wegpunkt.Name)
+        Assert.Empty(lstFehler)
+    End Sub
+
+    <Fact>
     Public Sub Alarmzonen_SpeichernListeKarteLoeschen()
         oEngine.Alarmzonen.EditIndex = oEngine.Alarmzonen.AddNew()
         For Each p In {New cGeoPos(10.02, 54.02), New cGeoPos(10.08, 54.04), New cGeoPos(10.04, 54.08)}

@@ -83,6 +83,30 @@ Public Class GpsTests
     End Sub
 
     <Fact>
+    Public Sub VTG_OhneMagnetischenKurs_GibtKeineMissweisung()
+        Dim conv As New clsNMEAConverter, oNav As New clsGPS.clsNavData, strRest As String = ""
+        conv.Convert("$GPVTG,45.0,T,,M,5.0,N,9.3,K,A*33" & vbCrLf, False, oNav, New clsGPS.clsSatState, strRest)
+        Assert.Equal(45.0, oNav.oKueg.Value, 3)
+        Assert.Equal(0.0, oNav.oMagnVar.Value, 3)
+        conv.Convert("$GPVTG,45.0,T,42.5,M,5.0,N,9.3,K,A*2E" & vbCrLf, False, oNav, New clsGPS.clsSatState, strRest)
+        Assert.Equal(2.5, oNav.oMagnVar.Value, 3)
+    End Sub
+
+    <Fact>
+    Public Sub GPSTyp_GiltNachNeustartAusDenEinstellungen()
+        ComOrdner("")
+        Dim intAlt As Integer = elvelix.vistanaut.Config.clsDaten.GPSTyp
+        elvelix.vistanaut.Config.clsDaten.GPSTyp = clsGPSTyp.enumGPSTyp.Garmin
+        Dim gps As New clsGPS()
+        Try
+            Assert.Equal(clsGPSTyp.enumGPSTyp.Garmin, gps.GPSTyp)
+        Finally
+            gps.Dispose()
+            elvelix.vistanaut.Config.clsDaten.GPSTyp = intAlt
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Route_WirdAlsWPLundRTEAnPortGeschrieben()
         Dim strDir As String = ComOrdner(String.Concat(Enumerable.Repeat(RMC & vbCrLf, 40)))
         Dim gps As New clsGPS("COM7", 38400, "-1", 4800)

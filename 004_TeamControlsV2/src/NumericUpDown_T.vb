@@ -41,7 +41,7 @@ Public Class NumericUpDown_T
         MyBase.OnEnabledChanged(e)
     End Sub
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        If Not pan Is Nothing Then
+        If disposing AndAlso Not pan Is Nothing Then
             pan.Dispose()
             cBtnUp.Dispose()
             cBtnDown.Dispose()

@@ -320,10 +320,12 @@ Public Class frmWegpunkt
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         If oWegpunkt Is Nothing Then Exit Sub
         oWegpunkt.Name = txtName.Text
-        ' Overwrites the point's catalog with the current selection. The dialog stays open when
-        ' SaveDB returns False.
-        oWegpunkt.KatalogName = cKatalog.Auswahl.Name
-        oWegpunkt.KatalogNr = cKatalog.Auswahl.Nummer
+        ' Overwrites the point's catalog with the current selection, if there is one. The dialog
+        ' stays open when SaveDB returns False.
+        If cKatalog.Auswahl IsNot Nothing Then
+            oWegpunkt.KatalogName = cKatalog.Auswahl.Name
+            oWegpunkt.KatalogNr = cKatalog.Auswahl.Nummer
+        End If
         If oWegpunkt.SaveDB Then Me.DialogResult = DialogResult.OK
     End Sub
 

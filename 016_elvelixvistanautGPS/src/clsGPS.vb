@@ -557,6 +557,7 @@ Public Class clsGPS
         ' Port instanziieren
         oPortGPS = New clsPort(Config.clsDaten.GPSPortName, Config.clsDaten.GPSBaudrate)
         oPortAIS = New clsPort(Config.clsDaten.AISPortName, Config.clsDaten.AISBaudrate)
+        enGPSTyp = DirectCast(Config.clsDaten.GPSTyp, clsGPSTyp.enumGPSTyp)
 
         ' Datasource
         intTrack_ID = -1

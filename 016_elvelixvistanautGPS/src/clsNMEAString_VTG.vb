@@ -76,8 +76,8 @@ Public Class clsNMEAString_VTG
             Me.oVueg.ValueFromString = strStrings(5)
             Me.oMagnVar.Value = 0
             ' Variation is true minus magnetic course, so 141.8 - 145.0 = -3.2. It stays 0 unless
-            ' the unit letters T and M are both present.
-            If strStrings(2) = "T" And strStrings(4) = "M" Then
+            ' the unit letters T and M and the magnetic course are all present.
+            If strStrings(2) = "T" And strStrings(4) = "M" And strStrings(3) <> "" Then
                 'MagnVar erst einmal auf True North umrechnen
                 Me.oMagnVar.Value = clsNMEAString.ConvertToDbl_(strStrings(1)) - clsNMEAString.ConvertToDbl_(strStrings(3))
             End If

@@ -345,7 +345,7 @@ Namespace vistanaut.ChartEngine
                         ' An empty catalog name falls back to the currently selected catalog, then
                         ' to "XXXX".
                         If strKatalogName = "" Then
-                            KatalogName = cKatalog.Auswahl.Name
+                            If cKatalog.Auswahl IsNot Nothing Then KatalogName = cKatalog.Auswahl.Name
 
                             If strKatalogName = "" Then
                                 KatalogName = "XXXX"
@@ -354,7 +354,7 @@ Namespace vistanaut.ChartEngine
 
                         ' The values must follow the field order given in SetFields. Saved points
                         ' are always own points, with wp_selbst set to false.
-                        .SetValues(WPNummer, strKatalogName, Name, Position.y_g, Position.y_m, Position.y, Position.y_dir, Position.x_g, Position.x_m, Position.x, Position.x_dir, "true", "false", strKatalog)
+                        .SetValues(If(blnMOB, 0, WPNummer), strKatalogName, Name, Position.y_g, Position.y_m, Position.y, Position.y_dir, Position.x_g, Position.x_m, Position.x, Position.x_dir, "true", "false", strKatalog)
 
                         .SetTyp("wp_nummer", clsDatabase.clsRow.enumTyp.enInteger)
                         .SetTyp("wp_karte", clsDatabase.clsRow.enumTyp.enText)
