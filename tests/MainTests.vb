@@ -313,6 +313,22 @@ Public Class MainTests
     End Sub
 
     <Fact>
+    Public Sub Eckmenues_MinimierenVerbirgtDieKnoepfeDerEcke_MenueAusBeideOberen()
+        ' Ecke unten rechts minimieren: ihre Knöpfe gehen, die der anderen Ecken bleiben
+        KlickM("btnMinimizeUR_h")
+        Assert.False(Feld(Of Control)("btnZoomPlus").Visible)
+        Assert.True(Feld(Of Control)("btnEnde").Visible AndAlso Feld(Of Control)("btnSatelliten").Visible AndAlso Feld(Of Control)("BtnMOB").Visible)
+        Druecke("btnMaximaizeUR")
+        Assert.True(Feld(Of Control)("btnZoomPlus").Visible)
+        ' Menü aus: beide oberen Ecken gehen und kommen wieder
+        Druecke("btnMnuObenAus")
+        Assert.False(Feld(Of Control)("btnBetriebsEinstellungen").Visible OrElse Feld(Of Control)("btnSatelliten").Visible)
+        Assert.True(Feld(Of Control)("btnZoomPlus").Visible)
+        Druecke("btnMnuObenAus")
+        Assert.True(Feld(Of Control)("btnBetriebsEinstellungen").Visible AndAlso Feld(Of Control)("btnSatelliten").Visible)
+    End Sub
+
+    <Fact>
     Public Sub Schatztruhe_Layout_UndBetriebseinstellungen()
         Dim blnRefresh As Boolean
         ImDialog("frmSchatztruhe", "btnLayout", Sub(f)
