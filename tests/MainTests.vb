@@ -288,6 +288,20 @@ Public Class MainTests
     End Sub
 
     <Fact>
+    Public Sub GRIB_ZeitknoepfeUndDatumUnterDerTitelleiste()
+        ' btnWetterStroemung ist in dieser Ausgabe gesperrt: sein Handler zeigt das GRIB-Feld wie der Knopf
+        Dim btnW As Control = Feld(Of Control)("btnWetterStroemung")
+        Rufe(frm, "btnWetterStroemung_CheckedChange", btnW, True)
+        Dim pan As Control = Feld(Of Control)("panMoveGRIB")
+        Assert.True(pan.Visible)
+        For Each s In {"btnGRIB_Time_Minus", "btnGRIB_Time_Plus", "lblGRIB_Datum"}
+            Dim c As Control = Feld(Of Control)(s)
+            Assert.Same(c, pan.GetChildAtPoint(New Point(c.Left + c.Width \ 2, c.Top + c.Height \ 2)))
+        Next
+        Rufe(frm, "btnWetterStroemung_CheckedChange", btnW, False)
+    End Sub
+
+    <Fact>
     Public Sub Vollbild_Eckmenues_Nachtmodus_Standby()
         Druecke("btnVollbild")
         Assert.False(Feld(Of Control)("btnZoomPlus").Visible)
