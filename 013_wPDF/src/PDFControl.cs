@@ -541,9 +541,9 @@ namespace wPDF
 				// page size given to StartPage.
 				aMetafile= new Metafile(Reference,PageRect,MetafileFrameUnit.Pixel,EmfType.EmfOnly,"Created by wPDF for .NET - www.vendor.example");
 				aCanvas=Graphics.FromImage(aMetafile);
-				// The new canvas is filled with white before any drawing and is marked as used.
+				// The new canvas is filled with white before any drawing and is marked as unused.
 				aCanvas.Clear(Color.White);
-				aCanvasUsed=true;
+				aCanvasUsed=false;
 			}
 		}
 		#endregion
@@ -1072,8 +1072,8 @@ namespace wPDF
 				bool b;
 				b = page_is_open;
 				// With no page open, a page is started sized to the metafile at 100% zoom.
-				// Afterwards Command(15) runs instead of EndPage, so a page started here is not
-				// closed by this method.
+				// Afterwards a page started here is ended again, and on a page that was already
+				// open Command(15) runs instead of EndPage.
 				if (!b)	StartPage(metafile,100);
 				IntPtr	m=metafile.GetHenhmetafile();
 				try {
@@ -1085,9 +1085,9 @@ namespace wPDF
 				}
 				finally {
 					wWindowsWrap.DeleteEnhMetaFile(m);
-					// If a page was already open before the call, it is closed here. Otherwise
-					// Command(15) runs on the page that was just started.
-					if (b) EndPage(); else this.Command(15);//empty meta
+					// If the page was started by this call, it is closed here. Otherwise
+					// Command(15) runs on the page that was already open.
+					if (!b) EndPage(); else this.Command(15);//empty meta
 				}
 			}
 		}
