@@ -300,7 +300,7 @@ Public Class cGeoPos
   ReadOnly Property x_Text() As String
     Get
       Dim strText As String
-      strText = CType(x_dir & " ", String)
+      strText = x_dir & " "
       ' Example: x = -7.5 reads "W 007°30.0000'". The decimal separator follows the current
       ' culture.
       strText &= Math.Abs(x_g).ToString("000") & "°"
@@ -312,7 +312,7 @@ Public Class cGeoPos
   ReadOnly Property y_Text() As String
     Get
       Dim strText As String
-      strText = CType(y_dir & " ", String)
+      strText = y_dir & " "
       strText &= Math.Abs(y_g).ToString("000") & "°"
       strText &= y_m.ToString("00.0000") & "'"
       Return strText
