@@ -602,7 +602,7 @@ Public Class clsGPS
         ' Port name "1000" means the internal GPS port, as opposed to a real AIS port.
         If oPortAIS.PortName = "1000" Then ' interner GPS-Port
             If blnAIS_Active Then
-                If Not oPortGPS.IsOpen Then oPortGPS.Open()  'immer schliessen
+                If Not oPortGPS.IsOpen Then oPortGPS.Open()  'immer öffnen
             End If
 
         Else  'echter AIS-Port
