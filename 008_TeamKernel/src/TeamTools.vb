@@ -978,14 +978,14 @@ Public Class TeamTools
     'Convert km to sm (Seemeile; 1 sm = kn)
     Public Shared Function Convert_km2sm(ByVal sngKm As Single) As Single
         ' Example: 1.852 km gives 1 sm.
-        Dim ret As Double = (sngKm * 1000) / 1852       '(km * 1000m/km)/1852m/sm
+        Dim ret As Double = (sngKm * 1000) / TeamConst.cintMeter_Per_sm       '(km * 1000m/km)/1852m/sm
         Return CSng(ret)
     End Function
 
     'Convert sm to km
     Public Shared Function Convert_sm2km(ByVal sngSm As Single) As Single
         ' Example: 1 sm gives 1.852 km.
-        Dim ret As Double = (sngSm / 1000) * 1852
+        Dim ret As Double = (sngSm / 1000) * TeamConst.cintMeter_Per_sm
         Return CSng(ret)
     End Function
 
@@ -1026,7 +1026,7 @@ Public Class TeamTools
     'Geschwindigkeit von m/s in Knoten wandeln
     Public Shared Function Convert_ms2kn(ByVal sngMs As Single) As Single
         ' This uses 3600 s per hour and 1852 m per sm, so 10 m/s gives about 19.44 kn.
-        Dim ret As Double = (sngMs * 3600) / 1852       '(s * 1m in Sm / Std.)/1852m/sm
+        Dim ret As Double = (sngMs * 3600) / TeamConst.cintMeter_Per_sm       '(s * 1m in Sm / Std.)/1852m/sm
         Return CSng(ret)
     End Function
 #End Region
