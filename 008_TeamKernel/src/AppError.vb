@@ -27,7 +27,7 @@ Public Class AppError
     ''' There are five slots, index 0 to ErrorStack. ErrorStack must stay equal to this upper bound,
     ''' or the loops run out of range.
     ''' </summary>
-    Private Shared Retry() As RetryStructure = New RetryStructure(4) {}
+    Private Shared Retry() As RetryStructure = New RetryStructure(ErrorStack) {}
 
     Private Const RetryTimeDefault As Integer = 60 'Default-Wert
     Private Const ErrorStack As Integer = 4 'Fehlerzähler für ein Errorstack
