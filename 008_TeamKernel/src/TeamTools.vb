@@ -223,11 +223,11 @@ Public Class TeamTools
             End If
 
             For i As Integer = intStartIndex To intStartIndex + intLenMax - 1
-                Dim intExogonal As Integer = intStartIndex + intLenMax - i - 1
+                Dim intExponent As Integer = intStartIndex + intLenMax - i - 1
                 ' Bytes are read big-endian: the first byte gets the highest weight,
                 ' 256^(count-1). Example: {1, 2} gives 258. A result above Integer.MaxValue
                 ' overflows, and the catch shows the exception and returns 0.
-                intSum += CInt(Math.Pow(256, intExogonal)) * CType(bytes(i), Int32)
+                intSum += CInt(Math.Pow(256, intExponent)) * CType(bytes(i), Int32)
             Next
 
             Return (intSum)
@@ -257,8 +257,8 @@ Public Class TeamTools
             End If
 
             For i As Integer = intStartIndex To intStartIndex + intLenMax - 1
-                Dim intExogonal As Integer = intStartIndex + intLenMax - i - 1
-                intSum += CInt(Math.Pow(256, intExogonal)) * CType(bytes(i), Int32)
+                Dim intExponent As Integer = intStartIndex + intLenMax - i - 1
+                intSum += CInt(Math.Pow(256, intExponent)) * CType(bytes(i), Int32)
             Next
 
             Return (intSum * intPraeff)
