@@ -408,7 +408,7 @@ namespace wPDF
 		public abstract void	SetCallback (int env, int id, CallBack PDFCallback);
 		public abstract int		ExecCommand (int env, int id, int Value, string Text, int TextLen);
 		public abstract int		ExecXCommand (int env, int id, int Value, IntPtr Buffer, int BufferLen);
-		public abstract int		ExecEmbCommand (int env, int Value, EmDataRec data);
+		public abstract int		ExecEmbCommand (int env, int id, EmDataRec data);
 	}
 
 	/// <summary>
