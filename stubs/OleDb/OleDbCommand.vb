@@ -372,8 +372,7 @@ Namespace System.Data.OleDb
         End Property
 
         Public Function Clone() As Object Implements ICloneable.Clone
-            Dim p As OleDbParameter = CType(MemberwiseClone(), OleDbParameter)
-            Return p
+            Return MemberwiseClone()
         End Function
     End Class
 
