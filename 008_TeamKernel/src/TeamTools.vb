@@ -26,7 +26,6 @@ Public Class TeamTools
     Public Shared Function ProcessStart(ByVal strFullName As String) As Boolean
         Try
             Dim blnOK As Boolean = False
-            Dim strTest As String = strFullName
             ' Only paths to existing files are started, so URLs or commands found through PATH
             ' return False.
             If File.Exists(strFullName) Then
@@ -35,7 +34,7 @@ Public Class TeamTools
 
             If blnOK Then
                 Dim ret As Process
-                ret = Process.Start(strTest)
+                ret = Process.Start(strFullName)
                 ' The half-second sleep blocks the calling thread after every start.
                 Thread.Sleep(500)
                 ' Process.Start returns Nothing when no new process is started, for example when
