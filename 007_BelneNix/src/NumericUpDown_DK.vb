@@ -22,9 +22,9 @@ Public Class NumericUpDown_DK
         SetButtonProp(btnUp)
         SetButtonProp(btnDown)
         ' R=255, G=0, B=255 is the transparent colour for both arrow images.
-        btnUp.ImageTransparentColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), System.Int32), CType(CType(0, Byte), System.Int32), CType(CType(255, Byte), System.Int32))
+        btnUp.ImageTransparentColor = System.Drawing.Color.FromArgb(255, 0, 255)
         btnUp.Image = My.Resources.Resources.UpButton
-        btnDown.ImageTransparentColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), System.Int32), CType(CType(0, Byte), System.Int32), CType(CType(255, Byte), System.Int32))
+        btnDown.ImageTransparentColor = System.Drawing.Color.FromArgb(255, 0, 255)
         btnDown.Image = My.Resources.Resources.DownButton
 
         Buttons(btnUp, btnDown)
