@@ -93,16 +93,16 @@ Public Class PDFDokument
     End If
     Select Case enPaperSize
       Case enumPaperSize.A3
-        enPaperFormat = 3
+        enPaperFormat = ePage.DinA3
         ' A3 is A4 scaled by the square root of two. The Integer assignment rounds, so portrait
         ' A3 becomes 297 x 420 mm (210 x 1.414 = 296.98).
         intPaperWidth_mm = intPaperWidth_mm * Math.Sqrt(2)
         intPaperHeight_mm = intPaperHeight_mm * Math.Sqrt(2)
       Case Else
-        enPaperFormat = 4
+        enPaperFormat = ePage.DinA4
     End Select
-    pdf.FontMode = 3
-    pdf.Encoding = 1
+    pdf.FontMode = eFontMode.DontUseTTF
+    pdf.Encoding = eEncoding.ASCII85
     pdf.InfoAuthor = "Jalsatra"
     pdf.InfoDate = Now.ToString("dd.MM.yyyy")
   End Sub
