@@ -19,7 +19,7 @@ Public Class RadioButton_DK
     ForeColor = DKConst.ForeColorLabel
   End Sub
 
-  Private Sub TextBox_VoStro_HandleCreated(ByVal sender As Object, ByVal e As EventArgs) Handles Me.HandleCreated
+  Private Sub RadioButton_VoStro_HandleCreated(ByVal sender As Object, ByVal e As EventArgs) Handles Me.HandleCreated
     SetSettings()
   End Sub
 End Class
