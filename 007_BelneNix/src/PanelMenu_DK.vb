@@ -57,7 +57,7 @@ Public Class PanelMenu_DK
         End Select
     End Sub
 
-    Private Sub Panel_DK_HandleCreated(sender As Object, e As EventArgs) Handles Me.HandleCreated
+    Private Sub PanelMenu_DK_HandleCreated(sender As Object, e As EventArgs) Handles Me.HandleCreated
         SetSettings()
 
     End Sub
