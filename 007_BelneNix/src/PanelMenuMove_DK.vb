@@ -454,8 +454,8 @@ Public Class PanelMenuMove_DK
         Get
             Return MyBase.Text
         End Get
-        Set(ByVal blnValue As String)
-            MyBase.Text = blnValue
+        Set(ByVal strValue As String)
+            MyBase.Text = strValue
             ' The label is hidden when the text is empty.
             lblText.Visible = (MyBase.Text.Length <> 0)
             lblText.Text = MyBase.Text
