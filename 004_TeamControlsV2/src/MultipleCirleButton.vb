@@ -932,19 +932,18 @@ Partial Public Class MultipleCirleButton
         OnPaintBackground(pea)
 
         For i = 1 To _SectorNumber
-            Dim ii As Integer = i
             ' Checked sectors use the control-wide CheckedColor1 and CheckedColor2; per-sector
             ' colours apply only when a sector is unchecked.
             If (GetSectorState(i) And ControlPaint.enmButtonState.Checked) > 0 Then
                 ControlPaint.DrawSmouthEllipsenSektorButton(pea.Graphics, _
-                                                            Sector(ii).ES, _
+                                                            Sector(i).ES, _
                                                             _BorderWidth, _
                                                             GetSectorBlendModeChecked(i), _
                                                             _IlluminationAngle, _
                                                             CheckedColor1, _
                                                             CheckedColor2, _
-                                                            Sector(ii).Image, _
-                                                            Sector(ii).ImageLocation, _
+                                                            Sector(i).Image, _
+                                                            Sector(i).ImageLocation, _
                                                             GetSectorState(i), _
                                                             BorderPen(), _
                                                             FocusPen(), _
@@ -952,14 +951,14 @@ Partial Public Class MultipleCirleButton
                                                             bSmall)
             Else
                 ControlPaint.DrawSmouthEllipsenSektorButton(pea.Graphics, _
-                                                            Sector(ii).ES, _
+                                                            Sector(i).ES, _
                                                             _BorderWidth, _
                                                             GetSectorBlendMode(i), _
                                                             _IlluminationAngle, _
                                                             GetSectorColor1(i), _
                                                             GetSectorColor2(i), _
-                                                            Sector(ii).Image, _
-                                                            Sector(ii).ImageLocation, _
+                                                            Sector(i).Image, _
+                                                            Sector(i).ImageLocation, _
                                                             GetSectorState(i), _
                                                             BorderPen(), _
                                                             FocusPen(), _
@@ -971,7 +970,6 @@ Partial Public Class MultipleCirleButton
         ' The inner circle is drawn after the ring so that it lies on top of the inner sector
         ' edges.
         If _InsideCircle > 0.0F Then
-            Dim ii As Integer = 0
             If (GetSectorState(0) And ControlPaint.enmButtonState.Checked) > 0 Then
                 ControlPaint.DrawSmouthEllipseButton(pea.Graphics, _
                                                      InsideEllipse, _
@@ -980,8 +978,8 @@ Partial Public Class MultipleCirleButton
                                                      _IlluminationAngle, _
                                                      CheckedColor1, _
                                                      CheckedColor2, _
-                                                     Sector(ii).Image, _
-                                                     Sector(ii).ImageLocation, _
+                                                     Sector(0).Image, _
+                                                     Sector(0).ImageLocation, _
                                                      GetSectorState(0), _
                                                      BorderPen(), _
                                                      FocusPen(), _
@@ -995,8 +993,8 @@ Partial Public Class MultipleCirleButton
                                                      _IlluminationAngle, _
                                                      GetSectorColor1(0), _
                                                      GetSectorColor2(0), _
-                                                     Sector(ii).Image, _
-                                                     Sector(ii).ImageLocation, _
+                                                     Sector(0).Image, _
+                                                     Sector(0).ImageLocation, _
                                                      GetSectorState(0), _
                                                      BorderPen(), _
                                                      FocusPen(), _
