@@ -426,7 +426,6 @@ Public Class PanelMenuMove_DK
             Return blnTitelBar
         End Get
         Set(ByVal Value As Boolean)
-            Dim blnChanged As Boolean = (blnTitelBar <> Value)
             blnTitelBar = Value
             panTitel.Visible = blnTitelBar
         End Set
