@@ -93,8 +93,6 @@ Public Class Panel_T
 
         '////////////////////////////////////////////////////
         '////////// Image
-        Dim selLineWidth As Integer = 0
-        If Not Me.BorderStyle = BorderStyle.None Then selLineWidth = Me.BorderWidth
 
         Dim rctContainerFang As Rectangle = New Rectangle(intBorderWidth - 1, intBorderWidth - 1, Me.Width - intBorderWidth, Me.Height - intBorderWidth)
         Dim pLineSel As Pen = New Pen(colBorder, intBorderWidth)
