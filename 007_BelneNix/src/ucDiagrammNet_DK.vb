@@ -1134,7 +1134,7 @@ Partial Public Class ucDiagrammNet_DK
                 j = j + 1
 
                 dblXStart = dblXStart + dblMinStroke
-            Loop Until CDbl(j - intMod - 1) * dblMinStroke - (dblLimitXMax - dblLimitXMin) >= -1 * CDbl(cdblAbweichung)
+            Loop Until CDbl(j - intMod - 1) * dblMinStroke - (dblLimitXMax - dblLimitXMin) >= -1 * cdblAbweichung
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Critical, "Komponente TCKurve [SkaliereXLin]")
         End Try
@@ -1199,7 +1199,7 @@ Partial Public Class ucDiagrammNet_DK
                         DrawString(g, strText, fntDraw, brDraw, dblWertX, dblY)
                     End If
                 End If
-            Loop Until dblTX - (dblLimitXMax - dblLimitXMin) >= -1 * CDbl(cdblAbweichung)
+            Loop Until dblTX - (dblLimitXMax - dblLimitXMin) >= -1 * cdblAbweichung
 
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Critical, "Komponente TCKurve [SkaliereXLog]")
@@ -1295,7 +1295,7 @@ Partial Public Class ucDiagrammNet_DK
 
                 j = j + 1
                 dblYStart = dblYStart + dblMinStroke
-            Loop Until CDbl(j - intMod - 1) * dblMinStroke - (dblLimitYMax - dblLimitYMin) >= -1 * CDbl(cdblAbweichung)
+            Loop Until CDbl(j - intMod - 1) * dblMinStroke - (dblLimitYMax - dblLimitYMin) >= -1 * cdblAbweichung
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Critical, "Komponente TCKurve [SkaliereYLin]")
         End Try
