@@ -133,64 +133,64 @@ Public Class frmHafenhandbuch
       strFeldwerte(1) = sngBg
       strFeldwerte(2) = sngFangbereich
 
-      Dim ozrreader As System.Data.OleDb.OleDbDataReader = oDb.GetOleDatareader(strSort, strFeldnamen, strFeldwerte, "", "")
+      Dim oReader As System.Data.OleDb.OleDbDataReader = oDb.GetOleDatareader(strSort, strFeldnamen, strFeldwerte, "", "")
 
       With grd
         .Rows.Count = .Rows.Fixed
         ' Leaves the grid empty. Finally still closes the connection and restores blnInit and the
         ' cursor.
-        If ozrreader Is Nothing Then Exit Sub
+        If oReader Is Nothing Then Exit Sub
         Dim i As Integer = .Rows.Fixed
-        Do While ozrreader.Read = True
+        Do While oReader.Read = True
           .Rows.Count = i + 1
-          .SetData(i, 0, TeamKernel.clsDatabase.DBValueToText(ozrreader.Item("Entfernung"), " " & BelneNix.DKText.sm, "0.00", False))
-          .SetData(i, 1, TeamKernel.clsDatabase.DBValueToText(ozrreader.Item("Hafenname"), "", "", False))
-          .SetData(i, 2, TeamKernel.clsDatabase.DBValueToText(ozrreader.Item("Hafenkarte"), "", "", False))
-          .SetData(i, 3, TeamKernel.clsDatabase.DBValueToText(ozrreader.Item("SKZ"), "", "", False))
-          .SetData(i, 4, TeamKernel.clsDatabase.DBValueToText(ozrreader.Item("Hafenbild"), "", "", False))
-          .SetData(i, 5, TeamKernel.clsDatabase.DBValueToText(ozrreader.Item("Ansteuerung"), "", "", False))
-          .SetData(i, 6, TeamKernel.clsDatabase.DBValueToText(ozrreader.Item("Information"), "", "", False))
-          .SetData(i, 7, TeamKernel.clsDatabase.DBValueToText(ozrreader.Item("Hafenmeister"), "", "", False))
-          .SetData(i, 8, TeamKernel.clsDatabase.DBValueToText(ozrreader.Item("Beschreibung"), "", "", False))
-          .SetData(i, 9, TeamKernel.clsDatabase.DBValueToText(ozrreader.Item("AS_Wasser"), "", "", False))
-          .SetData(i, 10, TeamKernel.clsDatabase.DBValueToText(ozrreader.Item("AS_Strom"), "", "", False))
-          .SetData(i, 11, TeamKernel.clsDatabase.DBValueToText(ozrreader.Item("HN_Restaurant"), "", "", False))
-          .SetData(i, 12, TeamKernel.clsDatabase.DBValueToText(ozrreader.Item("HN_Kaufmann"), "", "", False))
-          .SetData(i, 13, TeamKernel.clsDatabase.DBValueToText(ozrreader.Item("HN_Bank"), "", "", False))
-          .SetData(i, 14, TeamKernel.clsDatabase.DBValueToText(ozrreader.Item("HN_Tankstelle"), "", "", False))
-          .SetData(i, 15, TeamKernel.clsDatabase.DBValueToText(ozrreader.Item("HN_Krankenhaus"), "", "", False))
-          .SetData(i, 16, TeamKernel.clsDatabase.DBValueToText(ozrreader.Item("HN_Apotheke"), "", "", False))
-          .SetData(i, 17, TeamKernel.clsDatabase.DBValueToText(ozrreader.Item("HN_Post"), "", "", False))
-          .SetData(i, 18, TeamKernel.clsDatabase.DBValueToText(ozrreader.Item("HN_Segelmacher"), "", "", False))
-          .SetData(i, 19, TeamKernel.clsDatabase.DBValueToText(ozrreader.Item("IH_Telefon"), "", "", False))
-          .SetData(i, 20, TeamKernel.clsDatabase.DBValueToText(ozrreader.Item("IH_Waschhaus"), "", "", False))
-          .SetData(i, 21, TeamKernel.clsDatabase.DBValueToText(ozrreader.Item("IH_Zoll"), "", "", False))
-          .SetData(i, 22, TeamKernel.clsDatabase.DBValueToText(ozrreader.Item("IH_Liegeplätze"), "", "", False))
-          .SetData(i, 23, TeamKernel.clsDatabase.DBValueToText(ozrreader.Item("IH_TankstelleDB"), "", "", False))
-          .SetData(i, 24, TeamKernel.clsDatabase.DBValueToText(ozrreader.Item("IH_TankstelleD"), "", "", False))
-          .SetData(i, 25, TeamKernel.clsDatabase.DBValueToText(ozrreader.Item("IH_Slipbahn"), "", "", False))
-          .SetData(i, 26, TeamKernel.clsDatabase.DBValueToText(ozrreader.Item("IH_Werkstatt"), "", "", False))
-          .SetData(i, 27, TeamKernel.clsDatabase.DBValueToText(ozrreader.Item("IH_Werft"), "", "", False))
-          .SetData(i, 28, TeamKernel.clsDatabase.DBValueToText(ozrreader.Item("IH_Waschmaschine"), "", "", False))
-          .SetData(i, 29, TeamKernel.clsDatabase.DBValueToText(ozrreader.Item("IH_Kran"), "", "", False))
-          .SetData(i, 30, TeamKernel.clsDatabase.DBValueToText(ozrreader.Item("IH_Cycle"), "", "", False))
-          .SetData(i, 31, TeamKernel.clsDatabase.DBValueToText(ozrreader.Item("BreiteDir"), "", "", False))
+          .SetData(i, 0, TeamKernel.clsDatabase.DBValueToText(oReader.Item("Entfernung"), " " & BelneNix.DKText.sm, "0.00", False))
+          .SetData(i, 1, TeamKernel.clsDatabase.DBValueToText(oReader.Item("Hafenname"), "", "", False))
+          .SetData(i, 2, TeamKernel.clsDatabase.DBValueToText(oReader.Item("Hafenkarte"), "", "", False))
+          .SetData(i, 3, TeamKernel.clsDatabase.DBValueToText(oReader.Item("SKZ"), "", "", False))
+          .SetData(i, 4, TeamKernel.clsDatabase.DBValueToText(oReader.Item("Hafenbild"), "", "", False))
+          .SetData(i, 5, TeamKernel.clsDatabase.DBValueToText(oReader.Item("Ansteuerung"), "", "", False))
+          .SetData(i, 6, TeamKernel.clsDatabase.DBValueToText(oReader.Item("Information"), "", "", False))
+          .SetData(i, 7, TeamKernel.clsDatabase.DBValueToText(oReader.Item("Hafenmeister"), "", "", False))
+          .SetData(i, 8, TeamKernel.clsDatabase.DBValueToText(oReader.Item("Beschreibung"), "", "", False))
+          .SetData(i, 9, TeamKernel.clsDatabase.DBValueToText(oReader.Item("AS_Wasser"), "", "", False))
+          .SetData(i, 10, TeamKernel.clsDatabase.DBValueToText(oReader.Item("AS_Strom"), "", "", False))
+          .SetData(i, 11, TeamKernel.clsDatabase.DBValueToText(oReader.Item("HN_Restaurant"), "", "", False))
+          .SetData(i, 12, TeamKernel.clsDatabase.DBValueToText(oReader.Item("HN_Kaufmann"), "", "", False))
+          .SetData(i, 13, TeamKernel.clsDatabase.DBValueToText(oReader.Item("HN_Bank"), "", "", False))
+          .SetData(i, 14, TeamKernel.clsDatabase.DBValueToText(oReader.Item("HN_Tankstelle"), "", "", False))
+          .SetData(i, 15, TeamKernel.clsDatabase.DBValueToText(oReader.Item("HN_Krankenhaus"), "", "", False))
+          .SetData(i, 16, TeamKernel.clsDatabase.DBValueToText(oReader.Item("HN_Apotheke"), "", "", False))
+          .SetData(i, 17, TeamKernel.clsDatabase.DBValueToText(oReader.Item("HN_Post"), "", "", False))
+          .SetData(i, 18, TeamKernel.clsDatabase.DBValueToText(oReader.Item("HN_Segelmacher"), "", "", False))
+          .SetData(i, 19, TeamKernel.clsDatabase.DBValueToText(oReader.Item("IH_Telefon"), "", "", False))
+          .SetData(i, 20, TeamKernel.clsDatabase.DBValueToText(oReader.Item("IH_Waschhaus"), "", "", False))
+          .SetData(i, 21, TeamKernel.clsDatabase.DBValueToText(oReader.Item("IH_Zoll"), "", "", False))
+          .SetData(i, 22, TeamKernel.clsDatabase.DBValueToText(oReader.Item("IH_Liegeplätze"), "", "", False))
+          .SetData(i, 23, TeamKernel.clsDatabase.DBValueToText(oReader.Item("IH_TankstelleDB"), "", "", False))
+          .SetData(i, 24, TeamKernel.clsDatabase.DBValueToText(oReader.Item("IH_TankstelleD"), "", "", False))
+          .SetData(i, 25, TeamKernel.clsDatabase.DBValueToText(oReader.Item("IH_Slipbahn"), "", "", False))
+          .SetData(i, 26, TeamKernel.clsDatabase.DBValueToText(oReader.Item("IH_Werkstatt"), "", "", False))
+          .SetData(i, 27, TeamKernel.clsDatabase.DBValueToText(oReader.Item("IH_Werft"), "", "", False))
+          .SetData(i, 28, TeamKernel.clsDatabase.DBValueToText(oReader.Item("IH_Waschmaschine"), "", "", False))
+          .SetData(i, 29, TeamKernel.clsDatabase.DBValueToText(oReader.Item("IH_Kran"), "", "", False))
+          .SetData(i, 30, TeamKernel.clsDatabase.DBValueToText(oReader.Item("IH_Cycle"), "", "", False))
+          .SetData(i, 31, TeamKernel.clsDatabase.DBValueToText(oReader.Item("BreiteDir"), "", "", False))
           Dim intVZ As Integer = 1
           ' Southern latitudes and western longitudes become negative decimal degrees. Example:
           ' 54° 30' S gives -(54 + 30/60) = -54.5.
           If .GetData(i, 31).ToString = "S" Then intVZ = -1
           ' 1000 marks a missing value. If degrees or minutes are missing, column 32 or 34 stays
           ' empty, and btnZurKarte checks for that.
-          Dim sngGrad As Single = TeamKernel.clsDatabase.DBValueToSingle(ozrreader.Item("hbreitegrad"), 1000)
-          Dim sngMin As Single = TeamKernel.clsDatabase.DBValueToSingle(ozrreader.Item("hbreiteminuten"), 1000)
+          Dim sngGrad As Single = TeamKernel.clsDatabase.DBValueToSingle(oReader.Item("hbreitegrad"), 1000)
+          Dim sngMin As Single = TeamKernel.clsDatabase.DBValueToSingle(oReader.Item("hbreiteminuten"), 1000)
           If sngGrad < 1000 And sngMin < 1000 Then
             .SetData(i, 32, intVZ * (sngGrad + sngMin / 60))
           End If
-          .SetData(i, 33, TeamKernel.clsDatabase.DBValueToText(ozrreader.Item("LaengeDir"), "", "", False))
+          .SetData(i, 33, TeamKernel.clsDatabase.DBValueToText(oReader.Item("LaengeDir"), "", "", False))
           intVZ = 1
           If .GetData(i, 33).ToString = "W" Then intVZ = -1
-          sngGrad = TeamKernel.clsDatabase.DBValueToSingle(ozrreader.Item("hlaengegrad"), 1000)
-          sngMin = TeamKernel.clsDatabase.DBValueToSingle(ozrreader.Item("hlaengeminuten"), 1000)
+          sngGrad = TeamKernel.clsDatabase.DBValueToSingle(oReader.Item("hlaengegrad"), 1000)
+          sngMin = TeamKernel.clsDatabase.DBValueToSingle(oReader.Item("hlaengeminuten"), 1000)
           If sngGrad < 1000 And sngMin < 1000 Then
             .SetData(i, 34, intVZ * (sngGrad + sngMin / 60))
           End If
