@@ -632,11 +632,11 @@ Public Class clsLogBuch
             oRet.blnExist = False
             strSQL = "SELECT * FROM V_GPRMC"
 
-            Dim akcoSelect(0) As String
-            akcoSelect(0) = "Datumauswahl"
+            Dim strParamName(0) As String
+            strParamName(0) = "Datumauswahl"
 
-            Dim aokwoSelect(0) As Object
-            aokwoSelect(0) = clsLogBuch.DatumAuswahl(datDatum)
+            Dim objParamVal(0) As Object
+            objParamVal(0) = clsLogBuch.DatumAuswahl(datDatum)
 
             oPos = New cGeoPos(0, 0)
             Dim blnToernAlt As Boolean = False
@@ -646,7 +646,7 @@ Public Class clsLogBuch
 
             Dim intTrack As Integer
             Dim odrFahrtaufzeichnung As Data.OleDb.OleDbDataReader
-            odrFahrtaufzeichnung = blnFahrtaufzeichnung.GetOleDatareader(strSQL, akcoSelect, aokwoSelect, "", "")
+            odrFahrtaufzeichnung = blnFahrtaufzeichnung.GetOleDatareader(strSQL, strParamName, objParamVal, "", "")
             Dim intCount As Integer = 0
             Dim intIntervalle As Integer = 0
             Dim blnToernEnde As Boolean = False
@@ -803,11 +803,11 @@ Public Class clsLogBuch
         Try
             Dim strSQL As String
 
-            Dim akcoSelect(0) As String
-            akcoSelect(0) = "Datumauswahl"
+            Dim strParamName(0) As String
+            strParamName(0) = "Datumauswahl"
 
-            Dim aokwoSelect(0) As Object
-            aokwoSelect(0) = clsLogBuch.DatumAuswahl(datDatum)
+            Dim objParamVal(0) As Object
+            objParamVal(0) = clsLogBuch.DatumAuswahl(datDatum)
 
             strSQL = "SELECT * FROM V_GPRMC"
 
@@ -815,7 +815,7 @@ Public Class clsLogBuch
 
             Dim intTrack As Integer
             Dim odrFahrtaufzeichnung As Data.OleDb.OleDbDataReader
-            odrFahrtaufzeichnung = blnFahrtaufzeichnung.GetOleDatareader(strSQL, akcoSelect, aokwoSelect, "", "")
+            odrFahrtaufzeichnung = blnFahrtaufzeichnung.GetOleDatareader(strSQL, strParamName, objParamVal, "", "")
 
             Dim blnToernAktiv As Boolean = True
             blnToernEnde = False
