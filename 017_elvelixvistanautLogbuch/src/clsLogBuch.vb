@@ -623,11 +623,11 @@ Public Class clsLogBuch
         Dim strSQL As String
         Dim sngSpeed As Double, sngHeading As Double, strVorzeichen As String
         Dim strSegelMotor As String
-        Dim blnFahrtaufzeichnung As clsDatabase
+        Dim dbFahrtaufzeichnung As clsDatabase
 
-        blnFahrtaufzeichnung = Databases.dbLogbuch
+        dbFahrtaufzeichnung = Databases.dbLogbuch
 
-        blnFahrtaufzeichnung.OpenConnection()
+        dbFahrtaufzeichnung.OpenConnection()
         Try
             oRet.blnExist = False
             strSQL = "SELECT * FROM V_GPRMC"
@@ -646,7 +646,7 @@ Public Class clsLogBuch
 
             Dim intTrack As Integer
             Dim odrFahrtaufzeichnung As Data.OleDb.OleDbDataReader
-            odrFahrtaufzeichnung = blnFahrtaufzeichnung.GetOleDatareader(strSQL, strParamName, objParamVal, "", "")
+            odrFahrtaufzeichnung = dbFahrtaufzeichnung.GetOleDatareader(strSQL, strParamName, objParamVal, "", "")
             Dim intCount As Integer = 0
             Dim intIntervalle As Integer = 0
             Dim blnToernEnde As Boolean = False
@@ -782,7 +782,7 @@ Public Class clsLogBuch
             AppError.Message(ex, True)
             Return Nothing
         Finally
-            blnFahrtaufzeichnung.CloseConnection()
+            dbFahrtaufzeichnung.CloseConnection()
         End Try
 
     End Function
@@ -796,10 +796,10 @@ Public Class clsLogBuch
 
         Dim datLokalAblauf As Date
 
-        Dim blnFahrtaufzeichnung As clsDatabase
-        blnFahrtaufzeichnung = Databases.dbLogbuch
+        Dim dbFahrtaufzeichnung As clsDatabase
+        dbFahrtaufzeichnung = Databases.dbLogbuch
 
-        blnFahrtaufzeichnung.OpenConnection()
+        dbFahrtaufzeichnung.OpenConnection()
         Try
             Dim strSQL As String
 
@@ -815,7 +815,7 @@ Public Class clsLogBuch
 
             Dim intTrack As Integer
             Dim odrFahrtaufzeichnung As Data.OleDb.OleDbDataReader
-            odrFahrtaufzeichnung = blnFahrtaufzeichnung.GetOleDatareader(strSQL, strParamName, objParamVal, "", "")
+            odrFahrtaufzeichnung = dbFahrtaufzeichnung.GetOleDatareader(strSQL, strParamName, objParamVal, "", "")
 
             Dim blnToernAktiv As Boolean = True
             blnToernEnde = False
@@ -859,7 +859,7 @@ Public Class clsLogBuch
             AppError.Message(ex, True)
             Return Nothing
         Finally
-            blnFahrtaufzeichnung.CloseConnection()
+            dbFahrtaufzeichnung.CloseConnection()
         End Try
 
     End Function
