@@ -618,7 +618,7 @@ Public Class clsLogBuch
         Dim sngBreite As Single, sngLaenge As Single
         Dim datLokalMax As Date, datUTCMax As Date, datUTCAlt As Date
         Dim blnToern As Boolean
-        Dim blnSegel As Boolean
+        Dim blnMotor As Boolean
         Dim oPos As cGeoPos, oPosAlt As cGeoPos
         Dim strSQL As String
         Dim sngSpeed As Double, sngHeading As Double, strVorzeichen As String
@@ -720,7 +720,7 @@ Public Class clsLogBuch
                 ' A row whose Art starts with "M" counts as motoring; any other first letter, or
                 ' an empty Art, counts as sailing.
                 strSignal = "S" : If strArt.Length > 0 Then strSignal = strArt.Substring(0, 1)
-                blnSegel = (strSignal = "M")
+                blnMotor = (strSignal = "M")
                 intFahrstatus = 0
                 ' Art is written as sail/motor + "/" + short status, so the third character is the
                 ' first letter of the trip status.
@@ -755,7 +755,7 @@ Public Class clsLogBuch
 
                 If blnToern Then
                     If intFahrstatus = 0 Then
-                        strSignalAlt = If(blnSegel, "M", "S")
+                        strSignalAlt = If(blnMotor, "M", "S")
                     Else
                         strSignalAlt = ""
                     End If
