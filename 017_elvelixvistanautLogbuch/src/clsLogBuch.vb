@@ -621,7 +621,7 @@ Public Class clsLogBuch
         Dim blnMotor As Boolean
         Dim oPos As cGeoPos, oPosAlt As cGeoPos
         Dim strSQL As String
-        Dim sngSpeed As Double, sngHeading As Double, strVorzeichen As String
+        Dim sngSpeed As Double, sngHeading As Double, strKoordinate As String
         Dim strSegelMotor As String
         Dim dbFahrtaufzeichnung As clsDatabase
 
@@ -667,18 +667,18 @@ Public Class clsLogBuch
 
                 ' The stored latitude is DDMM.mmm with the direction removed. Example: "5412.3000"
                 ' gives 54 + 12.3 / 60 = 54.205; "S" makes it negative.
-                strVorzeichen = odrFahrtaufzeichnung("breite").ToString()
-                sngBreite = CSng(Val(strVorzeichen.Substring(0, 2)))
-                sngBreite += CSng(Val(strVorzeichen.Substring(2)) / 60)
+                strKoordinate = odrFahrtaufzeichnung("breite").ToString()
+                sngBreite = CSng(Val(strKoordinate.Substring(0, 2)))
+                sngBreite += CSng(Val(strKoordinate.Substring(2)) / 60)
                 If odrFahrtaufzeichnung("BreiteDir").ToString = "S" Then
                     sngBreite *= -1
                 End If
 
-                strVorzeichen = odrFahrtaufzeichnung("laenge").ToString()
+                strKoordinate = odrFahrtaufzeichnung("laenge").ToString()
                 ' Longitude has three degree digits. Example: "01030.0000" gives 10 + 30 / 60 =
                 ' 10.5; "W" makes it negative.
-                sngLaenge = CSng(Val(strVorzeichen.Substring(0, 3)))
-                sngLaenge += CSng(Val(strVorzeichen.Substring(3)) / 60)
+                sngLaenge = CSng(Val(strKoordinate.Substring(0, 3)))
+                sngLaenge += CSng(Val(strKoordinate.Substring(3)) / 60)
                 If odrFahrtaufzeichnung("LaengeDir").ToString = "W" Then
                     sngLaenge *= -1
                 End If
