@@ -441,7 +441,7 @@ Public Class clsLogBuch
             oPkt.y = CDbl(Math.Round(oNavData.dblBreite, 6))
             ' Distanz_Sm gives nautical miles, and 1852 turns them into metres. Example: 0.03 sm *
             ' 1852 = 55.56 m, which passes the 50 m minimum.
-            dblDistanzMeter = oPkt.Distanz_Sm(oLastPkt) * 1852
+            dblDistanzMeter = oPkt.Distanz_Sm(oLastPkt) * TeamConst.cintMeter_Per_sm
 
             ' Shown once: the flag is cleared here and stays cleared until ZeigeFahrtwarnmeldung
             ' is set again. "#p" becomes a line break and "%1" becomes the long status text.
