@@ -437,8 +437,8 @@ Public Class clsLogBuch
                 End If
             End If
 
-            oPkt.x = CDbl(Math.Round(oNavData.dblLaenge, 6))
-            oPkt.y = CDbl(Math.Round(oNavData.dblBreite, 6))
+            oPkt.x = Math.Round(oNavData.dblLaenge, 6)
+            oPkt.y = Math.Round(oNavData.dblBreite, 6)
             ' Distanz_Sm gives nautical miles, and 1852 turns them into metres. Example: 0.03 sm *
             ' 1852 = 55.56 m, which passes the 50 m minimum.
             dblDistanzMeter = oPkt.Distanz_Sm(oLastPkt) * TeamConst.cintMeter_Per_sm
