@@ -686,7 +686,7 @@ Public Class clsLogBuch
                 oPos.x = sngLaenge
                 oPos.y = sngBreite
 
-                If intTrack = 1 Or intTrack = 0 Then
+                If intTrack = enumToernStatus.Start Or intTrack = enumToernStatus.Fahrtaufzeichnung Then
                     blnToern = True
                     ' blnToernAktiv is never reset, so the start is the first under-way row of the
                     ' day, even when the day has several trips.
@@ -697,7 +697,7 @@ Public Class clsLogBuch
                         blnToernAktiv = True
                     End If
 
-                ElseIf intTrack = -1 Then
+                ElseIf intTrack = enumToernStatus.Inaktiv Then
                     ' Endposition ermitteln
                     blnToern = False
                     oRet.datEndeLokal = datLokal : oRet.datEndeUTC = datUTC
@@ -832,11 +832,11 @@ Public Class clsLogBuch
                 End If
                 ' And binds tighter than Or. Every Start row (1) opens a new interval, but a 0 row
                 ' opens one only when it is the first row of the day.
-                If intTrack = 1 Or intTrack = 0 And blnToern Then
+                If intTrack = enumToernStatus.Start Or intTrack = enumToernStatus.Fahrtaufzeichnung And blnToern Then
                     ReDim Preserve oAufzeichnungszeiten(intAnzahl)
                     oAufzeichnungszeiten(intAnzahl).datStartLokal = datLokal
                     intAnzahl += 1
-                ElseIf intTrack = -1 And intAnzahl > 0 Then
+                ElseIf intTrack = enumToernStatus.Inaktiv And intAnzahl > 0 Then
                     oAufzeichnungszeiten(intAnzahl - 1).datEndeLokal = datLokal
                     blnToernEnde = True
                 End If
