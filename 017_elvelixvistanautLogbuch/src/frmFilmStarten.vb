@@ -83,7 +83,7 @@ Public Class frmFilmStarten
             Next
 
             ' Frame zeichnen '
-            rctBar = New Rectangle(CType(.BorderWidth, Integer) - 1, CType(.BorderWidth, Integer) - 1, .Width - CType(.BorderWidth, Integer), .Height - CType(.BorderWidth, Integer))
+            rctBar = New Rectangle(.BorderWidth - 1, .BorderWidth - 1, .Width - .BorderWidth, .Height - .BorderWidth)
             pen = New Pen(.BorderColor, .BorderWidth)
             g.DrawRectangle(pen, rctBar)
 
