@@ -146,7 +146,7 @@ Public Class clsPolarDiagramm
     End Function
 
     Public Function CalcVSchiff(ByVal sngVWind As Single, ByVal sngPhiWind As Single) As Single
-        Dim dblV_Icut As Double
+        Dim dblV_I As Double
         Dim dblV_Iplus1 As Double
         Dim dblV_Schiff As Double
         Dim sngQuotient As Single
@@ -172,10 +172,10 @@ Public Class clsPolarDiagramm
 
         If i <> intAnzahlParameter Then
             If i <> 0 Then
-                dblV_Icut = Me.CalcVFromSpline(i - 1, sngPhiWind)
+                dblV_I = Me.CalcVFromSpline(i - 1, sngPhiWind)
                 ' Interpolation zwischen den Polarebenen für V_Schiff
                 sngQuotient = (sngVWind - aoParameter(i - 1).sngV_Wind) / (aoParameter(i).sngV_Wind - aoParameter(i - 1).sngV_Wind)
-                dblV_Schiff = dblV_Icut + (dblV_Iplus1 - dblV_Icut) * sngQuotient
+                dblV_Schiff = dblV_I + (dblV_Iplus1 - dblV_I) * sngQuotient
             ElseIf i = 0 Then
                 ' Below the lowest wind speed the result scales from zero: wind 5 with a lowest
                 ' parameter of 10 gives half that parameter's speed.
