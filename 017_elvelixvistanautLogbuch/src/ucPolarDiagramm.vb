@@ -368,7 +368,7 @@ Public Class ucPolarDiagramm
                 For i = 0 To oPD.intAnzahlParameter - 1
 
                     For j = 0 To 4
-                        sngAlpha = CSng(Max(sngAlpha, oPD.Parameter(i).Values(j).sngV_Schiff))
+                        sngAlpha = Max(sngAlpha, oPD.Parameter(i).Values(j).sngV_Schiff)
                     Next
 
                 Next
