@@ -352,14 +352,14 @@ Public Class ucPolarDiagramm
         Dim y() As Double = Nothing
         Dim yPunkt() As Double
 
-        Dim sngAlpha As Single
+        Dim sngMax As Single
 
         penKurve = New Pen(Color.AliceBlue, intPenLineWidth)
         pen2 = New Pen(Color.AliceBlue, intPenPointWidth)
 
         ReDim xPunkt(0)
         ReDim yPunkt(0)
-        sngAlpha = 0
+        sngMax = 0
 
         If Not oPD Is Nothing Then
             oPD.InitSpline(False)
@@ -368,17 +368,17 @@ Public Class ucPolarDiagramm
                 For i = 0 To oPD.intAnzahlParameter - 1
 
                     For j = 0 To 4
-                        sngAlpha = Max(sngAlpha, oPD.Parameter(i).Values(j).sngV_Schiff)
+                        sngMax = Max(sngMax, oPD.Parameter(i).Values(j).sngV_Schiff)
                     Next
 
                 Next
                 ' Outer radius is the highest boat speed rounded up plus one, e.g. 7.3 kn gives 9;
                 ' negative speeds are ignored because the maximum starts at 0, so the result is at
                 ' least 1.
-                sngAlpha = CSng(Math.Ceiling(sngAlpha)) + 1
+                sngMax = CSng(Math.Ceiling(sngMax)) + 1
                 ' Ring step is a quarter of the radius rounded up, e.g. 9 gives 3 with rings at 3,
                 ' 6 and 9; it is at least 1, so the Step below is never zero.
-                p = CInt(Math.Ceiling(sngAlpha / 4))
+                p = CInt(Math.Ceiling(sngMax / 4))
 
                 'zuweisung der Winkel
                 If blnInit Then
@@ -388,15 +388,15 @@ Public Class ucPolarDiagramm
                         ShowPunkt("x" & j, True)
                     Next
                     ' Angle lines are twice the outer radius long, e.g. 18 for a radius of 9.
-                    AddLines(CInt(sngAlpha * 2))
+                    AddLines(CInt(sngMax * 2))
                 Else
-                    ChangeLines(CInt(sngAlpha * 2))
+                    ChangeLines(CInt(sngMax * 2))
                 End If
 
                 j = 0
-                ' Because p is at least sngAlpha / 4, this loop shows at most four rings, so x4 to
+                ' Because p is at least sngMax / 4, this loop shows at most four rings, so x4 to
                 ' x10 always stay hidden.
-                For i = p To CInt(sngAlpha) Step p
+                For i = p To CInt(sngMax) Step p
                     ChangePunkt("x" & j, 0, 0, "", i)
                     ShowPunkt("x" & j, True)
                     j += 1
@@ -465,7 +465,7 @@ Public Class ucPolarDiagramm
         If oPD Is Nothing OrElse oPD.intAnzahlParameter = 0 Then
             ScaleYValuesShow = False
             ScaleYLargeShow = False
-            sngAlpha = 1
+            sngMax = 1
             AddPunkt("x" & 1, 0, 0, "", i)
             FormatPunkt("x" & 1, System.Drawing.Pens.Gray)
             ShowPunkt("x" & 1, True)
@@ -477,9 +477,9 @@ Public Class ucPolarDiagramm
         SetYScale(p, p)
         ' The plot range is one unit larger than the outer ring, e.g. a radius of 9 gives y from
         ' -10 to 10 and x from 0 to 10.
-        sngAlpha += 1
-        SetYRange(-1 * sngAlpha, sngAlpha)
-        SetXRange(0, sngAlpha)
+        sngMax += 1
+        SetYRange(-1 * sngMax, sngMax)
+        SetXRange(0, sngMax)
         Redraw()
 
     End Sub
