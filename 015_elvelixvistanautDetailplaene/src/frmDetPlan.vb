@@ -134,7 +134,7 @@ Public Class frmDetPlan
 
                 Dim strSQLExp As String = ""
                 Dim intRowExp As Integer
-                Dim strMarkBig As String = ""
+                Dim strBezeichnung As String = ""
                 Dim nSelRowKeep As Integer
                 Dim rd As System.Data.OleDb.OleDbDataReader
                 Dim intVorzeichen As Integer
@@ -142,7 +142,7 @@ Public Class frmDetPlan
 
                 'Aktuell gesetzte Marktiefe sichern
                 If grd.Row >= grd.Rows.Fixed And grd.Row >= 0 Then
-                    strMarkBig = grd(grd.Row, 1).ToString
+                    strBezeichnung = grd(grd.Row, 1).ToString
                 End If
 
                 If rbSortAlph.Checked Then
@@ -227,10 +227,10 @@ Public Class frmDetPlan
 
                     If .Rows.Count > .Rows.Fixed Then
 
-                        If Not strMarkBig = "" Then
+                        If Not strBezeichnung = "" Then
                             ' A full match here, so only the very same name is reselected.
                             ' Otherwise the first row is used.
-                            nSelRowKeep = .FindRow(strMarkBig, 0, 1, False, True, False)
+                            nSelRowKeep = .FindRow(strBezeichnung, 0, 1, False, True, False)
                             If nSelRowKeep >= .Rows.Fixed Then
                                 .Row = nSelRowKeep
                             Else
