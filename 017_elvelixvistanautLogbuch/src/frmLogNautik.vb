@@ -206,7 +206,7 @@ Public Class frmLogNautik
         Dim myDatensatz As clsDatabase.clsRow
         Dim NoMeldung As Boolean
         Dim strError As String
-        Dim intNautikFahrtstatus As String
+        Dim strNautikFahrtstatus As String
 
         myDatabase = VistaCore.Databases.dbLogbuch
         myDatabase.OpenConnection()
@@ -215,13 +215,13 @@ Public Class frmLogNautik
 
             ' The boxes exclude each other, so at most one letter is set. An empty string means no
             ' status.
-            intNautikFahrtstatus = ""
-            If chkAnkern.Checked Then intNautikFahrtstatus = "A"
-            If chkAnliegen.Checked Then intNautikFahrtstatus = "L"
-            If chkSonstiges.Checked Then intNautikFahrtstatus = "X"
-            If chkWarten.Checked Then intNautikFahrtstatus = "W"
+            strNautikFahrtstatus = ""
+            If chkAnkern.Checked Then strNautikFahrtstatus = "A"
+            If chkAnliegen.Checked Then strNautikFahrtstatus = "L"
+            If chkSonstiges.Checked Then strNautikFahrtstatus = "X"
+            If chkWarten.Checked Then strNautikFahrtstatus = "W"
 
-            intNautikFahrtstatus = VistaCore.Tools.ConvertNautikStatus_Text2Num(intNautikFahrtstatus)
+            strNautikFahrtstatus = VistaCore.Tools.ConvertNautikStatus_Text2Num(strNautikFahrtstatus)
 
             myDatensatz.SetFields("[Datum]", "[TimeStamp_T]", "[TimeStampUTC_T]", "[Lat]", "[LatDir]", "[Long]", "[LongDir]", "[KueG]", "[VueG]", "[Status]", "[Bemerkung]", "[Segel]", "[Art]")
 
@@ -236,7 +236,7 @@ Public Class frmLogNautik
                                   strLaenge.Substring(0, 1), _
                                   clsDatabase.ReplaceNumericalSeperators(strKueg), _
                                   clsDatabase.ReplaceNumericalSeperators(strVueg), _
-                                  intNautikFahrtstatus, _
+                                  strNautikFahrtstatus, _
                                   txtBemerkung.Text _
                                   )
 
@@ -277,7 +277,7 @@ Public Class frmLogNautik
 
             myDatabase.CloseConnection()
 
-            Config.clsDaten.NautikFahrtstatus = CInt(intNautikFahrtstatus)
+            Config.clsDaten.NautikFahrtstatus = CInt(strNautikFahrtstatus)
             oLog.ZeigeFahrtwarnmeldung = True
             If NoMeldung Then
                 oLog.TurnEintrag(False, clsLogBuch.enumToernStatus.Fahrtaufzeichnung)
