@@ -12,7 +12,7 @@ Partial Class frmMain
         Me.btnDRingePlus.CheckedColor2 = System.Drawing.Color.FromArgb(CType(CType(131, Byte), Integer), CType(CType(149, Byte), Integer), CType(CType(195, Byte), Integer))
         Me.btnDRingePlus.Color1 = System.Drawing.Color.FromArgb(CType(CType(131, Byte), Integer), CType(CType(149, Byte), Integer), CType(CType(195, Byte), Integer))
         Me.btnDRingePlus.Color2 = System.Drawing.Color.FromArgb(CType(CType(214, Byte), Integer), CType(CType(215, Byte), Integer), CType(CType(222, Byte), Integer))
-        Me.btnDRingePlus.CornerRoundness = Me.cintKurspilotHeight
+        Me.btnDRingePlus.CornerRoundness = 100
         Me.btnDRingePlus.FaktorHeight = 1.0!
         Me.btnDRingePlus.FaktorWidth = 1.0!
         Me.btnDRingePlus.ForeColor = System.Drawing.Color.Navy
@@ -27,12 +27,12 @@ Partial Class frmMain
         Me.btnDRingePlus.MenuElement = False
         Me.btnDRingePlus.MouseOverColor = System.Drawing.Color.Yellow
         Me.btnDRingePlus.Name = "btnDRingePlus"
-        Me.btnDRingePlus.Opacity = Me.cintKurspilotHeight
-        Me.btnDRingePlus.OpacityOnChecked = Me.cintKurspilotHeight
-        Me.btnDRingePlus.OpacityOnMouseMove = Me.cintKurspilotHeight
+        Me.btnDRingePlus.Opacity = 100
+        Me.btnDRingePlus.OpacityOnChecked = 100
+        Me.btnDRingePlus.OpacityOnMouseMove = 100
         Me.btnDRingePlus.PressButton = True
         Me.btnDRingePlus.PressButtonDelayFirstEvent = True
-        Me.btnDRingePlus.PressButtonIntervall = Me.cintKurspilotHeight
+        Me.btnDRingePlus.PressButtonIntervall = 100
         Me.btnDRingePlus.RadioButton = False
         Me.btnDRingePlus.RadioButtonKennung = ""
         Me.btnDRingePlus.StandardBlendMode = True
