@@ -185,7 +185,7 @@ Partial Public Class frmMain
                     sngFaktor = 2
                 ElseIf intTickCount < 50 Then
                     sngFaktor = 3
-                ElseIf intTickCount < cintKurspilotHeight Then
+                ElseIf intTickCount < 100 Then
                     sngFaktor = 5
                 Else
                     sngFaktor = 10

@@ -169,7 +169,7 @@ Partial Public Class frmMain
                 With pan
                     ' Free, this panel is 100 wide and its height is 100 plus the title height
                     ' minus 2.
-                    .Width = cintKurspilotHeight
+                    .Width = 100
                     .Height = .Width + panMoveAutobahn.TitelHeight - 2
                 End With
             End If
@@ -213,13 +213,13 @@ Partial Public Class frmMain
         ' Example: at 1920x1080 the scale is max(1.875, 1.406) = 1.875 and 100/1.875 rounds to
         ' 53, so menus get 53. At 1024x768, 100 - 100 = 0, so the stored factor is forced to
         ' 100. The first branch applies only above a scale of about 1.12.
-        If cintKurspilotHeight - CInt(100 / dblFaktor) > 10 Then
+        If 100 - CInt(100 / dblFaktor) > 10 Then
             dblInstrFaktor = 100
             dblFaktor = CInt(100 / dblFaktor)
             intFaktor = CInt(dblFaktor)
         Else
-            intFaktor = CInt(cintKurspilotHeight)
-            elvelix.vistanaut.Config.clsDaten.MenuGroesseFaktor = CInt(cintKurspilotHeight)
+            intFaktor = 100
+            elvelix.vistanaut.Config.clsDaten.MenuGroesseFaktor = 100
         End If
 
         ' The computed factor replaces the stored one only when the primary screen resolution
@@ -237,13 +237,13 @@ Partial Public Class frmMain
         ' The target factor is the screen size over 1024x768 times MenuGroesseFaktor/100, e.g.
         ' 1920/1024 * 0.53 = 0.994. Controls are rescaled only if either factor differs by at
         ' least 0.01.
-        blnFaktorNeu = Math.Abs(DKConst.sngWidthFaktor - CSng(Screen.PrimaryScreen.Bounds.Width / 1024 * (clsDaten.MenuGroesseFaktor / cdblVueG_Max))) >= 0.01
-        If blnFaktorNeu = False Then blnFaktorNeu = Math.Abs(DKConst.sngHeightFaktor - CSng(Screen.PrimaryScreen.Bounds.Height / 768 * (clsDaten.MenuGroesseFaktor / cdblVueG_Max))) >= 0.01
+        blnFaktorNeu = Math.Abs(DKConst.sngWidthFaktor - CSng(Screen.PrimaryScreen.Bounds.Width / 1024 * (clsDaten.MenuGroesseFaktor / 100))) >= 0.01
+        If blnFaktorNeu = False Then blnFaktorNeu = Math.Abs(DKConst.sngHeightFaktor - CSng(Screen.PrimaryScreen.Bounds.Height / 768 * (clsDaten.MenuGroesseFaktor / 100))) >= 0.01
 
         If blnFaktorNeu = True Then
 
-            sngNewWidthFaktor = CSng(Screen.PrimaryScreen.Bounds.Width / 1024 * (clsDaten.MenuGroesseFaktor / cdblVueG_Max))
-            sngNewHeightFaktor = CSng(Screen.PrimaryScreen.Bounds.Height / 768.0 * (clsDaten.MenuGroesseFaktor / cdblVueG_Max))
+            sngNewWidthFaktor = CSng(Screen.PrimaryScreen.Bounds.Width / 1024 * (clsDaten.MenuGroesseFaktor / 100))
+            sngNewHeightFaktor = CSng(Screen.PrimaryScreen.Bounds.Height / 768.0 * (clsDaten.MenuGroesseFaktor / 100))
 
             ' First runs SetControlsSize with the reciprocals of the current factors, then
             ' runs it again with the new ones. The reciprocal pass is skipped when either
