@@ -35,7 +35,7 @@ Public Class clsGRIB
     ''' </summary>
     Private Shared ReadOnly astrSpalten() As String = {"Pressure", "Temperature", "Weather", "WindMax", "Wind_0", "Wind_1", _
         "WaveMax", "WavePeriod", "WaveDirection", "CloudCover", "Flow_0", "Flow_1"}
-    Private Const cdblKnProMS As Double = 3600.0 / 1852.0
+    Private Const cdblKnProMS As Double = 3600.0 / TeamConst.cintMeter_Per_sm
 
 #End Region
 

@@ -298,7 +298,7 @@ Public Class clsKurspilot
 				setSoll(udtPlandaten.dblBRG, udtPlandaten.dblDTK, udtPlandaten.dblVMG)
 				' The panels get metres (0.35 sm × 1852 ≈ 643 m). The NMEA sentences get the
 				' stored value in sm.
-				SetAblage(udtPlandaten.dblAblage * 1852)
+				SetAblage(udtPlandaten.dblAblage * TeamKernel.TeamConst.cintMeter_Per_sm)
 				setSKK(udtPlandaten.dblSKK)
 				If udtPlandaten.blnWPErreicht Then
 					' Sends at once, so the reached flag goes out in this cycle. The next Update
