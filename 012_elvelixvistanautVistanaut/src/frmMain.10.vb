@@ -614,7 +614,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private i As Boolean
+    Private blnKurspilotSchonGeschaltet As Boolean
 
     Private Sub btnKurspilot_CheckedChange(ByVal sender As TeamControls_V2.Button_T, ByVal blnChecked As Boolean) Handles btnKurspilot.CheckedChange
         Const conDebugKlasse As String = "Hauptfenster"
@@ -632,9 +632,9 @@ Partial Public Class frmMain
             Me.Cursor = Cursors.WaitCursor
             If blnChecked Then
                 If blnKurspilotRechts Then
-                    ' i is set True after the first pass through this handler, so the panels are
-                    ' fixed only on the first activation with the pilot on the right.
-                    If i = False Then
+                    ' blnKurspilotSchonGeschaltet is set True after the first pass through this handler,
+                    ' so the panels are fixed only on the first activation with the pilot on the right.
+                    If blnKurspilotSchonGeschaltet = False Then
                         panMovePlanortControl.Fix = True
                         panMoveKP_NavData.Fix = True
                         panMoveKP_SKK.Fix = True
@@ -666,7 +666,7 @@ Partial Public Class frmMain
             clsDaten.KurspilotAktiv = btnKurspilot.Checked
             clsDaten.Save()
             PositioniereInstrumente()
-            i = True
+            blnKurspilotSchonGeschaltet = True
 
         Catch ex As Exception
             MsgBox(ex.ToString)
