@@ -46,9 +46,9 @@ Partial Public Class frmMain
 
         Dim blnVisible As Boolean
         Dim intAnzahlVisible As Integer
-        ' Despite its name, this value is passed as the running top position. Docked panels
-        ' stack from y = 2, and each visible one moves the next down by its height plus 1.
-        Dim intAnzahlUnten As Integer = 2
+        ' The running top position: docked panels stack from y = 2, and each visible one moves the
+        ' next down by its height plus 1.
+        Dim intTop As Integer = 2
 
         ' Counts the visible panels that follow the navigation panel. It is passed as the last
         ' argument and lowered by one for each visible docked panel.
@@ -59,24 +59,24 @@ Partial Public Class frmMain
                     CInt(IIf(btnInstrPlanort.Checked = True And btnInstrPlanort.Enabled, 1, 0))
 
         blnVisible = btnInstrKPNav.Checked = True And btnInstrKPNav.Enabled = True
-        PositioniereInstrPanel(panMoveKP_NavData, intAnzahlUnten, blnVisible, New Point(elvelix.vistanaut.Config.clsDaten.Instrumente_KPNavDataXPos, clsDaten.Instrumente_KPNavDataYPos), intAnzahlVisible)
+        PositioniereInstrPanel(panMoveKP_NavData, intTop, blnVisible, New Point(elvelix.vistanaut.Config.clsDaten.Instrumente_KPNavDataXPos, clsDaten.Instrumente_KPNavDataYPos), intAnzahlVisible)
 
         blnVisible = btnInstrKPAnsteuerung.Checked = True And btnInstrKPAnsteuerung.Enabled = True
-        PositioniereInstrPanel(panMoveKP_SKK, intAnzahlUnten, blnVisible, New Point(clsDaten.Instrumente_KPSKKXPos, clsDaten.Instrumente_KPSKKYPos), intAnzahlVisible)
+        PositioniereInstrPanel(panMoveKP_SKK, intTop, blnVisible, New Point(clsDaten.Instrumente_KPSKKXPos, clsDaten.Instrumente_KPSKKYPos), intAnzahlVisible)
 
         blnVisible = btnInstrKPObj.Checked = True And btnInstrKPObj.Enabled = True
-        PositioniereInstrPanel(panMoveKP_Objekt, intAnzahlUnten, blnVisible, New Point(clsDaten.Instrumente_KPObjektXPos, clsDaten.Instrumente_KPObjektYPos), intAnzahlVisible)
+        PositioniereInstrPanel(panMoveKP_Objekt, intTop, blnVisible, New Point(clsDaten.Instrumente_KPObjektXPos, clsDaten.Instrumente_KPObjektYPos), intAnzahlVisible)
 
         blnVisible = btnInstrAutobahn.Checked = True And btnInstrAutobahn.Enabled = True
-        PositioniereInstrPanel(panMoveAutobahn, intAnzahlUnten, blnVisible, New Point(clsDaten.Instrumente_AutobahnXPos, clsDaten.Instrumente_AutobahnYPos), intAnzahlVisible)
+        PositioniereInstrPanel(panMoveAutobahn, intTop, blnVisible, New Point(clsDaten.Instrumente_AutobahnXPos, clsDaten.Instrumente_AutobahnYPos), intAnzahlVisible)
 
         blnVisible = btnInstrWindlupe.Checked = True And btnInstrWindlupe.Enabled = True
-        PositioniereInstrPanel(panMoveWindlupe, intAnzahlUnten, blnVisible, New Point(clsDaten.Instrumente_WindlupeXPos, clsDaten.Instrumente_WindlupeYPos), intAnzahlVisible)
+        PositioniereInstrPanel(panMoveWindlupe, intTop, blnVisible, New Point(clsDaten.Instrumente_WindlupeXPos, clsDaten.Instrumente_WindlupeYPos), intAnzahlVisible)
 
         blnVisible = btnInstrPlanort.Checked = True And btnInstrPlanort.Enabled = True
         ' A literal 0 is passed by reference here, so the decrement goes to a temporary copy
         ' and the plan-location panel reserves no room for later panels.
-        PositioniereInstrPanel(panMovePlanortControl, intAnzahlUnten, blnVisible, New Point(clsDaten.PlanortControlXPos, clsDaten.PlanortControlYPos), 0)
+        PositioniereInstrPanel(panMovePlanortControl, intTop, blnVisible, New Point(clsDaten.PlanortControlXPos, clsDaten.PlanortControlYPos), 0)
 
         fncPositionierungLaeuft = False
 
