@@ -348,7 +348,7 @@ L0:
                     RaiseEvent SetFocusNextControl()
             End Select
             astrLaenge(i) = tb.Text
-        Catch sKurzname As Exception
+        Catch ex As Exception
 
             GetLgControlFromIndex(i).Text = ""
 
