@@ -150,7 +150,7 @@ Partial Public Class frmMain
         Const conDebugKlasse As String = "Hauptfenster"
         Const conDebugProzedure As String = "CBtnMove_Cell_Press"
         Const conMinDistance As Double = 0.2
-        Dim dblDistance As Single
+        Dim sngRotation As Single
         Dim sngFaktor As Single
 
         ' The centre cell does not move the chart; a click on it resets the view in
@@ -168,8 +168,8 @@ Partial Public Class frmMain
             If intRow = 2 Then .y = -1
             ' Rotates the unit arrow offset by the chart rotation, so the pressed direction
             ' matches what is shown on the rotated chart.
-            dblDistance = oEngine.ChartRotation
-            .Rotate(dblDistance)
+            sngRotation = oEngine.ChartRotation
+            .Rotate(sngRotation)
             ' Normalising keeps diagonal steps the same length as straight ones: (1,1) becomes
             ' about (0.707,0.707).
             .Normalize()
