@@ -1033,7 +1033,7 @@ Public Class cToernOptimierung
     Private Function calcPosVertikal(ByVal intSchritt As Integer) As Boolean
         Dim nZähler_Option As Integer
         Dim sngAngle As Single
-        Dim sngHundert As Single
+        Dim sngAbstand As Single
         Dim sngX As Single
         Dim geoPos_Vertikal As cGeoPos
         Dim sngRWK As Single = sngRWK_Direkt
@@ -1070,15 +1070,15 @@ Public Class cToernOptimierung
                 ' Offset = AblageMax * 2 / (nOptionen - 1) * |index - centre|. With AblageMax
                 ' 5 sm and 201 options the spacing is 0.05 sm, and options 0 and 200 lie 5 sm
                 ' to either side, so the corridor is 2 * AblageMax wide.
-                sngHundert = getMaxLen_Vertikal() * 2 / (nOptionen - 1) * sngX
+                sngAbstand = getMaxLen_Vertikal() * 2 / (nOptionen - 1) * sngX
             Else
-                sngHundert = 0
+                sngAbstand = 0
             End If
 
             ' A new position is built so that Move_Pos does not shift the point stored in
             ' aPosDirekt.
             geoPos_Vertikal = New cGeoPos(aPosDirekt(intSchritt).x, aPosDirekt(intSchritt).y)
-            geoPos_Vertikal.Move_Pos(sngAngle, sngHundert)
+            geoPos_Vertikal.Move_Pos(sngAngle, sngAbstand)
             ' Only x and y are overwritten. The cGeoPos objects in aPosVertikal are created
             ' once per segment and reused for every step.
             aPosVertikal(nZähler_Option).x = geoPos_Vertikal.x
