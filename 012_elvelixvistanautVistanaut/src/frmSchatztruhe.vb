@@ -123,7 +123,7 @@ Public Class frmSchatztruhe
     End Sub
     Private Sub btnST_KartenImport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnST_KartenImport.Click
         If Not oEngine Is Nothing Then
-            Dim blnOK As Boolean = clsYNP4.Kartenimport(oEngine)
+            clsYNP4.Kartenimport(oEngine)
         End If
 
     End Sub

@@ -39,7 +39,7 @@ Public Class frmSystem
 
     Private Sub btnST_KartenImport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnST_KartenImport.Click
         ' Without a chart engine this button does nothing.
-        If oEngine IsNot Nothing Then Dim dblRet As Boolean = clsYNP4.Kartenimport(oEngine)
+        If oEngine IsNot Nothing Then clsYNP4.Kartenimport(oEngine)
     End Sub
 
     Private Sub btnLayout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLayout.Click
