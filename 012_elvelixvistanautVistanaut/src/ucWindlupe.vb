@@ -101,7 +101,7 @@ Public Class ucWindlupe
         ' Centres the value label in the scaled design width, e.g. factor 1 gives (250-96)/2+3 =
         ' 80.
         Dim intLeft As Integer = CInt(((cintHGWidth * sngFaktor) - intBreiteStandard) / 2) + intDist 'Berechnung Left-Position
-        Dim intTop As Integer = 0 'Angabe des Abstands vom Top
+        Dim intLeftTitel As Integer = 0 'Angabe des Abstands vom linken Rand (Titel)
         Dim intBreiteTitel As Integer = 80 * sngFaktor
 
         'Positionierung + Skalierung der Labels auf dem Panel
@@ -109,23 +109,23 @@ Public Class ucWindlupe
         LabelAnpassen(lblSWG, intLeft, (cintHGHeight * sngFaktor) * 0.52, intBreiteStandard, fntStandardBold)
         ' Title and unit labels read the value label's Top and Width, so the value label must be
         ' placed first.
-        LabelAnpassen(lblSWGTitel, intTop, lblSWG.Top, intBreiteTitel, fntStandard)
+        LabelAnpassen(lblSWGTitel, intLeftTitel, lblSWG.Top, intBreiteTitel, fntStandard)
         LabelAnpassen(lblSWGEinh, intLeft + lblSWG.Width + intDist, lblSWG.Top, intBreiteTitel, fntStandard)
 
         LabelAnpassen(lblWWR, intLeft, (cintHGHeight * sngFaktor) * 0.615, intBreiteStandard, fntStandardBold)
-        LabelAnpassen(lblWWRTitel, intTop, lblWWR.Top, intBreiteTitel, fntStandard)
+        LabelAnpassen(lblWWRTitel, intLeftTitel, lblWWR.Top, intBreiteTitel, fntStandard)
         LabelAnpassen(lblWWREinh, intLeft + lblWWR.Width + intDist, lblWWR.Top, intBreiteTitel, fntStandard)
 
         LabelAnpassen(lblWWG, intLeft, (cintHGHeight * sngFaktor) * 0.71, intBreiteStandard, fntStandardBold)
-        LabelAnpassen(lblWWGTitel, intTop, lblWWG.Top, intBreiteTitel, fntStandard)
+        LabelAnpassen(lblWWGTitel, intLeftTitel, lblWWG.Top, intBreiteTitel, fntStandard)
         LabelAnpassen(lblWWGEinh, intLeft + lblWWG.Width + intDist, lblWWG.Top, intBreiteTitel, fntStandard)
 
         LabelAnpassen(lblLog, intLeft, (cintHGHeight * sngFaktor) * 0.805, intBreiteStandard, fntStandardBold)
-        LabelAnpassen(lblLogTitel, intTop, lblLog.Top, intBreiteTitel, fntStandard)
+        LabelAnpassen(lblLogTitel, intLeftTitel, lblLog.Top, intBreiteTitel, fntStandard)
         LabelAnpassen(lblLogEinh, intLeft + lblLog.Width + intDist, lblLog.Top, intBreiteTitel, fntStandard)
 
         LabelAnpassen(lblTiefe, intLeft, (cintHGHeight * sngFaktor) * 0.9, intBreiteStandard, fntStandardBold)
-        LabelAnpassen(lblTiefeTitel, intTop, lblTiefe.Top, intBreiteTitel, fntStandard)
+        LabelAnpassen(lblTiefeTitel, intLeftTitel, lblTiefe.Top, intBreiteTitel, fntStandard)
         LabelAnpassen(lblTiefeEinh, intLeft + lblTiefe.Width + intDist, lblTiefe.Top, intBreiteTitel, fntStandard)
 
         panBild.Invalidate()
