@@ -334,8 +334,8 @@ Namespace vistanaut.ChartEngine
                     Dim strWHERE As String = ""
 
                     ' wenn keine ID angegeben, alle Routen laden
-                    If CInt(intID) <> -1 Then
-                        strWHERE = "Where ID=" & CInt(intID)
+                    If intID <> -1 Then
+                        strWHERE = "Where ID=" & intID
                     End If
 
 
