@@ -274,7 +274,7 @@ Public Class cAlarmZone_List
     oAlarmZone.Delete()
 
     If intIndex >= 0 Then
-      colAZ.Remove(CType(intIndex, Integer))
+      colAZ.Remove(intIndex)
     End If
 
     Me.intAnzahl = Me.colAZ.Count
