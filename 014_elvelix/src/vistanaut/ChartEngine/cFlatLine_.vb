@@ -289,7 +289,7 @@ Namespace vistanaut.ChartEngine
             pixDum.y = Me._posObject2.Y - Me.posObject.Y
 
             ' Converts degrees to radians; 90 becomes pi/2.
-            sngWinkelRad = CType(Me.sngAlpha * CDbl(Math.PI) / 180, Single)
+            sngWinkelRad = CType(Me.sngAlpha * Math.PI / 180, Single)
 
             matDumy = Microsoft.DirectX.Matrix.Identity
             matDumy.RotateZ(sngWinkelRad)
