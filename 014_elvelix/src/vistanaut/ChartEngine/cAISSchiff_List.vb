@@ -66,13 +66,13 @@ Namespace vistanaut.ChartEngine
                 ' cGeoPos takes longitude first, then latitude.
                 .Position = New cGeoPos(oData.sngLaenge, oData.sngBreite)
                 .blnPosValid = oData.blnPosValid
-                .KueG = CSng(oData.sngKueG)
-                .VueG = CSng(oData.sngVueG)
+                .KueG = oData.sngKueG
+                .VueG = oData.sngVueG
 
                 .intNavigationalStatus = oData.intNavigationalStatus
                 .sngRateOfTurn = oData.sngRateOfTurn
                 .intPositionAccuracy = oData.intPositionAccuracy
-                .sngTrueHeading = CSng(oData.sngTrueHeading)
+                .sngTrueHeading = oData.sngTrueHeading
                 .intUTCSecond = oData.intUTCSecond
                 .blnRAIMFlag = oData.blnRAIMFlag
                 .intCommunicationState = oData.intCommunicationState
