@@ -813,7 +813,7 @@ Public Class cVorauspeilung
     Private Sub UpdateVoraus()
         Dim sngRate As Single = 0
         If sngV_Bezug > 0 Then
-            sngRate = CSng(sngVueG / sngV_Bezug)
+            sngRate = sngVueG / sngV_Bezug
         End If
         Dim sngLength As Single
         ' Length is 512 px times VuegG / V_Bezug. V_Bezug 25 and speed 12.5 give 256 px, and speed
