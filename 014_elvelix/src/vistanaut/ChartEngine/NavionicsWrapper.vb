@@ -497,7 +497,7 @@ Private Shared Function _nv2GetChartExtents(ByRef dzzLongitudeNE As Double, ByRe
     Public Shared Function nv2GetRange(ByRef dzzRange As Double) As Integer
         Dim iRc As Integer
         Try
-            iRc = CInt(_nv2GetRange(dzzRange))
+            iRc = _nv2GetRange(dzzRange)
             Return iRc
         Catch ex As Exception
             Throw ex
