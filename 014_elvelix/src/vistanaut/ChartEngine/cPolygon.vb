@@ -189,7 +189,7 @@ Namespace vistanaut.ChartEngine
             Me.lineObj.Antialias = cDXCore.LineAntialias
             Me.lineObj.Begin()
 
-            Me.lineObj.DrawTransform(posLap, matLineMat, CType(Me.colLine.ToArgb(), Int32))
+            Me.lineObj.DrawTransform(posLap, matLineMat, Me.colLine.ToArgb())
             Me.lineObj.End()
 
         End Sub

@@ -310,7 +310,7 @@ Namespace vistanaut.ChartEngine
                 Me.lineRect.Antialias = cDXCore.LineAntialias
 
                 Me.lineRect.Begin()
-                Me.lineRect.DrawTransform(tmpArr_Lin, matLapMat, CType(Me.colLine.ToArgb(), Int32))
+                Me.lineRect.DrawTransform(tmpArr_Lin, matLapMat, Me.colLine.ToArgb())
                 Me.lineRect.End()
 
             End If
