@@ -55,7 +55,7 @@ Namespace vistanaut.ChartEngine
                 If Not Me.vbRect.Disposed Then Me.vbRect.Dispose()
             End If
 
-            Dim vFormat As Direct3D.VertexFormats = CType(Microsoft.DirectX.Direct3D.CustomVertex.PositionColored.Format, Direct3D.VertexFormats)
+            Dim vFormat As Direct3D.VertexFormats = Microsoft.DirectX.Direct3D.CustomVertex.PositionColored.Format
             Me.vbRect = New Microsoft.DirectX.Direct3D.VertexBuffer(GetType(Microsoft.DirectX.Direct3D.CustomVertex.PositionColored), 6, Me._device, Direct3D.Usage.WriteOnly, vFormat, Direct3D.Pool.Default)
 
             Dim vArray() As Direct3D.CustomVertex.PositionColored = CType(Me.vbRect.Lock(0, Direct3D.LockFlags.None), Direct3D.CustomVertex.PositionColored())
@@ -305,7 +305,7 @@ Namespace vistanaut.ChartEngine
             ' Unbind any texture, because the quad uses only vertex color.
             Me._device.SetTexture(0, Nothing)
             Me._device.SetStreamSource(0, Me.vbRect, 0)
-            Me._device.VertexFormat = CType(Microsoft.DirectX.Direct3D.CustomVertex.PositionColored.Format, Direct3D.VertexFormats)
+            Me._device.VertexFormat = Microsoft.DirectX.Direct3D.CustomVertex.PositionColored.Format
             Me._device.DrawPrimitives(Direct3D.PrimitiveType.TriangleList, 0, 2)
 
         End Sub

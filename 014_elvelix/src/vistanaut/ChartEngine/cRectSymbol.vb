@@ -345,7 +345,7 @@ Namespace vistanaut.ChartEngine
 
                 Me._device.SetTexture(0, Me.txSymbol)
                 Me._device.SetStreamSource(0, Me.vbRect, 0)
-                Me._device.VertexFormat = CType(Microsoft.DirectX.Direct3D.CustomVertex.PositionTextured.Format, Direct3D.VertexFormats)
+                Me._device.VertexFormat = Microsoft.DirectX.Direct3D.CustomVertex.PositionTextured.Format
                 Me._device.DrawPrimitives(Direct3D.PrimitiveType.TriangleList, 0, 2)
                 ' Unbind so that later untextured draws do not sample this symbol.
                 Me._device.SetTexture(0, Nothing)

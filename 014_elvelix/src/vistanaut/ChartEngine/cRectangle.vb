@@ -77,7 +77,7 @@ Namespace vistanaut.ChartEngine
                 If Not Me.vbRect Is Nothing Then
                     If Not Me.vbRect.Disposed Then Me.vbRect.Dispose()
                 End If
-                Dim vFormat As Direct3D.VertexFormats = CType(Microsoft.DirectX.Direct3D.CustomVertex.PositionColored.Format, Direct3D.VertexFormats)
+                Dim vFormat As Direct3D.VertexFormats = Microsoft.DirectX.Direct3D.CustomVertex.PositionColored.Format
                 Me.vbRect = New Microsoft.DirectX.Direct3D.VertexBuffer(GetType(Microsoft.DirectX.Direct3D.CustomVertex.PositionColored), 6, Me._device, Direct3D.Usage.WriteOnly, vFormat, Direct3D.Pool.Default)
 
                 Dim vArray() As Direct3D.CustomVertex.PositionColored = CType(Me.vbRect.Lock(0, Direct3D.LockFlags.None), Direct3D.CustomVertex.PositionColored())
@@ -274,7 +274,7 @@ Namespace vistanaut.ChartEngine
                 ' untextured fill.
                 Me._device.SetTexture(0, Nothing)
                 Me._device.SetStreamSource(0, Me.vbRect, 0)
-                Me._device.VertexFormat = CType(Microsoft.DirectX.Direct3D.CustomVertex.PositionColored.Format, Direct3D.VertexFormats)
+                Me._device.VertexFormat = Microsoft.DirectX.Direct3D.CustomVertex.PositionColored.Format
 
                 Me._device.DrawPrimitives(Direct3D.PrimitiveType.TriangleList, 0, 2)
 
