@@ -208,7 +208,7 @@ Namespace vistanaut.ChartEngine
 
                 Try
                     For Each oSchiff In colAIS_S
-                        Dim pos As cPixPos = CType(oEngine.mapPix_Geo(oGeoPos), cPixPos)
+                        Dim pos As cPixPos = oEngine.mapPix_Geo(oGeoPos)
                         If oSchiff.isPixelPos(pos) Then
                             AISSchiff_ByGeoPos = oSchiff
                             Exit Property
