@@ -457,7 +457,7 @@ Public Class cDistanzringe
                 ' New rings start at the origin with radius i*50 as placeholders. This setter does
                 ' not call UpdateCircles, so the real centre and radii arrive only with the next
                 ' position, spacing or map change. The constructor calls it right after.
-                oCircles(i) = New cCircle(oEngine.dxCore, New Vector3(0, 0, -csngZCoord), CType(0, ObjCoordRef), i * 50, colLine, intLineWidth)
+                oCircles(i) = New cCircle(oEngine.dxCore, New Vector3(0, 0, -csngZCoord), ObjCoordRef.chart_coord, i * 50, colLine, intLineWidth)
                 oCircles(i).Line = True
                 oCircles(i).GammaRotation = ObjGammaRotation.flatOnChart
                 oCircles(i).Transparency = ObjTransparency.alphablend
