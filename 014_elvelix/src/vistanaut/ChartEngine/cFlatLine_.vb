@@ -164,8 +164,7 @@ Namespace vistanaut.ChartEngine
         ''' </summary>
         Public Property Alpha() As Single
             Get
-                Dim res As Single = Me.sngAlpha
-                Return res
+                Return Me.sngAlpha
             End Get
             Set(ByVal Value As Single)
                 Me.sngAlpha = Value
@@ -212,8 +211,7 @@ Namespace vistanaut.ChartEngine
 
         Public Property LineWidth() As Single
             Get
-                Dim res As Single = Me.sngLineWidth
-                Return res
+                Return Me.sngLineWidth
             End Get
 
             Set(ByVal Value As Single)

@@ -216,8 +216,7 @@ Namespace vistanaut.ChartEngine
 
         Public Property LineWidth() As Single
             Get
-                Dim res As Single = Me.sngLineWidth
-                Return res
+                Return Me.sngLineWidth
             End Get
 
             Set(ByVal Value As Single)
