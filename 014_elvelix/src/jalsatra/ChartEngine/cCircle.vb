@@ -410,9 +410,7 @@ Public NotInheritable Class cCircle
     ''' <returns>Linienbreite als Single</returns>
     Public Property LineWidth() As Single
         Get
-            Dim tempsng As Single
-            tempsng = sngLineWidth
-            Return tempsng
+            Return sngLineWidth
         End Get
         Set(ByVal Value As Single)
             ' The width is applied at draw time, so no rebuild is needed.

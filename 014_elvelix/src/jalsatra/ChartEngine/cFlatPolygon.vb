@@ -215,9 +215,7 @@ Public NotInheritable Class cFlatPolygon
     ''' <returns>Linienbreite als Single</returns>
     Public Property LineWidth() As Single
         Get
-            Dim tempsng As Single
-            tempsng = sngLineWidth
-            Return tempsng
+            Return sngLineWidth
         End Get
         Set(ByVal Value As Single)
             sngLineWidth = Value
