@@ -1231,7 +1231,7 @@ Public Class NavionicsCharts
 
         Dim inchesPerM As Double = 0.0254
         ' For 2048: 1024 / (144 × 4) × 0.0254 ≈ 0.04516 m.
-        Dim ChartLength As Double = CDbl(Me.tileDimension / 2.0) / CDbl(dpi * dpi_factor) * CDbl(inchesPerM)
+        Dim ChartLength As Double = (Me.tileDimension / 2.0) / (dpi * dpi_factor) * inchesPerM
         ' = length of the chart by the defined dpi rate for a printer/screane
         Dim metersPerNM As Double = 1852.0
 
@@ -1244,7 +1244,7 @@ Public Class NavionicsCharts
         Dim inchesPerM As Double = 0.0254
         ' This is the inverse of calcRange: 2.438 NM gives about 100000. Both use the same
         ' constants, so they must change together.
-        calcScale = range * 1852 / (CDbl(Me.tileDimension / 2) / CDbl(dpi * dpi_factor) * inchesPerM)
+        calcScale = range * 1852 / ((Me.tileDimension / 2) / (dpi * dpi_factor) * inchesPerM)
     End Function
 
 #End Region
