@@ -483,7 +483,7 @@ Namespace vistanaut.ChartEngine
                 binwriter = New BinaryWriter(stream)
 
                 ' Update sizes
-                bfSize = CInt(54 + nBytesPalette + nBytesData)
+                bfSize = 54 + nBytesPalette + nBytesData
 
                 ' Write to stream
                 binwriter.Write(bfType)
@@ -527,7 +527,7 @@ Namespace vistanaut.ChartEngine
                 binwriter = New BinaryWriter(fs)
 
                 ' Update sizes
-                bfSize = CInt(54 + nBytesPalette + nBytesData)
+                bfSize = 54 + nBytesPalette + nBytesData
 
                 ' Write to stream
                 binwriter.Write(bfType)
@@ -630,7 +630,7 @@ Namespace vistanaut.ChartEngine
                 ' Determine length
                 intScanlen = ((biWidth + 3) \ 4) * 4
                 ' For example, 256 colours at 100x50 give 54 + 1024 + 100 * 50 = 6078.
-                bfSize = CInt(54 + biClrUsed * 4 + intScanlen * biHeight)
+                bfSize = 54 + biClrUsed * 4 + intScanlen * biHeight
                 biCompression = 0
                 biSizeImage = intScanlen * biHeight
 
@@ -819,7 +819,7 @@ Namespace vistanaut.ChartEngine
                 ' Update sizes
                 biWidth = intWidth
                 biHeight = intHeight
-                bfSize = CInt(54 + biClrUsed * 4 + intScanlineNew * biHeight)
+                bfSize = 54 + biClrUsed * 4 + intScanlineNew * biHeight
                 biCompression = 0
                 biSizeImage = intScanlineNew * biHeight
                 nBytesData = biSizeImage
