@@ -333,7 +333,7 @@ Namespace jalsatra.ChartEngine
                     ' the corner reports outside.
                     ReDim VecPoints(oPath.NoPoints - 1)
                     rectTest = New RectangleF(.sngPosX_Ctl, .sngPosY_Ctl, _
-                                CInt(.sz.Width), CInt(.sz.Height))
+                                .sz.Width, .sz.Height)
 
                     'Get the RectPoint and Rect
                     If rectTest.Contains(x, y) = True Then
