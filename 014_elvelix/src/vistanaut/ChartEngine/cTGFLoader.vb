@@ -128,7 +128,7 @@ Public Class cTGFLoader
             b2 = b2 - 26
 
             'r2, g2 und b2 sichern.
-            Dim c As Color = Color.FromArgb(CInt(col.A), CInt(r2), CInt(g2), CInt(b2))
+            Dim c As Color = Color.FromArgb(CInt(col.A), r2, g2, b2)
 
             Return c
         Catch ex As Exception
