@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Imports BelneNix
 
-' Tests für 007 BelneNix (Dialog, Grid, Diagramm, Layout, PDF) und 010 Layouts
+' Tests für BelneNix (Dialog, Grid, Diagramm, Layout, PDF) und Layouts
 Public Class BelneNixTests
 
     <Fact>

@@ -4,7 +4,7 @@ Imports elvelix.vistanaut.Config
 Imports elvelix.vistanaut.VistaCore
 Imports elvelix.vistanaut.Schatztruhe
 
-' Tests zu Config (003), VistaCore (001) und Schatztruhe (005)
+' Tests zu Config, VistaCore und Schatztruhe
 Public Class CoreTests
 
     <Fact>

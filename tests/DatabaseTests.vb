@@ -1,7 +1,7 @@
 Imports System.IO
 Imports TeamKernel
 
-' Tests der Datenbankschicht: 008 clsDatabase über den OleDb-Ersatz (stubs/OleDb) auf den Datenbanken,
+' Tests der Datenbankschicht: clsDatabase über den OleDb-Ersatz (stubs/OleDb) auf den Datenbanken,
 ' die build/data.sh aus data/*.sql baut.
 Public Class DatabaseTests
 

@@ -5,7 +5,7 @@ Imports TeamKernel
 Imports elvelix.vistanaut.VistaCore
 Imports elvelix.vistanaut.ChartEngine
 
-' Tests der Kartenengine (014) auf dem DirectX-Ersatz, dem OleDb-Ersatz (Datenbanken aus build/data.sh)
+' Tests der Kartenengine (elvelix) auf dem DirectX-Ersatz, dem OleDb-Ersatz (Datenbanken aus build/data.sh)
 ' und den nativen Ersätzen für Navionics und den TGF-Decoder.
 Public Class EngineTests
 

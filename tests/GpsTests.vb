@@ -4,7 +4,7 @@ Imports elvelix.vistanaut.GPS
 Imports cAIS_DynamicData = elvelix.vistanaut.VistaCore.cAIS_DynamicData
 Imports cAIS_StaticData = elvelix.vistanaut.VistaCore.cAIS_StaticData
 
-' Tests für 016 GPS (über den SerialPort-Ersatz in stubs/SerialPort)
+' Tests für GPS (über den SerialPort-Ersatz in stubs/SerialPort)
 Public Class GpsTests
     Const RMC As String = "$GPRMC,123519,A,4807.038,N,01131.000,E,022.4,084.4,230394,003.1,W*6A"
     Const VDM1 As String = "!AIVDM,1,1,,B,177KQJ5000G?tO`K>RA1wUbN0TKH,0*5C"
@@ -124,7 +124,7 @@ Public Class GpsTests
     End Sub
 End Class
 
-' Test für 006 ChartImport: ein kleiner Kartensatz in einem Ordner, als CD-Laufwerk angeboten (VN_CDROM)
+' Test für ChartImport: ein kleiner Kartensatz in einem Ordner, als CD-Laufwerk angeboten (VN_CDROM)
 Public Class ChartImportTests
     Private Shared Sub Sql(ByVal strDatei As String, ByVal ParamArray astrSql() As String)
         If Not File.Exists(strDatei) Then File.WriteAllBytes(strDatei, {})

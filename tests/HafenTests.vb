@@ -5,7 +5,7 @@ Imports elvelix.vistanaut.Hafenhandbuch
 Imports elvelix.vistanaut.Detailplaene
 Imports C1.Win.C1FlexGrid
 
-' Tests zu Hafenhandbuch (002) und Detailplänen (015) auf Kopien von HafHabu.mdb und DetPlan.mdb
+' Tests zu Hafenhandbuch und Detailplänen auf Kopien von HafHabu.mdb und DetPlan.mdb
 Public Class HafenTests
 
     Private ReadOnly lstFehler As New List(Of String)

@@ -4,7 +4,7 @@ Imports System.Windows.Forms
 Imports TeamKernel
 Imports TeamKernel.Geometrie2D
 
-' Tests für 008 TeamKernel (Geometrie, Spline, TeamTools) und 004 TeamControlsV2 (Zeichnen)
+' Tests für TeamKernel (Geometrie, Spline, TeamTools) und TeamControlsV2 (Zeichnen)
 Public Class KernelTests
 
     <Fact>

@@ -6,7 +6,7 @@ Imports elvelix.vistanaut.VistaCore
 Imports elvelix.vistanaut.Logbuch
 Imports C1.Win.C1FlexGrid
 
-' Tests zum Logbuch (017) auf einer Kopie von LogVorlage.mdb (build/data.sh)
+' Tests zum Logbuch auf einer Kopie von LogVorlage.mdb (build/data.sh)
 Public Class LogbuchTests
 
     Private Shared strDaten As String

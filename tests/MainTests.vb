@@ -7,7 +7,7 @@ Imports elvelix.vistanaut.Vistanaut
 Imports elvelix.vistanaut.ChartEngine
 Imports elvelix.vistanaut.GPS
 
-' Tests des Hauptprogramms (012): Startpfad wie frmStart/frmMain und die Aufgaben des Hauptfensters
+' Tests des Hauptprogramms: Startpfad wie frmStart/frmMain und die Aufgaben des Hauptfensters
 ' über seine eigenen Handler. Das Hauptfenster entsteht einmal (Startpfad) auf einem frischen
 ' Benutzerordner; GPS liest eine aufgezeichnete NMEA-Folge am Port COM1 des Port-Ersatzes.
 Public Class MainStart

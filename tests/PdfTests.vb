@@ -1,6 +1,6 @@
 Imports BelneNix
 
-' Tests für 013 wPDF über 007 PDFTableDokument (Routen- und Logbuchdruck)
+' Tests für wPDF über PDFTableDokument (Routen- und Logbuchdruck)
 Public Class PdfTests
 
     <Fact>

@@ -4,7 +4,7 @@ Imports Microsoft.Win32
 Imports TEAM_RegCore
 Imports TEAM_RegCore.LicenceManager
 
-' Tests für 009 TEAMRegCore und 011 TEAMRegClient: Lizenzzustände, Demotage, abgewiesene Schlüssel
+' Tests für TEAM_RegCore und TEAM_RegClient: Lizenzzustände, Demotage, abgewiesene Schlüssel
 Public Class RegTests
 
     Private Const cstrPwd As String = "teamVN_1"

@@ -8,7 +8,7 @@ Partial Public Class ucDiagrammNet_DK
     ''' Zeichnet die sichtbaren Kurven und Punkte in das schon skalierte und verschobene Bild.
     ''' Kurven laufen als Linienzug durch ihre Werte, mit KurvenSpannung &gt; 0 als Spline; eine
     ''' Kurve aus einem Wert wird ein Punkt in Stiftbreite. Ein Punkt ist ein Kreis mit dem Stift
-    ''' des Punktes, dblD in Weltkoordinaten als Radius (017 zeichnet so die Geschwindigkeitsringe),
+    ''' des Punktes, dblD in Weltkoordinaten als Radius (das Logbuch zeichnet so die Geschwindigkeitsringe),
     ''' sein Text steht um ein Zehntel des Randes versetzt rechts oberhalb. Auf logarithmischen
     ''' Achsen werden Werte &lt;= 0 ausgelassen.
     ''' </summary>

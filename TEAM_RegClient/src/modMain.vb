@@ -1,5 +1,5 @@
 ''' <summary>
-''' Start des Registrierungsprogramms, wie 012 clsYNP4.StartRegistrierung es aufruft:
+''' Start des Registrierungsprogramms, wie clsYNP4.StartRegistrierung es aufruft:
 ''' TEAM_RegClient.exe Produkt Demotage Sprache "Pfad des Hauptprogramms".
 ''' Nach erfolgreicher Registrierung wird das Hauptprogramm wieder gestartet.
 ''' </summary>

@@ -111,7 +111,7 @@ Public Class LicenceManager
         INVALID_DEMOMODE
         VALID_REGISTRATION
         INVALID_REGISTRATION
-        ' Namen der Aufrufer: 011 RegisterForm und 012 clsYNP4.CheckRegistrierung
+        ' Namen der Aufrufer: RegisterForm und clsYNP4.CheckRegistrierung
         noUserData = FIRSTSTART : LicenceNotFound_UnregisteredUse = FIRSTSTART
         regTime = VALID_DEMOMODE : LicenceNotFound_RegisteredDemo = VALID_DEMOMODE
         regTimeExpired = INVALID_DEMOMODE : Expired = INVALID_DEMOMODE

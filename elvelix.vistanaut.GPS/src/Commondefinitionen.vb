@@ -25,5 +25,5 @@ Public Enum enumAISDatenstatus As Integer
     enInvalidData = -1
     enNoData = 0        ' Nicht belegter AIS-Platz
     enValid_AIS = 1     ' AIS-Reflex -> Aktueller Datensatz
-    OK = enNoData : Akt_Ung = enInvalidData : akt_OK = enValid_AIS  ' Namen aus 012 frmMain.10
+    OK = enNoData : Akt_Ung = enInvalidData : akt_OK = enValid_AIS  ' Namen aus frmMain.10
 End Enum

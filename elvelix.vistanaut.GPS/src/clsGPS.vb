@@ -27,7 +27,7 @@ Public Class clsGPS
         enGPS = 1
         enKoppelNav = 2
         enTrack = 3
-        ' Namen, unter denen 012 dieselben vier Quellen setzt und liest
+        ' Namen, unter denen das Hauptprogramm dieselben vier Quellen setzt und liest
         Keine = enNo : enNone = enNo : Keine_Navigation = enNo : enStandby = enNo : enOffline = enNo : enKeinSignal = enNo : gpsIntern = enNo : Original_Datensatz = enNo
         gpsExtern = enGPS : Standalone_GPS = enGPS : SerieICom = enGPS : Shared_Memory = enGPS : GeraeteGuid = enGPS
         Koppelnavigation = enKoppelNav : gpsKoppelnavigation = enKoppelNav : enKoppelnavigtation = enKoppelNav

@@ -19,7 +19,7 @@ Public Class clsGPSTyp
         gpsSilvaNexus
         gpsPhilipsLeica_APN9
         gpsMagellan
-        ' Gerätenamen aus 012 frmRouten, nach Routenfähigkeit und Nummernbreite zugeordnet
+        ' Gerätenamen aus frmRouten, nach Routenfähigkeit und Nummernbreite zugeordnet
         Garmin = gpsGarmin : ComNavGPS710 = gpsSilvaNexus : Furuno1623 = gpsPhilipsLeica_APN8
         Raymarine = gpsNMEA_3 : Navman7300 = gpsNMEA_2 : Furuno1532 = gpsNMEA_15 : AISPilot = gpsPhilipsLeica_APN9
         Furuno1934 = gpsFuruno_30_31 : Furuno1835 = gpsJRC_JNav_500 : ErsteSchritteGPS = gpsTrimble_NT_Serie

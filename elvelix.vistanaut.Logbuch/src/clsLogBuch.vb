@@ -28,7 +28,7 @@ Public Class clsLogBuch
         enKoppelNav
         enLogNachfahren
         enNo
-        ' Namen, unter denen 012 (frmMain.SetLogbuchNavStatus) den Status setzt. Ausser GPS,
+        ' Namen, unter denen das Hauptprogramm (frmMain.SetLogbuchNavStatus) den Status setzt. Ausser GPS,
         ' Standby und Koppelnavigation liefert clsGPS dort nur die Filmwiedergabe.
         enGPSstandby = enGPSNoSignal
         enStandby = enNo

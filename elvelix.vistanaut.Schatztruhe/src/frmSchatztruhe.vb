@@ -12,7 +12,7 @@ Public Class frmSchatztruhe
         enMenuPicto = 9
         enCopy = 10
         enWetterLegende = 11
-        ' Namen, unter denen 012 (frmSchatztruhe) die Seiten aufruft
+        ' Namen, unter denen das Hauptprogramm (frmSchatztruhe) die Seiten aufruft
         frmVTGebiete = enTrennGebiete
         frmWarn = enWarnGebiete
         frmNetz = enFischerei

@@ -1,4 +1,4 @@
-' Stand-in for DAO.DBEngine (Microsoft DAO 3.6 for Jet): only the members that 006 frmDKImport.CompactDatabase
+' Stand-in for DAO.DBEngine (Microsoft DAO 3.6 for Jet): only the members that frmDKImport.CompactDatabase
 ' calls. CompactDatabase compacts the SQLite file behind the .mdb for real (VACUUM INTO the new file).
 Imports Mono.Data.Sqlite
 

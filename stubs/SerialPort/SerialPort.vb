@@ -1,4 +1,4 @@
-' Stand-in for System.IO.Ports (SerialPort and its enums/EventArgs) of System.dll, only what 016 calls.
+' Stand-in for System.IO.Ports (SerialPort and its enums/EventArgs) of System.dll, only what the GPS part calls.
 ' Port COMn is the file or FIFO "COMn" in the folder named by the environment variable VN_COMDIR.
 ' A reader thread reads it at the pace of the baud rate (data appended to a file is read on, like
 ' "tail -f") and raises DataReceived; Write appends to "COMn.out" in the same folder; GetPortNames lists the COMn there.

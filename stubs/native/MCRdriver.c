@@ -1,4 +1,4 @@
-/* Stand-in for MCRdriver.dll, the driver of the Navionics SD/CF card reader (014 Navionics_MMCard,
+/* Stand-in for MCRdriver.dll, the driver of the Navionics SD/CF card reader (Navionics_MMCard,
  * MCR1000/1001/1002). There is no reader and no card: MCR1000 reports "not present", the media
  * type is unknown and no serial number is given, so the card check refuses every chart. */
 

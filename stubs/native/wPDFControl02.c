@@ -1,4 +1,4 @@
-/* Stand-in for wPDFControl02.DLL, the native PDF engine behind 013 wPDF (PDFControl).
+/* Stand-in for wPDFControl02.DLL, the native PDF engine behind wPDF (PDFControl).
  * It exports the WPDF_* calls that PDFControl makes and writes a valid PDF with one empty page
  * per WPDF_StartPageEx/WPDF_EndPage, at the file name given to WPDF_BeginDoc (or through the
  * OnStreamWrite callback when UseStream is set). The page content reaches the real engine as a

@@ -1,4 +1,4 @@
-/* Stand-in for wgc2.dll, the Navionics chart SDK behind 014 NavionicsWrapper (entry points nv2xxx).
+/* Stand-in for wgc2.dll, the Navionics chart SDK behind NavionicsWrapper (entry points nv2xxx).
  * The vendor's chart engine is not here: no chart is loaded and every call answers 0 ("nothing",
  * "not loaded", "not valid"), leaving all output arguments as the caller passed them. So
  * nv2LoadEChart/nv2LoadCatridge never accept a card serial, and the Navionics mode reports that

@@ -1,4 +1,4 @@
-/* Stand-in for the Windows calls that 013 wPDF (PDFControl) makes: user32 GetDC/ReleaseDC,
+/* Stand-in for the Windows calls that wPDF (PDFControl) makes: user32 GetDC/ReleaseDC,
  * gdi32 GetDeviceCaps/DeleteEnhMetaFile/DeleteObject and shell32 ShellExecuteA.
  * There is no Windows device context under Mono: GetDC hands out a token handle that only serves
  * as the metafile reference, GetDeviceCaps reports the screen's 96 dpi, and ShellExecuteA opens
