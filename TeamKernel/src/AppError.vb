@@ -24,8 +24,7 @@ Public Class AppError
     End Structure
 
     ''' <summary>
-    ''' There are five slots, index 0 to ErrorStack. ErrorStack must stay equal to this upper bound,
-    ''' or the loops run out of range.
+    ''' There are five slots, index 0 to ErrorStack.
     ''' </summary>
     Private Shared Retry() As RetryStructure = New RetryStructure(ErrorStack) {}
 
