@@ -50,6 +50,7 @@ Public Class Databases
     dbDetailPlan.OpenConnection()
     dbHafenhandbuch.OpenConnection()
     dbLogbuch.OpenConnection()
+    Return True
   End Function
 
   Public Shared Sub CloseAll()
