@@ -1,5 +1,6 @@
 Public Class frmNotiz
     Public strHafenname As String = ""
+    Private blnGespeichert As Boolean = False
 
     Public Sub New(ByVal strHafennameInit As String)
         ' Dieser Aufruf ist für den Designer erforderlich.
@@ -43,6 +44,7 @@ Public Class frmNotiz
             ' row is inserted; quotes in the name are doubled to stay inside the SQL literal.
             If db.UpdateRow("Hafennotiz", "Hafenname='" & Replace(strHafenname, "'", "''") & "'", row, "") <= 0 Then db.InsertRow("Hafennotiz", row, "")
             row = Nothing
+            blnGespeichert = True
         Catch ex As Exception
             'Klasse AppError, überprüft den Fehler, speichert eine Message in das FehlerMemo und gibt eine Fehlermeldung aus
             '"ex" enhält die Systemfehlermeldung
@@ -54,9 +56,9 @@ Public Class frmNotiz
 
     Private Sub btnSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSave.Click
         SaveNotiz()
-        ' SaveNotiz reports its own errors, so the dialog still closes with OK after a failed
+        ' SaveNotiz reports its own errors; the dialog only closes with OK after a successful
         ' save.
-        Me.DialogResult = Windows.Forms.DialogResult.OK
+        If blnGespeichert Then Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
