@@ -106,6 +106,7 @@ Public Class Button_T
                 ' Assigning the WithEvents field hooks timerPress_Tick. A timer exists whenever
                 ' _PressButton is True, and the mouse handlers rely on that. Setting False leaves
                 ' the existing timer in place.
+                If Not timerPress Is Nothing Then timerPress.Dispose()
                 timerPress = New Timer
                 timerPress.Interval = _PressButtonIntervall
             End If
@@ -266,7 +267,7 @@ Public Class Button_T
     End Property
 
     Private _Opacity As Integer
-    <Description("Prozentsatz der Durchlässigkeit der Steuerelements"), Category("Team"), DefaultValue(0)> _
+    <Description("Prozentsatz der Durchlässigkeit der Steuerelements"), Category("Team"), DefaultValue(100)> _
     Overridable Property Opacity() As Integer
         Get
             Return _Opacity
@@ -379,7 +380,7 @@ Public Class Button_T
     End Property
 
     Private _BorderColor As Color
-    <Description("Umrandungsfarbe"), Category("Team"), DefaultValue(GetType(Color), "DarkGray")> _
+    <Description("Umrandungsfarbe"), Category("Team"), DefaultValue(GetType(Color), "LightGray")> _
     Overridable Property BorderColor() As Color
         Get
             Return _BorderColor
@@ -759,6 +760,7 @@ Public Class Button_T
             Dim left As Integer = CInt((Me.Width - img.Width) / 2)
             Dim top As Integer = CInt((Me.Height - img.Height) / 2)
             Dim btm As Bitmap = New Bitmap(img)
+            Dim btmSrc As Bitmap = btm
             ' Color.Transparent has alpha 0, so any ImageTransparentColor with alpha 0 skips
             ' SetTransparency.
             If _ImageTransparentColor.A <> Color.Transparent.A Then
@@ -772,6 +774,9 @@ Public Class Button_T
                     System.Windows.Forms.ControlPaint.DrawImageDisabled(pea.Graphics, btm, left, top, MyBase.BackColor)
                 End If
             Catch ex As Exception
+            Finally
+                If Not btm Is Nothing Then btm.Dispose()
+                If btmSrc IsNot btm Then btmSrc.Dispose()
             End Try
         End If
 
@@ -809,6 +814,11 @@ Public Class Button_T
             RaiseEvent Press(Me, intTickCount)
         End If
         intTickCount = intTickCount + 1
+    End Sub
+
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso Not timerPress Is Nothing Then timerPress.Dispose()
+        MyBase.Dispose(disposing)
     End Sub
 
 End Class
