@@ -133,7 +133,7 @@ Public NotInheritable Class ControlPaint
     ''' </summary>
     Private Shared Sub DrawSmouthConvex(ByVal g As Graphics, ByVal PathRect As GraphicsPath, ByVal rc As RectangleF, ByVal IlluminationAngle As Integer, ByVal Color1 As Color, ByVal Color2 As Color)
         Try
-
+            If rc.IsEmpty Then Exit Sub
             Using LinearGradientBrush As New LinearGradientBrush(rc, Color2, Color1, IlluminationAngle, True)
                 LinearGradientBrush.SetSigmaBellShape(csBlendFocus, 1)
                 g.FillPath(LinearGradientBrush, PathRect)
@@ -147,6 +147,7 @@ Public NotInheritable Class ControlPaint
     Private Shared Sub DrawSmouthConvex(ByVal g As Graphics, ByVal Path As GraphicsPath, ByVal IlluminationAngle As Integer, ByVal Color1 As Color, ByVal Color2 As Color)
         Try
             Dim rc As RectangleF = Path.GetBounds
+            If rc.IsEmpty Then Exit Sub
             Using LinearGradientBrush As New LinearGradientBrush(rc, Color2, Color1, IlluminationAngle, True)
                 LinearGradientBrush.SetSigmaBellShape(csBlendFocus, 1)
                 g.FillPath(LinearGradientBrush, Path)
@@ -183,6 +184,7 @@ Public NotInheritable Class ControlPaint
                 PathGradientBrush.SetSigmaBellShape(1, 1)
                 g.FillPath(PathGradientBrush, PathRect)
             End Using
+            GraphicsPath.Dispose()
         Catch ex As ApplicationException
             AppError.Message(ex, True)
         End Try
@@ -578,6 +580,7 @@ Public NotInheritable Class ControlPaint
                 Case enmBlendMode.Point
                     DrawSmouthPoint(g, PathRect, rcRound, Color1, Color2)
             End Select
+            PathRect.Dispose()
 
         Catch ex As ApplicationException
             AppError.Message(ex, True)
@@ -672,7 +675,7 @@ Public NotInheritable Class ControlPaint
                 ' MiddleRight places the image right after a text area, leaving 20 pixels beyond
                 ' the image. TopCenter centres the image at the top with text below, and
                 ' MiddleCenter centres the image and draws no text. Every other alignment puts the
-                ' image at x 20 with text starting at the image width.
+                ' image at x 20 with text starting right after the image.
                 Select Case MyBaseButton.ImageAlign
                     Case ContentAlignment.MiddleRight
                         rctText.Width = rc.Width - MyBaseButton.Image.Width - 20
@@ -700,9 +703,9 @@ Public NotInheritable Class ControlPaint
                     Case Else
                         pt.X = 20
                         pt.Y = rc.Height / 2 - MyBaseButton.Image.Height / 2 - 1
-                        rctText.Width = rc.Width - MyBaseButton.Image.Width
+                        rctText.Width = rc.Width - MyBaseButton.Image.Width - pt.X
                         rctText.Height = rc.Height
-                        rctText.X = MyBaseButton.Image.Width
+                        rctText.X = pt.X + MyBaseButton.Image.Width
                         rctText.Y = 0
                 End Select
 
@@ -1041,8 +1044,9 @@ Public NotInheritable Class ControlPaint
     ''' </summary>
     Public Shared Function InEllipsenSektor(ByVal pf As PointF, ByVal ES As EllipsenSektor) As Boolean
         Try
-            Dim Path As GraphicsPath = EllipsenSektorPath(ES)
-            Return Path.IsVisible(pf)
+            Using Path As GraphicsPath = EllipsenSektorPath(ES)
+                Return Path.IsVisible(pf)
+            End Using
 
         Catch ex As Exception
             AppError.Message(ex, True)
@@ -1117,6 +1121,7 @@ Public NotInheritable Class ControlPaint
                 Case enmBlendMode.Point
                     DrawSmouthPoint(g, PathRect, Color1, Color2)
             End Select
+            PathRect.Dispose()
 
         Catch ex As ApplicationException
             AppError.Message(ex, True)
@@ -1317,7 +1322,7 @@ Public NotInheritable Class ControlPaint
 
                         ' The image is clipped to the inner sector. ResetClip afterwards also
                         ' removes any clip the caller had set on g.
-                        g.Clip = New Region(PathForClipping)
+                        g.SetClip(PathForClipping)
                         g.DrawImage(Bild, rcFrameBounds)
                     End Using
                     g.ResetClip()
