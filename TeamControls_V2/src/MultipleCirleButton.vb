@@ -768,9 +768,8 @@ Partial Public Class MultipleCirleButton
     End Sub
 
     Private Sub SetSectorChecked(ByVal SectorNr As Integer)
-        ' A request for the sector that already has focus returns here before any checked state is
-        ' changed.
-        If SectorNr = _SectorFocus Then Exit Sub
+        ' In Button mode, a request for the sector that already has focus returns here.
+        If SectorNr = _SectorFocus AndAlso GetButtonMode(SectorNr) = enmButtonMode.Button Then Exit Sub
 
         _SectorFocus = SectorNr
         Dim i As Integer
