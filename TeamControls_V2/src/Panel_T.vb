@@ -143,6 +143,7 @@ Public Class Panel_T
                     g.DrawImage(imgC, rctContainerFang.X, rctContainerFang.Y, rctContainerFang.Width, rctContainerFang.Height)
             End Select
 
+            imgC.Dispose()
             g.EndContainer(state)
 
         End If
