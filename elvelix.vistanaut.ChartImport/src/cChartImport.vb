@@ -105,13 +105,17 @@ Public Class cChartImport
 
       Dim datCommand As New OleDbCommand("SELECT * FROM V_Katalog", datConn)
       Dim datReader As OleDbDataReader = datCommand.ExecuteReader
-      While datReader.Read
-        Dim intKndNr As Integer = datReader("KatalogNr")
-        ' Or rather than OrElse, so every catalogue is updated even after a failure; blnStatus
-        ' turns True once any update fails.
-        blnStatus = blnStatus Or cKatalog.Update_Katalog(intKndNr) = False
-      End While
-      datReader.Close()
+      Try
+        While datReader.Read
+          Dim intKndNr As Integer = datReader("KatalogNr")
+          ' Or rather than OrElse, so every catalogue is updated even after a failure; blnStatus
+          ' turns True once any update fails.
+          blnStatus = blnStatus Or cKatalog.Update_Katalog(intKndNr) = False
+        End While
+      Finally
+        datReader.Close()
+        datCommand.Dispose()
+      End Try
       ' True only if no update failed; an empty V_Katalog also gives True.
       Return blnStatus = False
 
