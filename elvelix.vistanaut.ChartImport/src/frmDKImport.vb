@@ -490,6 +490,7 @@ Abbruch:    '== ERROR HANDLER ==
         Finally
             timRefresh.Enabled = False
             Try
+                If Not cnnZ Is Nothing Then cnnZ.Close()
                 If Not cnnQ Is Nothing Then cnnQ.Close()
             Catch ex As Exception
 
@@ -536,32 +537,36 @@ Abbruch:    '== ERROR HANDLER ==
         '== VARIABLES ==
         Dim fSuccess As Boolean = False
 
-        '== COUNT RECORDS ==
-        Dim cmdQ As New OleDbCommand("Select * From " & strTabelle, conQuelle)
-        Dim intRecCount As Integer = getRecAnzahl(cmdQ)
-        Dim drQ As OleDbDataReader = cmdQ.ExecuteReader()
+        Try
+            '== COUNT RECORDS ==
+            Dim cmdQ As New OleDbCommand("Select * From " & strTabelle, conQuelle)
+            Dim intRecCount As Integer = getRecAnzahl(cmdQ)
+            Dim drQ As OleDbDataReader = cmdQ.ExecuteReader()
 
-        '== COMMAND OBJEKT ERZEUGEN ==
-        Dim cmdZ As New OleDbCommand
-        cmdZ.Connection = conZiel
-        Dim lCnt As Long = 0
-        Do While drQ.Read
-            Call Statuswert(lCnt + 1, intRecCount)
-            '== SATZ LÖSCHEN ==
-            Dim strWert As String = drQ(strSchluesselfeld).ToString
-            cmdZ.CommandText = "DELETE FROM " & strTabelle & " WHERE " & strSchluesselfeld & "=?"
-            cmdZ.Parameters.Clear()
-            cmdZ.Parameters.AddWithValue("@Wert", strWert)
-            cmdZ.ExecuteNonQuery()
-            lCnt += 1
-        Loop
-        drQ.Close()
-        drQ = Nothing
+            '== COMMAND OBJEKT ERZEUGEN ==
+            Dim cmdZ As New OleDbCommand
+            cmdZ.Connection = conZiel
+            Dim lCnt As Long = 0
+            Do While drQ.Read
+                Call Statuswert(lCnt + 1, intRecCount)
+                '== SATZ LÖSCHEN ==
+                Dim strWert As String = drQ(strSchluesselfeld).ToString
+                cmdZ.CommandText = "DELETE FROM " & strTabelle & " WHERE " & strSchluesselfeld & "=?"
+                cmdZ.Parameters.Clear()
+                cmdZ.Parameters.AddWithValue("@Wert", strWert)
+                cmdZ.ExecuteNonQuery()
+                lCnt += 1
+            Loop
+            drQ.Close()
+            drQ = Nothing
 
-        If Not CopyTabelle(conQuelle, conZiel, strTabelle) Then Return False
+            If Not CopyTabelle(conQuelle, conZiel, strTabelle) Then Return False
 
-        '== FUNCTION RESULT ==
-        Return True
+            '== FUNCTION RESULT ==
+            Return True
+        Catch ex As Exception
+            Return False
+        End Try
     End Function
 
     Private Function CopyTabelle(conQuelle As OleDbConnection, conZiel As OleDbConnection, strTabelle As String, Optional ByVal strFilter As String = "") As Boolean
