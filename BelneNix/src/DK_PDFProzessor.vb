@@ -201,6 +201,7 @@ Public Class PDFDokument
     intPosX = MMtoPT_(intPaperWidth_mm - cintRandRechts) - CInt(sizeFont.Width)
     grPdf.DrawString("Jalsatra", fontTitle, Brushes.DarkBlue, intPosX, intPosY)
 
+    fontTitle.Dispose()
     fontTitle = New Drawing.Font("Arial", 12, FontStyle.Bold, GraphicsUnit.Point)
     sizeFont = grPdf.MeasureString("XXXXXXX", fontTitle)
     intPosY = MMtoPT_(cintRandKopfzeile) + MMtoPT_(1)
@@ -210,6 +211,7 @@ Public Class PDFDokument
     intPosY = MMtoPT_(cintRandOben - 3) - CInt(sizeFont.Height)
     intPosX = MMtoPT_(cintRandLinks)
     grPdf.DrawString(strTitel2, fontTitle, Brushes.Black, intPosX, intPosY)
+    fontTitle.Dispose()
 
     intPosY = MMtoPT_(cintRandKopfzeile)
     grPdf.DrawLine(Pens.Black, MMtoPT_(cintRandLinks), intPosY, MMtoPT_(intPaperWidth_mm - cintRandRechts), intPosY)
@@ -233,6 +235,7 @@ Public Class PDFDokument
     intPosX = MMtoPT_(cintRandLinks)
     strPageNumber = My.Resources.Druckdatum & ": " & Now.ToString("dd.MM.yyyy HH:mm")
     grPdf.DrawString(strPageNumber, fontTitle, Brushes.Black, intPosX, intPosY)
+    fontTitle.Dispose()
 
     intPosY = intPosY - MMtoPT_(1)
     grPdf.DrawLine(Pens.Black, MMtoPT_(cintRandLinks), intPosY, MMtoPT_(intPaperWidth_mm - cintRandRechts), intPosY)
@@ -258,7 +261,9 @@ Public Class PDFDokument
       Dim strMsg As String = My.Resources.PDF_DateiGespeichert
       strMsg = strMsg.Replace("%1", strFilename)
       Msg_DK.Message(strMsg, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1)
+      Return False
     End If
+    Return True
   End Function
 
   Public Property PaperHeight() As Integer
@@ -431,6 +436,11 @@ Public Class PDFTableDokument
           ' The row height comes from the 10 pt title font, which the cells also use. A row
           ' spans that height times its line count.
           intRowHeightPT = Math.Ceiling(sizeFont.Height)
+          If Not blnFirst AndAlso intPosY + intRowHeightPT * (intLinesInRow + 1) + MMtoPT_(1) > MMtoPT_(Me.PaperMaxY) Then
+            If Not MyBase.NewPage() Then Return False
+            grPDF = Me.pdfGraphics
+            intPosY = MMtoPT_(cintRandOben)
+          End If
         ElseIf intPosY + intRowHeightPT * intLinesInRow > MMtoPT_(Me.PaperMaxY) Then
           If Not MyBase.NewPage() Then Return False
           grPDF = Me.pdfGraphics
@@ -464,7 +474,12 @@ Public Class PDFTableDokument
       ' Leaves one blank line, then stores the position in whole millimetres for the next call.
       intPosY += intRowHeightPT
       sngPos_Y = PTtoMM_(intPosY)
-      If blnCloseDocument Then Me.EndDOC()
+      If blnCloseDocument AndAlso blnDocOpen Then
+        ' The document counts as closed even if the control throws; Print then returns False.
+        blnDocOpen = False
+        Me.pdf.EndPage()
+        Me.pdf.EndDoc()
+      End If
       Return True
     Catch ex As Exception
       Return False
