@@ -171,7 +171,7 @@ Public Property FullSizeHeightOnly() As Boolean
     Public Overloads ReadOnly Property ClientRectangle() As Rectangle
         Get
             If panTitelLeiste.Visible Then
-                Return New Rectangle(panTitelLeiste.Top + 3, 3, Me.Width - 6, Me.Height - (panTitelLeiste.Height + panTitelLeiste.Top) - 3)
+                Return New Rectangle(3, panTitelLeiste.Height + panTitelLeiste.Top, Me.Width - 6, Me.Height - (panTitelLeiste.Height + panTitelLeiste.Top) - 3)
             Else
                 Return New Rectangle(3, 3, Me.Width - 6, Me.Height - 6)
             End If
@@ -548,7 +548,7 @@ Public Property FullSizeHeightOnly() As Boolean
         ' to the top-left corner.
         If blnMoved Then
             Me.ucBtnMaximize.Enabled = True
-            Me.ucBtnMaximize.Image = My.Resources.ChangeSizeBox
+            If blnFullSize Then Me.ucBtnMaximize.Image = My.Resources.ChangeSizeBox
         End If
         blnMoved = False
 
@@ -572,7 +572,7 @@ Public Property FullSizeHeightOnly() As Boolean
         ' Skips drawing when the picture's offset from this control falls outside the tested
         ' range. Example: pbHG.Left 503 and a control at Left 400 with Width 80 give an offset of
         ' 103, which is at least 80, so nothing is drawn.
-        If Me.pbHG.Left - intLeft >= ctl.Width Or Me.pbHG.Top - intTop >= ctl.Height Or Me.pbHG.Left - intLeft + ctl.Width < 0 Or Me.pbHG.Top - intTop + ctl.Height < 0 Then
+        If Me.pbHG.Left - intLeft >= ctl.Width Or Me.pbHG.Top - intTop >= ctl.Height Or Me.pbHG.Left - intLeft + Me.pbHG.Width < 0 Or Me.pbHG.Top - intTop + Me.pbHG.Height < 0 Then
             Exit Sub
         End If
         Dim bmp As Bitmap = My.Resources.HG
@@ -581,6 +581,7 @@ Public Property FullSizeHeightOnly() As Boolean
         ' coordinates, so the picture seems to run on behind the control. Example: pbHG at (503,
         ' 214) and a control at (480, 200) draw it at (23, 14).
         g.DrawImage(bmp, Me.pbHG.Left - intLeft, Me.pbHG.Top - intTop)
+        bmp.Dispose()
     End Sub
 
     Private Sub ucBtnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ucBtnClose.Click
