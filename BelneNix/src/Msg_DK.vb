@@ -12,6 +12,7 @@ Public Class Msg_DK
         Dim Dialog As frmDialog
         Dialog = New frmDialog(My.Resources.Info, Meldung, Buttons, DefaultButton)
         Message = Dialog.ShowDialog
+        Dialog.Dispose()
     End Function
 
     ''' <summary>
@@ -21,18 +22,21 @@ Public Class Msg_DK
         Dim Dialog As frmDialog
         Dialog = New frmDialog(My.Resources.Frage, Frage, Buttons, DefaultButton)
         Question = Dialog.ShowDialog
+        Dialog.Dispose()
     End Function
 
     Public Shared Function Warning(ByVal Warnung As String, Optional ByVal Buttons As System.Windows.Forms.MessageBoxButtons = MessageBoxButtons.OK, Optional ByVal DefaultButton As System.Windows.Forms.MessageBoxDefaultButton = MessageBoxDefaultButton.Button1) As System.Windows.Forms.DialogResult
         Dim Dialog As frmDialog
         Dialog = New frmDialog(My.Resources.Warnung, Warnung, Buttons, DefaultButton)
         Warning = Dialog.ShowDialog
+        Dialog.Dispose()
     End Function
 
     Public Shared Function [Error](ByVal Fehlermeldung As String, Optional ByVal Buttons As System.Windows.Forms.MessageBoxButtons = MessageBoxButtons.OK, Optional ByVal DefaultButton As System.Windows.Forms.MessageBoxDefaultButton = MessageBoxDefaultButton.Button1) As System.Windows.Forms.DialogResult
         Dim Dialog As frmDialog
         Dialog = New frmDialog(My.Resources.Fehler, Fehlermeldung, Buttons, DefaultButton)
         [Error] = Dialog.ShowDialog
+        Dialog.Dispose()
     End Function
 
 End Class
