@@ -471,6 +471,7 @@ Public Class PanelMenuMove_DK
                 ' Shrinks the panel back to its zoom 1 size. Example: zoom 2 gives factor 0.5, and
                 ' a body of 260 becomes 130.
                 Dim sngFactor As Single = 1 / sngZoom
+                sngZoom = 1
                 With Me
                     .Height = CInt((.Height - cintTitelHeight) * sngFactor) + cintTitelHeight
                     .Width = .Width * sngFactor
@@ -532,7 +533,7 @@ Public Class PanelMenuMove_DK
                         intLastHeight = Me.Height
                         Me.Height = Me.panTitel.Top + Me.panTitel.Height
                         btnZoomMinus.Enabled = False
-                        btnZoomPlus.Visible = False
+                        btnZoomPlus.Enabled = False
                     Else
                         Me.Height = intLastHeight
                     End If
