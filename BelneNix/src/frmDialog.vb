@@ -216,8 +216,8 @@ Public Class frmDialog
     ''' picMeldung is anchored on all four sides, so it grows with the form. The new height is
     ''' everything outside picMeldung, plus one line height plus 1, plus the measured height of each
     ''' line. For example, Height 126, FontHeight 19 and picMeldung 46 give 100, and two one-line
-    ''' entries of 19 give 138. Lines are split on Chr(13) only. MeasureString wraps each line at
-    ''' MaximumSize.Width, so long lines add several line heights.
+    ''' entries of 19 give 138. Lines are split on Chr(13), a CR LF pair counting as one break.
+    ''' MeasureString wraps each line at MaximumSize.Width, so long lines add several line heights.
     ''' </summary>
     Private Sub ResizeForm(ByVal g As System.Drawing.Graphics)
 
@@ -232,7 +232,7 @@ Public Class frmDialog
         BoxSize = New SizeF With {.Width = MaximumSize.Width, .Height = 768}
 
         'Zeilen ermitteln
-        TextZeilen = _Meldung.Split(Chr(13))
+        TextZeilen = _Meldung.Replace(vbCrLf, vbCr).Split(Chr(13))
 
         'Höhe ermitteln dabei FontHeight und vom Bild abschneiden
         newHeight = Me.Height + Me.FontHeight + 1 - picMeldung.Height
