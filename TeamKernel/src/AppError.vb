@@ -52,7 +52,6 @@ Public Class AppError
 
     Public Shared Property Log() As Boolean
         Get
-            ' While _LogDefault is True, this returns True whatever was set.
             If _LogDefault Then
                 Return True
             Else
@@ -61,12 +60,12 @@ Public Class AppError
         End Get
         Set(ByVal Value As Boolean)
             _Log = Value
+            _LogDefault = False
         End Set
     End Property
 
     Public Shared Property RetryTime() As Integer
         Get
-            ' While _RetryTimeDefault is True, this returns 60 whatever was set.
             If _RetryTimeDefault Then
                 '1 Minute=60s
                 Return RetryTimeDefault
@@ -76,6 +75,7 @@ Public Class AppError
         End Get
         Set(ByVal Value As Integer)
             _RetryTime = Value
+            _RetryTimeDefault = False
         End Set
     End Property
 
