@@ -438,7 +438,7 @@ Partial Public Class Geometrie2D
                     q = Nothing
                     Return False
                 End If
-                q = New Vektor2D(-(Gerade.c), Gerade.a)
+                q = New Vektor2D(-(Gerade.c) / Gerade.a, 0)
             Else
                 q = New Vektor2D(0, -(Gerade.c) / Gerade.b)
             End If
@@ -506,7 +506,7 @@ Partial Public Class Geometrie2D
         End Property
         Default ReadOnly Property Entfernung(ByVal WinkelRad As Double) As Double
             Get
-                Return Punkt(WinkelRad).Betrag
+                Return (Punkt(WinkelRad) - _Mitte).Betrag
             End Get
         End Property
         ReadOnly Property IsNull As Boolean
