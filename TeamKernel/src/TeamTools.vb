@@ -204,8 +204,8 @@ Public Class TeamTools
     Public Shared Function Convert_Bits2Integer(ByVal b As Byte, ByVal intBits As Integer) As Integer
         Dim bMaske As Byte = 0
         For i As Integer = 0 To 7
-            If i > (7 - intBits - 1) Then
-                bMaske += CByte(Math.Pow(2, (intBits - 1 - i)))
+            If i < intBits Then
+                bMaske += CByte(Math.Pow(2, i))
             End If
         Next i
         Return (b And bMaske)
@@ -243,6 +243,7 @@ Public Class TeamTools
         Try
             Dim intSum As Integer = 0
             Dim intPraeff As Integer = 1
+            bytes = CType(bytes.Clone(), Byte())
             'Vorzeichenwert?
             Dim blnMinus As Boolean = (bytes(intStartIndex) And &H80) <> 0
             If blnMinus Then
@@ -498,15 +499,15 @@ Public Class TeamTools
     'Bildet die mittlere Farbe von col1 und col2
     Public Shared Function Color_Mischen(ByVal col1 As Color, ByVal col2 As Color) As Color
         Dim colRef As Color = Color.FromArgb( _
-                                  Math.Min(Math.Max(CInt((col1.R + col2.R) / 2), 0), 255), _
-                                  Math.Min(Math.Max(CInt((col1.G + col2.G) / 2), 0), 255), _
-                                  Math.Min(Math.Max(CInt((col1.B + col2.B) / 2), 0), 255))
+                                  Math.Min(Math.Max(CInt((CInt(col1.R) + col2.R) / 2), 0), 255), _
+                                  Math.Min(Math.Max(CInt((CInt(col1.G) + col2.G) / 2), 0), 255), _
+                                  Math.Min(Math.Max(CInt((CInt(col1.B) + col2.B) / 2), 0), 255))
         Return (colRef)
     End Function
 
     'Converts the color into a monochrome gray
     Public Shared Function Color_Monochrom(ByVal col As Color) As Color
-        Dim intS As Integer = CInt((col.R + col.G + col.B) / 3)
+        Dim intS As Integer = CInt((CInt(col.R) + col.G + col.B) / 3)
         Dim colRef As Color = Color.FromArgb( _
                                     intS, _
                                     intS, _
@@ -543,7 +544,7 @@ Public Class TeamTools
                     dblH = (4 + (intR - intG) / (MaxV - MinV)) * 60
             End Select
             ' if hue negative - add 360 degrees | wenn der Farbton negativ ist, addieren wir 360
-            If dblH <= 0 Then
+            If dblH < 0 Then
                 dblH += 360
             End If
             Return (CInt(dblH / 360 * 255))
@@ -695,9 +696,9 @@ Public Class TeamTools
 
     Public Shared Function RotatePoint(ByVal pnt As Point, _
                                        ByVal sndRad As Single) As Point
-        Dim sndHelpX As Double = Math.Sin(sndRad) * pnt.X
-        Dim sndHelpY As Double = Math.Cos(sndRad) * pnt.Y
-        Dim pntANew As New Point(CInt(pnt.X + sndHelpX), CInt(pnt.Y + sndHelpY)) 'Convert to int
+        Dim sndHelpX As Double = Math.Cos(sndRad) * pnt.X - Math.Sin(sndRad) * pnt.Y
+        Dim sndHelpY As Double = Math.Sin(sndRad) * pnt.X + Math.Cos(sndRad) * pnt.Y
+        Dim pntANew As New Point(CInt(sndHelpX), CInt(sndHelpY)) 'Convert to int
         Return (pntANew)
     End Function
 #End Region
@@ -719,8 +720,9 @@ Public Class TeamTools
         g.DrawImageUnscaled(source, 0, 0)
         g.Dispose()
 
+        Dim bmd As System.Drawing.Imaging.BitmapData = Nothing
         Try
-            Dim bmd As System.Drawing.Imaging.BitmapData = target.LockBits(New Rectangle(0, 0, target.Width, target.Height), System.Drawing.Imaging.ImageLockMode.ReadWrite, target.PixelFormat)
+            bmd = target.LockBits(New Rectangle(0, 0, target.Width, target.Height), System.Drawing.Imaging.ImageLockMode.ReadWrite, target.PixelFormat)
             ' Four bytes per pixel means the row stride equals width * 4, so the whole locked
             ' image fits this buffer with no padding.
             Dim p(target.Width * target.Height * 4 - 1) As Byte
@@ -740,6 +742,8 @@ Public Class TeamTools
             Return (target)
 
         Catch ex As Exception
+            If bmd IsNot Nothing Then target.UnlockBits(bmd)
+            target.Dispose()
             MsgBox(ex.ToString)
             Return (Nothing)
         End Try
@@ -764,7 +768,7 @@ Public Class TeamTools
 
             'ist Color in Farbe und(&) Transparency.Color, wenn ja true wenn nein false
             For i As Integer = 0 To p.Length - 1 Step 4
-                If colTransparent.R = p(i + 0) And colTransparent.G = p(i + 1) And colTransparent.B = p(i + 2) Then
+                If colTransparent.B = p(i + 0) And colTransparent.G = p(i + 1) And colTransparent.R = p(i + 2) Then
                     p(i + 3) = 0
                 Else
                     ' Non-matching pixels get the same alpha formula as in the single-argument
