@@ -45,6 +45,7 @@ Public Class cDESCoding
 			oDES.IV = abIV
 
 		Catch ex As Exception
+			Throw
 
 		End Try
 
@@ -71,6 +72,7 @@ Public Class cDESCoding
 #Region " METHODS "
 	Public Function EncryptFile(ByVal strFilename_Q As String, ByVal strFilename_Z As String) As Boolean
 		Dim StreamDES As CryptoStream
+		Dim openFile As FileStream = Nothing
 
 		'Datei existiert nicht
 		If Not File.Exists(strFilename_Q) Then
@@ -79,7 +81,6 @@ Public Class cDESCoding
 
 		Try
 			Dim encryptDES As ICryptoTransform = oDES.CreateEncryptor(abKey, abIV)
-			Dim openFile As FileStream
 			Dim nRead, nTotal As Integer
 			Dim abBuffer As Byte()
 
@@ -127,7 +128,7 @@ Public Class cDESCoding
 			Return True
 
 		Catch ex As Exception
-
+			If openFile IsNot Nothing Then openFile.Dispose()
 			Return False
 
 		End Try
@@ -136,6 +137,7 @@ Public Class cDESCoding
 
 	Public Function DecryptFile(ByVal strFilename_Q As String, ByVal strFilename_Z As String) As Boolean
 		Dim StreamDES As CryptoStream
+		Dim openFile As FileStream = Nothing
 
 
 		'Datei existiert nicht
@@ -145,7 +147,6 @@ Public Class cDESCoding
 		Try
 
 			Dim encryptDES As ICryptoTransform = oDES.CreateDecryptor(abKey, abIV)
-			Dim openFile As FileStream
 			Dim nRead, nTotal As Integer
 			Dim abBuffer As Byte()
 
@@ -195,7 +196,7 @@ Public Class cDESCoding
 
 
 		Catch ex As Exception
-
+			If openFile IsNot Nothing Then openFile.Dispose()
 			Return False
 
 		End Try
@@ -216,7 +217,7 @@ Public Class cDESCoding
 			StreamDES.FlushFinalBlock()
 
 			nSize = CType(MemWork.Length, Integer)
-			abResult = MemWork.GetBuffer
+			abResult = MemWork.ToArray()
 
 			StreamDES.Close()
 			StreamDES.Dispose() 'free
@@ -247,8 +248,9 @@ Public Class cDESCoding
 			MemWork.SetLength(abIn.Length)
 			StreamDES.FlushFinalBlock()
 
-			nSize = CType(MemWork.Length, Integer)
-			abResult = MemWork.GetBuffer
+			nSize = CType(MemWork.Position, Integer)
+			ReDim abResult(nSize - 1)
+			Array.Copy(MemWork.GetBuffer(), abResult, nSize)
 
 			StreamDES.Close()
 			StreamDES.Dispose() 'free
