@@ -127,6 +127,7 @@ Public Class clsDatabase
             Dim oOleDbDataAdapter As OleDb.OleDbDataAdapter
             Dim dr As OleDb.OleDbCommand
 
+            OpenConnection()
             ' Datareader erstellen
             dr = New OleDb.OleDbCommand(strSQL, cnn)
 
@@ -359,6 +360,7 @@ Public Class clsDatabase
             Dim i, n As Integer
 
             X = New OleDb.OleDbDataAdapter("SELECT * FROM " & strTabelle, cnn)
+            Dim cb As OleDb.OleDbCommandBuilder = New OleDb.OleDbCommandBuilder(X)
 
             ds = New DataSet
             X.Fill(ds, strTabelle)
@@ -596,9 +598,17 @@ Public Class clsDatabase
             'rolled back because of the error, you can handle it here instead of the Catch block.
             Using cmd
                 cmd.Transaction = txn
-                'Return the number of rows affected
-                intAnzahl = cmd.ExecuteNonQuery()
-                txn.Commit()
+                Try
+                    'Return the number of rows affected
+                    intAnzahl = cmd.ExecuteNonQuery()
+                    txn.Commit()
+                Catch
+                    txn.Rollback()
+                    CloseConnection()
+                    Throw
+                Finally
+                    txn.Dispose()
+                End Try
                 ' This closes the shared connection, so an open reader from GetOleDatareader on
                 ' the same instance cannot be used afterwards.
                 CloseConnection()
