@@ -37,7 +37,7 @@ Public Class clsMatritzenFunktionen
       Dim adblMatrix(,) As Double
       Dim intI As Integer
 
-      ReDim adblMatrix(adblValueInit.GetUpperBound(0), 1)
+      ReDim adblMatrix(adblValueInit.GetUpperBound(0), 0)
       For intI = 0 To adblValueInit.GetUpperBound(0)
         adblMatrix(intI, 0) = adblValueInit(intI)
       Next
@@ -77,7 +77,9 @@ Public Class clsMatritzenFunktionen
         Return Nothing
       End If
 
-      invertMatrix_GaussJordan(adblInverse, intDimension1)
+      If invertMatrix_GaussJordan(adblInverse, intDimension1) <> 0 Then
+        Return Nothing
+      End If
 
       Return New clsMatrix(adblInverse)
 
