@@ -148,7 +148,7 @@ Public Class clsSpline
             Next
 
             'Gleichungssystem mit hilfe von Gauss loesen
-            If Me.TridiagonalMatrix(a, b, c, d, x, n - 2) = True Then
+            If n < 2 OrElse Me.TridiagonalMatrix(a, b, c, d, x, n - 2) = True Then
 
                 'Loesung des Gleichungssystem in cs eintragen
                 cs(0) = 0
@@ -161,13 +161,17 @@ Public Class clsSpline
                 For i = 0 To n - 2
                     ' Slope of the chord minus h/3*(cs(i+1) + 2*cs(i)), and d = (cs(i+1) - cs(i))
                     ' / (3h); these keep value and second derivative continuous at the knots.
-                    bs(i) = (y(i + 1) - y(i)) / h(i) - h(i) / 3 * (cs(i + 1) + 2 * cs(i))
-                    dS(i) = (cs(i + 1) - cs(i)) / 3 / h(i)
+                    If h(i) <> 0 Then
+                        bs(i) = (y(i + 1) - y(i)) / h(i) - h(i) / 3 * (cs(i + 1) + 2 * cs(i))
+                        dS(i) = (cs(i + 1) - cs(i)) / 3 / h(i)
+                    End If
                 Next i
 
                 ' The last segment uses the same formulas with cs(n) = 0.
-                bs(n - 1) = (y(n) - y(n - 1)) / h(n - 1) - h(n - 1) / 3 * 2 * cs(n - 1)
-                dS(n - 1) = -cs(n - 1) / 3 / h(n - 1)
+                If h(n - 1) <> 0 Then
+                    bs(n - 1) = (y(n) - y(n - 1)) / h(n - 1) - h(n - 1) / 3 * 2 * cs(n - 1)
+                    dS(n - 1) = -cs(n - 1) / 3 / h(n - 1)
+                End If
             Else
                 CreateSpline = False
                 Exit Function
@@ -313,7 +317,7 @@ Public Class clsSpline
             Select Case idx
                 Case -1, intNmax
                     'extrapolation
-                    CalcY = adblY(0)
+                    CalcY = adblY(Math.Max(idx, 0))
                 Case 0
                     ' adblQ(0) is always 0, so adblQ(1) is the length of the first segment.
                     PegasusMethode(adblX(idx), adblBX(idx), adblCX(idx), adblDX(idx), dblQ, adblQ(1), dblQlocal)
@@ -347,7 +351,7 @@ Public Class clsSpline
             Select Case idx
                 Case -1, intNmax
                     'extrapolation
-                    CalcX = adblX(0)
+                    CalcX = adblX(Math.Max(idx, 0))
                 Case 0
                     PegasusMethode(adblY(idx), adblBY(idx), adblCY(idx), adblDY(idx), dblQ, adblQ(1), dblQlocal)
                     CalcX = adblX(idx) + dblQlocal * (adblBX(idx) + dblQlocal * (adblCX(idx) + dblQlocal * adblDX(idx)))
@@ -564,7 +568,7 @@ Public Class clsSpline
 
         Try
             If n = 0 Then n = UBound(d)
-            ReDim alpha(n), beta(n), h(n - 1), z(n)
+            ReDim alpha(n), beta(n), h(n), z(n)
 
             alpha(0) = d(0)
 
@@ -586,7 +590,7 @@ Public Class clsSpline
 
                 Next i
 
-                alpha(n) = d(n) - b(n) * h(n - 1)
+                If n > 0 Then alpha(n) = d(n) - b(n) * h(n - 1)
 
                 ' Forward substitution, then back substitution from the last row.
                 z(0) = a(0) / alpha(0)
