@@ -169,7 +169,7 @@ Public Class frmAISObjekte
             Me.oEngine.setReferencePos_KeepChart(pos)
 
         Catch ex As Exception
-
+            TeamKernel.AppError.Message(ex, False)
         End Try
     End Sub
 #End Region
