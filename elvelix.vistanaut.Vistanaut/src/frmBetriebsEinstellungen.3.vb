@@ -178,7 +178,7 @@ Partial Public Class frmBetriebsEinstellungen
 
             If IO.File.Exists(strFile) Then
                 Dim oFI As New IO.FileInfo(strFile)
-                If oFI.Extension = ".grv" Then
+                If oFI.Extension = "." & strFilter Then
                     .FilterIndex = 1
                 Else
                     .FilterIndex = 2
@@ -188,9 +188,7 @@ Partial Public Class frmBetriebsEinstellungen
             End If
 
             If .ShowDialog() = Windows.Forms.DialogResult.OK Then
-                strFile = .FileName
-
-                If CheckGRIBFile(strFile) Then
+                If CheckGRIBFile(.FileName) Then
                     Dim oFI As New IO.FileInfo(.FileName)
                     Dim strOutput As String = VistaCore.Path.VistaRoot & "\" & oFI.Name & "_x"
                     ' Start Entschlüsselung
