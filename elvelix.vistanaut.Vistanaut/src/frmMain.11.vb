@@ -53,6 +53,8 @@ Partial Public Class frmMain
         Else
             btnTM_Neu.Checked = False
             btnTM_Del.Checked = False
+            btnTM_Move.Checked = False
+            btnTM_Change.Checked = False
             oProgSettings.udtSubmenu = enumSubmenu.enNo
             oEngine.Textmarkierungen.Aktiv = Config.clsDaten.Textmarkierungen
 
@@ -367,6 +369,7 @@ Partial Public Class frmMain
         ' A cancelled dialog leaves the bearing and its active state unchanged.
         If Not clsYNP4.FormRWK(sngRWK) Then Exit Sub
 
+        oEngine.Peilung.Position = geoPos
         oEngine.Peilung.RWK = sngRWK
         oEngine.Peilung.Aktiv = True
 
