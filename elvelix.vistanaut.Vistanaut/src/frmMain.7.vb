@@ -360,7 +360,7 @@ Partial Public Class frmMain
 
 
         'Kurspilot
-        intX = intX + Me.panMoveKP_NavData.Width + 5
+        intX = intX + Me.panMoveKP_SKK.Width + 5
         If Me.panMoveKP_Objekt.Moveable Then Me.ControlleMovePanelPosition(Me.panMoveKP_Objekt, _
                                                                             clsDaten.Instrumente_KPObjektXPos, _
                                                                             clsDaten.Instrumente_KPObjektYPos, _
