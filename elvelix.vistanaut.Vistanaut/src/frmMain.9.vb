@@ -246,6 +246,7 @@ Partial Public Class frmMain
                             ElseIf blnGefunden Then
                                 Dim frmTiden As New frmTidenStroemungsInfo(dtAbfrage, strOrt, udtHochNiedrig, aTiden)
                                 frmTiden.ShowDialog()
+                                frmTiden.Dispose()
                                 ReDim aTiden(0)
                                 blnAngezeigt = True
                             End If
@@ -259,6 +260,7 @@ Partial Public Class frmMain
                             ElseIf blnGefunden Then
                                 Dim frmStroemung As New frmTidenStroemungsInfo(dtAbfrage, strOrt, aStroemungen)
                                 frmStroemung.ShowDialog()
+                                frmStroemung.Dispose()
                                 ReDim aStroemungen(0)
                                 blnAngezeigt = True
                             End If
@@ -330,6 +332,7 @@ Partial Public Class frmMain
                     blnHandled = True
 
                 Case enumMouseaction.enAlarmzonenPktVerschieben
+                    If udtLetzteMaustaste <> MouseButtons.Left Then intVerschiebeIndex = -1
                     If udtLetzteMaustaste <> MouseButtons.Left AndAlso oEngine.Alarmzonen.AlarmZoneEdit IsNot Nothing AndAlso oEngine.dispPix_mapPix(e.X, e.Y, sngMapX, sngMapY) Then
                         Dim pixPos As New cPixPos(sngMapX, sngMapY)
                         intVerschiebeIndex = oEngine.Alarmzonen.AlarmZoneEdit.Punkt_PixelPos(pixPos)
