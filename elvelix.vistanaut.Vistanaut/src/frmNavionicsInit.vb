@@ -155,6 +155,8 @@ Public Class frmNavionicsInit
                 grdCharts.Refresh()
             Next
             grdCharts.AutoSizeCols()
+        Catch ex As System.IO.IOException
+            'Laufwerk oder Chart-Ordner nicht mehr vorhanden
         Finally
             Me.Cursor = Cursors.Default
             If grdCharts.Rows.Count < 1 Then
