@@ -169,6 +169,7 @@ Public Class frmRoutenOptParam : Inherits Form_DK
             End If
 
         Catch ex As Exception
+            blnRunning = False
             Call AppError.Message(ex, True)
             Call ControlsAnpassen(False)
 
