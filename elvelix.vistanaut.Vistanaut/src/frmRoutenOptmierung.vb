@@ -1,6 +1,7 @@
 Public Class frmRoutenOptmierung
     Dim oRoute As ChartEngine.cRoute
     Dim oEngine As ChartEngine.cEngine
+    Dim intPanFlowTop As Integer
 
     Public Sub New(ByVal oRouteInit As ChartEngine.cRoute, ByVal oEngineInit As ChartEngine.cEngine)
 
@@ -9,6 +10,7 @@ Public Class frmRoutenOptmierung
 
         ' Add any initialization after the InitializeComponent() call.
 
+        intPanFlowTop = panFlow.Top
         oRoute = oRouteInit
         oEngine = oEngineInit
 
@@ -163,6 +165,8 @@ Public Class frmRoutenOptmierung
         ' With only the current constant, its panel takes the wind panel's slot so no gap is left.
         If Not oRoute.OptimalTrack.blnConstantWind And oRoute.OptimalTrack.blnConstantFlow Then
             panFlow.Top = panWind.Top
+        Else
+            panFlow.Top = intPanFlowTop
         End If
 
         lblFlowPhi.Text = oRoute.OptimalTrack.sngPhiFlowConst.ToString("0")
