@@ -85,8 +85,8 @@ Public Class frmTidenStroemungsInfo
             Dim intMinute As Integer = CInt(strTimeUTC.Substring(3, 2))
             Dim intSecond As Integer = CInt(strTimeUTC.Substring(6, 2))
 
-            ' The date part is today, so the offset used is the one in force today.
-            datUhrzeitUTC = Date.Today
+            ' The date part is the reference date, so the offset used is the one in force on that date.
+            datUhrzeitUTC = datReferenzUTC.Date
             datUhrzeitUTC = datUhrzeitUTC.AddHours(intHour)
             datUhrzeitUTC = datUhrzeitUTC.AddMinutes(intMinute)
             datUhrzeitUTC = datUhrzeitUTC.AddSeconds(intSecond)
