@@ -24,6 +24,8 @@ Partial Public Class ucAutobahnView
     Private rect As Rectangle
     Private pntKurs As Point
     Private apntRoute() As Point
+    Private fontSKKAktuell As Font
+    Private fontSKKTitelAktuell As Font
 
 #End Region
 
@@ -293,6 +295,14 @@ Partial Public Class ucAutobahnView
 
             ' BildBox etwas verkleineru damit wir Platz haben
             panBild.Height = lblSKK.Top - 2
+
+            ' Zuvor erzeugte Schriften freigeben; bei gleicher Größe behält ein Label die alte
+            If lblSKKTitel.Font IsNot fontSKK Then fontSKK.Dispose() : fontSKK = fontSKKAktuell
+            If lblSKK.Font IsNot fontSKKTitel Then fontSKKTitel.Dispose() : fontSKKTitel = fontSKKTitelAktuell
+            If fontSKKAktuell IsNot Nothing AndAlso fontSKKAktuell IsNot fontSKK Then fontSKKAktuell.Dispose()
+            If fontSKKTitelAktuell IsNot Nothing AndAlso fontSKKTitelAktuell IsNot fontSKKTitel Then fontSKKTitelAktuell.Dispose()
+            fontSKKAktuell = fontSKK
+            fontSKKTitelAktuell = fontSKKTitel
 
         Catch ex As Exception
             TeamKernel.AppError.Message(ex, True)
