@@ -366,7 +366,7 @@ L0:
     txtLg9.GotFocus, _
     txtLg8.GotFocus, _
     txtLg7.GotFocus, _
-    txtLg6.GotFocus, _
+    txtLg5.GotFocus, _
     txtLg10.GotFocus
         If blnLoad Then Exit Sub
         Dim tb As TextBox
@@ -387,7 +387,7 @@ L0:
     txtLg9.MouseUp, _
     txtLg8.MouseUp, _
     txtLg7.MouseUp, _
-    txtLg6.MouseUp, _
+    txtLg5.MouseUp, _
     txtLg10.MouseUp
         If blnLoad Then Exit Sub
         Dim tb As TextBox
@@ -437,7 +437,7 @@ L0:
                 End If
 
             Case Keys.Right
-                If i = 9 Then
+                If i = 10 Then
                     GetLgControlFromIndex(0).Focus()
                 Else
                     GetLgControlFromIndex(i + 1).Focus()
