@@ -52,12 +52,12 @@ Namespace jalsatra.ChartEngine
         Public Shared Sub saveImageToFile(ByVal img As Image, ByVal filename As String, ByVal format As ImageFormat)
             ' The image is drawn into a new bitmap of the same pixel size, and that copy is what
             ' gets saved.
-            Dim dummy As Bitmap = New Bitmap(img.Width, img.Height)
-            Dim gr As Graphics = Graphics.FromImage(dummy)
-
-            gr.DrawImage(img, 0, 0)
-            dummy.Save(filename, format)
-            gr.Dispose()
+            Using dummy As Bitmap = New Bitmap(img.Width, img.Height)
+                Using gr As Graphics = Graphics.FromImage(dummy)
+                    gr.DrawImage(img, 0, 0, img.Width, img.Height)
+                End Using
+                dummy.Save(filename, format)
+            End Using
         End Sub
     End Class
 
