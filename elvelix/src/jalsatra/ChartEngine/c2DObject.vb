@@ -88,7 +88,7 @@ Public NotInheritable Class c2DObject
 
         ' The fill is built only when the outline is closed, meaning the first point equals the
         ' last. An open outline is drawn as a line only.
-        If blnFill = True AndAlso _posObject(0) = _posObject(_posObject.GetUpperBound(0)) Then
+        If blnFill = True AndAlso Not _posObject Is Nothing AndAlso _posObject(0) = _posObject(_posObject.GetUpperBound(0)) Then
             'Nur ganze Polygone / Loops unterstuetzt
 
             Dim i, j As Integer
@@ -192,6 +192,7 @@ Public NotInheritable Class c2DObject
         Dim nl As Integer     'Anzahl Punkte
 
         If Visible = False Then Exit Sub
+        If _posObject Is Nothing Then Exit Sub
 
         nl = _posObject.GetUpperBound(0)
         If nl < 1 Then 'Not correct
@@ -346,6 +347,7 @@ Public NotInheritable Class c2DObject
             If intIndex > _posObject.GetUpperBound(0) Then ReDim Preserve _posObject(intIndex)
             _posObject(intIndex) = Value
             _posObject(intIndex).Scale(1 / 100)
+            ReInit = True
             ' Index 0 also sets Pos_Pixel to the same pixel value.
             If intIndex = 0 Then Pos_Pixel = Value
 
