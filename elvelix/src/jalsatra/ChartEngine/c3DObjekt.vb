@@ -191,11 +191,14 @@ Public Class c3DObjekt
                 Dim strRes As String = System.IO.Path.GetFileNameWithoutExtension(materials(n).TextureFilename.ToLower)
                 'zuerst Ressource laden
                 tmpBmpImg = TeamKernel.TeamTools.LoadImageFromRes(My.Resources.ResourceManager, strRes)
+                Dim imgRes As System.Drawing.Image = tmpBmpImg
 
                 'Textur aus Res-Bild erzeugen (Achtung durch Bmp-Stream,Bmp-Bildstream Anfangsposition zurücksetzen)
 
                 'FireEvent Load Texture
                 RaiseEvent On_LoadTexture(tmpBmpImg, strRes, n)
+                ' A handler may hand in an image that it keeps itself; only the resource image is disposed here.
+                If imgRes IsNot Nothing AndAlso imgRes IsNot tmpBmpImg Then imgRes.Dispose()
 
                 If tmpBmpImg Is Nothing Then
                     Continue For
@@ -205,6 +208,8 @@ Public Class c3DObjekt
                 tmpBmpImg.Save(tmpBmpStream, System.Drawing.Imaging.ImageFormat.Bmp)
                 Dim intWidth As Integer = tmpBmpImg.Width
                 Dim intHeight As Integer = tmpBmpImg.Height
+                If tmpBmpImg Is imgRes Then tmpBmpImg.Dispose()
+                tmpBmpImg = Nothing
                 ' Save leaves the stream at its end, so it is rewound before the texture loader
                 ' reads it. The image is re-encoded as BMP first.
                 tmpBmpStream.Position = 0
@@ -245,12 +250,12 @@ Public Class c3DObjekt
     '-----------------------------------------------------------------------
     Public Sub Draw()
         'draw Primitive
-        If meshObj Is Nothing Then Exit Sub
-        'End Exit If No Object
         If Visible = False Then Exit Sub
 
         ' The reload runs before initDraw, so the new mesh is used in this same call.
         If ReInit = True Then InitDX()
+        'End Exit If No Object
+        If meshObj Is Nothing Then Exit Sub
 
         initDraw()
 
