@@ -247,8 +247,9 @@ Public Class cDXCore
 
         Catch ex As Exception
 
-            ' When called from the constructor, a failure leaves the device invalid with no reset
-            ' pending, so Render returns False until setDeviceReset is called.
+            ' A failure leaves the device invalid with a reset pending, so the next Render tries
+            ' again.
+            blnResetDevice = True
             Return (False)
 
         End Try
@@ -390,6 +391,7 @@ Public Class cDXCore
     ''' </summary>
     Public Sub ClearView()
 
+        If d3dDevice Is Nothing Then Exit Sub
         If (blnNachtsichtModus = False) Then
             d3dDevice.Clear(ClearFlags.Target, ctlView.BackColor, 1.0F, 0)
         Else
@@ -675,6 +677,9 @@ Public Class cDXCore
     ' ***********************************************************************************************
     Public Function Render() As Boolean
 
+        ' Mutex um nur einen Thread pro Zeit
+        If (blnLockRendering = True) Then Return (False)
+
         Try
 
             ' A pending rebuild replaces drawing for this call. Drawing resumes on the following
@@ -687,9 +692,6 @@ Public Class cDXCore
             ' *****************************************************************************************************
             ' *****************************************************************************************************
             If (blnDeviceValid = False Or ctlView.Visible = False) Then Return (False)
-
-            ' Mutex um nur einen Thread pro Zeit
-            If (blnLockRendering = True) Then Return (False)
 
             ' ***********************************************************************************************
             ' Clear the scene 
@@ -712,7 +714,7 @@ Public Class cDXCore
             ' -------------------------------------------------------------------------------------------
             d3dDevice.SamplerState(0).MinFilter = TextureFilter.Linear
             d3dDevice.SamplerState(0).MagFilter = TextureFilter.Linear
-            d3dDevice.SamplerState(0).MipFilter = TextureFilter.Anisotropic
+            d3dDevice.SamplerState(0).MipFilter = TextureFilter.Linear
 
             Call doChartTransformation(Matrix.Identity, 0)
 
@@ -789,18 +791,19 @@ Public Class cDXCore
 
         Dim intResult As Integer = 0
         Try
-            ' If the check throws, intResult stays 0, which matches neither case below, so no
-            ' rebuild is scheduled.
+            ' If the check throws, intResult stays 0.
             d3dDevice.CheckCooperativeLevel(intResult)
         Catch ex As Exception
         End Try
 
         Dim result As Direct3D.ResultCode = CType(intResult, Direct3D.ResultCode)
-        ' A lost device and one waiting for reset both get the full rebuild through
-        ' setDeviceReset.
+        ' A lost device, one waiting for reset and any other error all get the full rebuild
+        ' through setDeviceReset.
         If (result = ResultCode.DeviceLost) Then
             setDeviceReset()
         ElseIf (result = ResultCode.DeviceNotReset) Then
+            setDeviceReset()
+        Else
             setDeviceReset()
         End If
 
