@@ -254,6 +254,7 @@ Public NotInheritable Class cFlatPolygon
 
         ' nl is the upper bound, so it equals the number of segments. With fewer than two points
         ' nothing is drawn.
+        If _posObject Is Nothing Then Exit Sub
         nl = _posObject.GetUpperBound(0)   'Anzahl Eckpunkte
         If nl < 1 Then
             Exit Sub
