@@ -119,11 +119,10 @@ Public NotInheritable Class cText3D
             If strText <> value Then
                 strText = value
                 'Text in Zeilen aufteilen
-                astrTextLines = strText.Split(ControlChars.CrLf.ToCharArray)
+                astrTextLines = strText.Split(New String() {ControlChars.CrLf, ControlChars.Lf, ControlChars.Cr}, StringSplitOptions.None)
 
-                ' Splitting on the CR and LF characters separately turns each CrLf pair into two
-                ' breaks, so "A" & CrLf & "B" gives three entries, the middle one empty, and every
-                ' entry counts toward the height in Draw.
+                ' A CrLf pair counts as one break, as does a lone CR or LF, so "A" & CrLf & "B"
+                ' gives two entries, and every entry counts toward the height in Draw.
                 ReInit = True
             End If
         End Set
