@@ -324,6 +324,7 @@ Namespace jalsatra.ChartEngine
             Dim chartmitte_X As Single = oEngine.ctlViewport.Width / 2
             Dim chartmitte_Y As Single = oEngine.ctlViewport.Height / 2
             Dim rectTest As RectangleF
+            If blnVisible = False Then Return False
 
             For intNr = 0 To 3
                 With aoRahmen(intNr)
