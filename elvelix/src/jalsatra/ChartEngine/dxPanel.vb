@@ -56,6 +56,7 @@ Namespace jalsatra.ChartEngine
         <System.ComponentModel.Browsable(False)> _
         Public WriteOnly Property Engine() As cEngine
             Set(ByVal Value As cEngine)
+                Detach_Engine()
                 oEngine = Value
                 ' The engine is handed down to nested dxLabel and dxPanel children before this
                 ' panel builds its own rectangle.
@@ -123,6 +124,17 @@ Namespace jalsatra.ChartEngine
             If blnMouseMoveEvent = True Then _
                 AddHandler oEngine.ctlViewport.MouseMove, AddressOf Ctl_MouseMove
             Update_Panel()
+        End Sub
+
+        Private Sub Detach_Engine()
+            If oEngine Is Nothing = True Then Exit Sub
+            RemoveHandler oEngine.dxCore.dxRender, AddressOf On_Render
+            RemoveHandler oEngine.ctlViewport.MouseMove, AddressOf Ctl_MouseMove
+        End Sub
+
+        Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+            If disposing Then Detach_Engine()
+            MyBase.Dispose(disposing)
         End Sub
 
         Private Sub Update_Panel()
