@@ -287,6 +287,9 @@ Namespace vistanaut.ChartEngine
             If cEngine.isNachsichtmodus <> blnNachtsicht Then
                 blnNachtsicht = cEngine.isNachsichtmodus
                 Update_LineColor()
+                oLine_Voraus.Alpha = cGeoPos.Winkel_von_RWK(sngKueG)
+                VueG = sngVueG
+                Update_PixelPos()
             End If
 
             ' ===================================================================================
