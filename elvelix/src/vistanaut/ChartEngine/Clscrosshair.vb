@@ -454,9 +454,8 @@ Public Class cDistanzringe
 
             For i = 0 To intCircles - 1
 
-                ' New rings start at the origin with radius i*50 as placeholders. This setter does
-                ' not call UpdateCircles, so the real centre and radii arrive only with the next
-                ' position, spacing or map change. The constructor calls it right after.
+                ' New rings start at the origin with radius i*50 as placeholders. UpdateCircles
+                ' below sets the real centre and radii.
                 oCircles(i) = New cCircle(oEngine.dxCore, New Vector3(0, 0, -csngZCoord), ObjCoordRef.chart_coord, i * 50, colLine, intLineWidth)
                 oCircles(i).Line = True
                 oCircles(i).GammaRotation = ObjGammaRotation.flatOnChart
@@ -466,6 +465,7 @@ Public Class cDistanzringe
                 oCircles(i).Visible = blnAktiv
 
             Next
+            UpdateCircles()
             oEngine.setUpdateFlag()
         End Set
 
@@ -1008,9 +1008,9 @@ Public Class cWendewinkel
         End Get
         Set(ByVal Value As Single)
 
-            ' The new angle is only stored here; the lines turn to it at the next KuegG
-            ' assignment.
+            ' The new angle is stored and the lines are turned to it around the current course.
             sngRWK = Value
+            KuegG = sngKueG
 
             oEngine.setUpdateFlag()
         End Set
