@@ -657,7 +657,7 @@ Public Class NavionicsCharts
 
     ReadOnly Property viewRange() As Double
         Get
-            Return currentScale
+            Return currentRange
         End Get
     End Property
 
@@ -858,6 +858,7 @@ Public Class NavionicsCharts
                 mustReloadMap = False
                 Return transferredTile
             Else
+                If Not transferredTile Is Nothing Then transferredTile.Dispose()
                 Return Nothing
             End If
         Catch ex As Exception
@@ -1121,9 +1122,11 @@ Public Class NavionicsCharts
 
         Dim scales() As Double = Me.getValidScales(currentReferenceLng, currentReferenceLat)
         infoString = infoString & "Valid scales:" & ControlChars.CrLf
-        For i = scales.GetLowerBound(0) To scales.GetUpperBound(0)
-            infoString = infoString & "1:" & Math.Round(scales(i)) & ControlChars.CrLf
-        Next
+        If Not scales Is Nothing Then
+            For i = scales.GetLowerBound(0) To scales.GetUpperBound(0)
+                infoString = infoString & "1:" & Math.Round(scales(i)) & ControlChars.CrLf
+            Next
+        End If
 
 
         Return infoString
