@@ -321,6 +321,14 @@ Namespace vistanaut.ChartEngine
                 oModel_Unklar.Dispose()
                 oModel_Unklar = Nothing
             End If
+            If oModel_ImUmkreis IsNot Nothing Then
+                oModel_ImUmkreis.Dispose()
+                oModel_ImUmkreis = Nothing
+            End If
+            If oModel_Select IsNot Nothing Then
+                oModel_Select.Dispose()
+                oModel_Select = Nothing
+            End If
         End Sub
 
 		Public Sub Dispose()
