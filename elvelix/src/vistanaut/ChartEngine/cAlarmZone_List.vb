@@ -54,9 +54,12 @@ Public Class cAlarmZone_List
     Set(ByVal Value As Boolean)
       If blnAktiv <> Value Then
         ' The refresh runs while blnAktiv is still True; if the flag were set first, On_MapChanged
-        ' would return at once. Switching on does no refresh, so zones keep their last state until
-        ' the next map change.
+        ' would return at once. Switching on sets the flag first and then refreshes, so zones match
+        ' the current map.
         If blnAktiv Then
+          On_MapChanged(Nothing)
+        Else
+          blnAktiv = Value
           On_MapChanged(Nothing)
         End If
         Me.oEngine.setUpdateFlag()
