@@ -112,9 +112,12 @@ Namespace vistanaut.ChartEngine
                 Dim binreader As New BinaryReader(fs)
                 Dim i16 As Int16
 
-                i16 = binreader.ReadInt16
-                ' Closing the reader also closes fs, so each branch below opens a fresh stream.
-                binreader.Close()
+                Try
+                    i16 = binreader.ReadInt16
+                Finally
+                    ' Closing the reader also closes fs, so each branch below opens a fresh stream.
+                    binreader.Close()
+                End Try
                 binreader = Nothing
 
                 Select Case CInt(i16)
@@ -139,11 +142,12 @@ Namespace vistanaut.ChartEngine
                         fs = New FileStream(strFilename, FileMode.Open, FileAccess.Read)
                         ' The order matters. The palette starts at the nBytesHeader set by the
                         ' info reader, and the data starts at nBytesHeader + nBytesPalette.
-                        Call ReadFileHeaderFromStream(fs)               ' 14Bytes
-                        Call ReadBitmapInfoFromStream(fs)               ' 40Bytes
-                        Call ReadPaletteFromStream(fs, False)           ' (nBytesHeader bis ...)
-                        Call ReadDataFromStream(fs)                     ' ab Offset
+                        Dim blnOk As Boolean = ReadFileHeaderFromStream(fs)         ' 14Bytes
+                        blnOk = blnOk AndAlso ReadBitmapInfoFromStream(fs)          ' 40Bytes
+                        blnOk = blnOk AndAlso ReadPaletteFromStream(fs, False)      ' (nBytesHeader bis ...)
+                        blnOk = blnOk AndAlso ReadDataFromStream(fs)                ' ab Offset
                         fs.Close()
+                        If Not blnOk Then Return False
                     Catch lo_err As Exception
                         Call ResetData()
                         Return False
@@ -152,25 +156,27 @@ Namespace vistanaut.ChartEngine
                     If intTGFTyp = 4 Then
                         '--- TGF4 - bitmapinfo verarbeiten
                         fs = New FileStream(strFilename, FileMode.Open, FileAccess.Read)
-                        Call ReadFileHeaderFromStream(fs)               ' 14Bytes
-                        Call ReadTGF4InfoFromStream(fs)                 ' 48Bytes
+                        Dim blnOk As Boolean = ReadFileHeaderFromStream(fs)         ' 14Bytes
+                        blnOk = blnOk AndAlso ReadTGF4InfoFromStream(fs)            ' 48Bytes
                         ' The type is set to BMP so that a save writes a standard bitmap
                         ' signature.
                         Me.bfType = BFTYPE_BMP
-                        Call ReadPaletteFromStream(fs, False)           ' (nBytesHeader bis ...)
-                        Call ReadDataFromStream(fs)                     ' ab Offset
+                        blnOk = blnOk AndAlso ReadPaletteFromStream(fs, False)      ' (nBytesHeader bis ...)
+                        blnOk = blnOk AndAlso ReadDataFromStream(fs)                ' ab Offset
                         fs.Close()
+                        If Not blnOk Then Return False
                     ElseIf intTGFTyp = 3 Then
                         '--- TGF3 - bitmapinfo verarbeiten
                         fs = New FileStream(strFilename, FileMode.Open, FileAccess.Read)
-                        Call ReadFileHeaderFromStream(fs)               ' 14Bytes
-                        Call ReadTGF3InfoFromStream(fs)                 ' 40Bytes
+                        Dim blnOk As Boolean = ReadFileHeaderFromStream(fs)         ' 14Bytes
+                        blnOk = blnOk AndAlso ReadTGF3InfoFromStream(fs)            ' 40Bytes
                         ' The type is set to BMP so that a save writes a standard bitmap
                         ' signature.
                         Me.bfType = BFTYPE_BMP
-                        Call ReadPaletteFromStream(fs, False)           ' (nBytesHeader bis ...)
-                        Call ReadDataFromStream(fs)                     ' ab Offset
+                        blnOk = blnOk AndAlso ReadPaletteFromStream(fs, False)      ' (nBytesHeader bis ...)
+                        blnOk = blnOk AndAlso ReadDataFromStream(fs)                ' ab Offset
                         fs.Close()
+                        If Not blnOk Then Return False
                     End If
                 End If
 
@@ -233,6 +239,8 @@ Namespace vistanaut.ChartEngine
                 biYPelsPerMeter = binreader.ReadInt32
                 biClrUsed = binreader.ReadInt32
                 biClrImportant = binreader.ReadInt32
+                ' Zero colours in an 8-bit bitmap means the full palette of 256 entries.
+                If (biClrUsed = 0) AndAlso (biBitCount = 8) Then biClrUsed = 256
 
                 nBytesHeader = 54   ' Ende BitmapInfo
                 Return True
@@ -525,6 +533,7 @@ Namespace vistanaut.ChartEngine
                 ' FileMode.Create truncates an existing file.
                 fs = New FileStream(strFilename, FileMode.Create, FileAccess.ReadWrite)
                 binwriter = New BinaryWriter(fs)
+                Try
 
                 ' Update sizes
                 bfSize = 54 + nBytesPalette + nBytesData
@@ -548,8 +557,10 @@ Namespace vistanaut.ChartEngine
                 binwriter.Write(biClrImportant)
                 If nBytesPalette > 0 Then binwriter.Write(abytPalette, 0, nBytesPalette)
                 binwriter.Write(abytData, 0, nBytesData)
-                ' Closing the writer flushes it and closes fs.
-                binwriter.Close()
+                Finally
+                    ' Closing the writer flushes it and closes fs.
+                    binwriter.Close()
+                End Try
 
                 Return True
             Catch ex As Exception
@@ -616,8 +627,8 @@ Namespace vistanaut.ChartEngine
                             intY += bytRunlen
                         ElseIf bytRunlen > 2 Then
                             '--- Data
-                            bytRunlen = CByte(((bytRunlen + 1) \ 2) * 2)
-                            intPos += bytRunlen
+                            intRunlen = ((bytRunlen + 1) \ 2) * 2
+                            intPos += intRunlen
                         End If
                     Else
                         '--- Repeat byte
