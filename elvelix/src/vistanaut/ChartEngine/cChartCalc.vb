@@ -72,41 +72,46 @@ Public Class cChartCalc
             strKartendatum = ""
             dbjDBReader.Close()
         Else
-            strKartenname = dbjDBReader("GesamtKartenname").ToString
-            strProjektion = UCase(Trim(dbjDBReader("Projektion").ToString))
-            If strProjektion = "MERCATOR" Then
-                enProjection = enumProjection.merc_wgs84
-            Else
-                enProjection = enumProjection.linear_grad
-            End If
-            strKartendatum = UCase(Trim(dbjDBReader("Kartendatum").ToString))
-            intMassstab = dbjDBReader("Massstab")
-            intAufloesung = dbjDBReader("Aufloesung")
+            Try
+                strKartenname = dbjDBReader("GesamtKartenname").ToString
+                strProjektion = UCase(Trim(dbjDBReader("Projektion").ToString))
+                If strProjektion = "MERCATOR" Then
+                    enProjection = enumProjection.merc_wgs84
+                Else
+                    enProjection = enumProjection.linear_grad
+                End If
+                strKartendatum = UCase(Trim(dbjDBReader("Kartendatum").ToString))
+                intMassstab = dbjDBReader("Massstab")
+                intAufloesung = dbjDBReader("Aufloesung")
 
-            dblKachelWestrand = dbjDBReader("GeoLaengeOL")
-            dblKachelNordrand = dbjDBReader("GeoBreiteOL")
-            dblKachelOstrand = dbjDBReader("GeoLaengeUR")
-            dblKachelSuedrand = dbjDBReader("GeoBreiteUR")
+                dblKachelWestrand = dbjDBReader("GeoLaengeOL")
+                dblKachelNordrand = dbjDBReader("GeoBreiteOL")
+                dblKachelOstrand = dbjDBReader("GeoLaengeUR")
+                dblKachelSuedrand = dbjDBReader("GeoBreiteUR")
 
-            dblGeoXProPixel = dbjDBReader("GradProPixelWO")
+                dblGeoXProPixel = dbjDBReader("GradProPixelWO")
 
-            dblK0 = dbjDBReader("KonstKO")
+                dblK0 = dbjDBReader("KonstKO")
 
-            ' This is the same K0-to-B0 relation as in the two-point initParam; both places must
-            ' change together.
-            dblB0 = dblK0 * 144 / 25.4
+                ' This is the same K0-to-B0 relation as in the two-point initParam; both places must
+                ' change together.
+                dblB0 = dblK0 * 144 / 25.4
 
-            ' Meridional parts of the north edge in minutes of arc (21600 per circle). For
-            ' example, 0° gives 0 and 60° gives about 4527.
-            dblPseudo = ((45 + dblKachelNordrand / 2) / 180) * Math.PI
-            dblPseudo = (21600 / (2 * Math.PI)) * Math.Log(Math.Tan(dblPseudo))
+                ' Meridional parts of the north edge in minutes of arc (21600 per circle). For
+                ' example, 0° gives 0 and 60° gives about 4527.
+                dblPseudo = ((45 + dblKachelNordrand / 2) / 180) * Math.PI
+                dblPseudo = (21600 / (2 * Math.PI)) * Math.Log(Math.Tan(dblPseudo))
 
-            dblGeoYProPixel = (CDbl(dbjDBReader("GeoBreiteOL")) - CDbl(dbjDBReader("GeoBreiteUR"))) / CDbl(dbjDBReader("GroesseYinPix"))
+                dblGeoYProPixel = (CDbl(dbjDBReader("GeoBreiteOL")) - CDbl(dbjDBReader("GeoBreiteUR"))) / CDbl(dbjDBReader("GroesseYinPix"))
 
-            dblXPix_Size = dbjDBReader("GroesseXInPix")
-            dblYPix_Size = dbjDBReader("GroesseYInPix")
+                dblXPix_Size = dbjDBReader("GroesseXInPix")
+                dblYPix_Size = dbjDBReader("GroesseYInPix")
 
-            dblKachelPix = KachelPix_From_Size(dblXPix_Size, dblYPix_Size)
+                dblKachelPix = KachelPix_From_Size(dblXPix_Size, dblYPix_Size)
+            Catch
+                dbjDBReader.Close()
+                Throw
+            End Try
 
             ' Database Reader schließen
             dbjDBReader.Close()
@@ -114,10 +119,11 @@ Public Class cChartCalc
             ' This call must come last, because it reads the edges, GeoXProPixel, Pseudo, B0 and
             ' KachelPix set above.
             Me.setReferencePoint(geoPos_Refpunkt)
+            blnValid = True
 
         End If
 
-        Return True
+        Return blnValid
 
     End Function
 
@@ -266,7 +272,7 @@ Public Class cChartCalc
 
                 '=== GeoProPix setzen
                 dblGeoXProPixel = (geoPos_2.x - geoPos_1.x) / (pixPos_2.x - pixPos_1.x)
-                dblGeoYProPixel = (geoPos_2.y - geoPos_1.y) / (pixPos_2.y - pixPos_1.y)
+                dblGeoYProPixel = (geoPos_2.y - geoPos_1.y) / (pixPos_1.y - pixPos_2.y)
 
                 '=== Hilfswerte berechnen
                 dblK0 = 1
@@ -526,6 +532,7 @@ Partial Public Class cKatalog
             Return True
 
         Catch ex As Exception
+            If dbjDBReader IsNot Nothing AndAlso Not dbjDBReader.IsClosed Then dbjDBReader.Close()
             TeamKernel.AppError.Message(ex, True)
         End Try
 
@@ -673,6 +680,7 @@ Partial Public Class cKatalog
             Return Update_Katalog
 
         Catch ex As Exception
+            If dbReaderSort IsNot Nothing AndAlso Not dbReaderSort.IsClosed Then dbReaderSort.Close()
             Update_Katalog = False
         End Try
     End Function
