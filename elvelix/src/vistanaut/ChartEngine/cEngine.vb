@@ -238,7 +238,7 @@ Namespace vistanaut.ChartEngine
 			aBereiche(0) = New cLeuchtturm.cBereich(0, 45, Color.Green)
 			aBereiche(1) = New cLeuchtturm.cBereich(45, 90, Color.Yellow)
 			aBereiche(2) = New cLeuchtturm.cBereich(90, 359.9999, Color.Red)
-			For i As Integer = 3 To 15
+			For i As Integer = 4 To 15
 				aoLeuchtturme(i) = New cLeuchtturm(Me, aBereiche)
 				' Entry i is placed 0.1·i degrees east and north of the base point. Example: i = 5
 				' lands at about (11.804, 54.489).
@@ -1350,6 +1350,7 @@ Namespace vistanaut.ChartEngine
 				If oRd.Read = True Then										' -> Eintrag gefunden -> aktuellen Kartennamen als Referenzkachel nutzen
 
 					blnPositionChanged = False
+					oRd.Close()
 					Dim posGeo_Refpunkt_Katalog As New cGeoPos(posGeo_Refpunkt.x, posGeo_Refpunkt.y)
 					udtReferenzkachel.strKartenname = strGesamtkartenname
 
@@ -1359,6 +1360,7 @@ Namespace vistanaut.ChartEngine
 				Else														' -> Keinen Eintrag gefunden -> Referenzkarte aus der Auswahl als Start-Referenzkarte nutzen
 
 					blnPositionChanged = True
+					oRd.Close()
 					' Mittelpunkt berechnen
 					Dim sngCenter_x As Single = CSng((dblLng_UR + dblLng_UL) / 2)
 					Dim sngCenter_y As Single = CSng((dblLat_OL + dblLat_UR) / 2)
@@ -1526,7 +1528,6 @@ Namespace vistanaut.ChartEngine
 								If blnKartenfehlerangezeigt = False Then					' -> Meldung nur 1x anzeigen, um Programm nicht unnötig zu verlangsamen
 									blnKartenfehlerangezeigt = True
 									Msg_DK.Error(My.Resources.Navioncs_KartenFehler & ControlChars.CrLf & "ERROR " & intErrorcode.ToString, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1)
-									blnKartenfehlerangezeigt = False
 								End If
 								If blnFromCache = False Or oBmpChart Is Nothing Then
 									Return True
