@@ -145,7 +145,7 @@ Namespace vistanaut.ChartEngine
             Set(ByVal Value As Vector3)
                 Me._posObject2.X = Value.X
                 Me._posObject2.Y = Value.Y
-                Me._posObject2.Y = Value.Y
+                Me._posObject2.Z = Value.Z
 
                 ' Converted to the internal unit after copying.
                 Me._posObject2.Scale(0.01)
@@ -279,7 +279,7 @@ Namespace vistanaut.ChartEngine
             matDumy = Microsoft.DirectX.Matrix.Identity
             ' Example: Len_Pixel 150 and LineWidth 4 give a quad 1.5 long and 0.04 wide, spanning
             ' y -0.02..0.02.
-            matDumy.Scale(New Vector3(sngLen, Me.LineWidth / 100, 1))
+            matDumy.Scale(New Vector3(sngLen, sngLineWidth, 1))
             matSkal = Microsoft.DirectX.Matrix.Multiply(matSkal, matDumy)
 
             pixDum = New VistaCore.cPixPos
