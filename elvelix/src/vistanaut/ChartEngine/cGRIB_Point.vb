@@ -237,13 +237,12 @@ Public Class cGRIB_Point
             Dim idxTemp As Integer = GetTimeIdx(datDateTime)
 
             If idxTemp < 0 Or idxTemp > audtData.GetUpperBound(0) Then Exit Property
-            ' Moving idxTime here means a later SetTime for the same date returns True without
-            ' copying this slot into the fields.
-            If idxTemp = idxTime Then Exit Property
+            ' Writing the current slot clears idxTime, so a later SetTime for the same date
+            ' copies this slot into the fields.
+            If idxTemp = idxTime Then idxTime = -1
 
             Try
-                idxTime = idxTemp
-                audtData(idxTime) = value
+                audtData(idxTemp) = value
 
             Catch ex As Exception
 
