@@ -228,7 +228,9 @@ Namespace vistanaut.ChartEngine
     ''' </summary>
     Private Function getSymbolTexture(ByVal bmp As Bitmap) As Texture
       Try
-        Dim img As Image = CreateImage(TeamTools.SetTransparency(bmp, 100, Color.Magenta))
+        Dim imgTransparent As Image = TeamTools.SetTransparency(bmp, 100, Color.Magenta)
+        Dim img As Image = CreateImage(imgTransparent)
+        imgTransparent.Dispose()
         Dim ms As New System.IO.MemoryStream
         img.Save(ms, System.Drawing.Imaging.ImageFormat.Bmp)
         Dim NewText As Texture
@@ -242,6 +244,7 @@ Namespace vistanaut.ChartEngine
         NewText = Microsoft.DirectX.Direct3D.TextureLoader.FromStream(oEngine.dxCore.Device, ms, w, h, 0, Usage, Microsoft.DirectX.Direct3D.Format.Unknown, myPosition, Microsoft.DirectX.Direct3D.Filter.Triangle, Microsoft.DirectX.Direct3D.Filter.Linear, 0)
         ms.Close()
         ms.Dispose()
+        img.Dispose()
         Return NewText
       Catch ex As Exception
         Return Nothing
@@ -381,12 +384,12 @@ Namespace vistanaut.ChartEngine
 
 
           End If
-
-          oEngine.dxCore.Device.RenderState.AlphaBlendEnable = False
-          oEngine.dxCore.Device.RenderState.ZBufferEnable = True
-
-          oEngine.dxCore.Device.RenderState.CullMode = Cull.None
         End If
+
+        oEngine.dxCore.Device.RenderState.AlphaBlendEnable = False
+        oEngine.dxCore.Device.RenderState.ZBufferEnable = True
+
+        oEngine.dxCore.Device.RenderState.CullMode = Cull.None
       Else
         If ShowWind Then
           If idxWind > -1 Then
