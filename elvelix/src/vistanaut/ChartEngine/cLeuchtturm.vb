@@ -158,6 +158,11 @@ Namespace vistanaut.ChartEngine
                 ' decides the visible colour.
                 bru.Color = aoBereiche(i).Color
                 g.FillRectangle(bru, rect)
+                ' The part of a sector beyond 360 degrees continues at the left edge.
+                If fStart + fBreite > img.Width Then
+                    rect.Offset(-img.Width, 0)
+                    g.FillRectangle(bru, rect)
+                End If
             Next
 
             bru.Dispose()
