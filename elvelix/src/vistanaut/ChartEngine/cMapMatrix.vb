@@ -519,7 +519,7 @@ Public Class cMapMatrix : Inherits cDXBase
                             'In der bereits geladenen Karte nachsehen, ob diese auch in der
                             'neuen Kartenmatrix verwendet wird und evtl dort übernehmen
 
-                            If findTexture(strFilename, intOldRow, intOldCol) Then
+                            If findTexture(strFilename, intOldRow, intOldCol) AndAlso (Not udtKachel(intOldRow, intOldCol).tx Is Nothing) Then
 
                                 'Karte nicht löschen -> Flagge setzen
                                 udtKachel(intOldRow, intOldCol).blnDispose = False
@@ -629,7 +629,7 @@ Public Class cMapMatrix : Inherits cDXBase
                     udtKachel(intRow, intCol).strDateiname = ""
                     If (Not udtKachel(intRow, intCol).tx Is Nothing) Then
                         udtKachel(intRow, intCol).tx.Dispose()
-                        udtKachel(intRow, intCol) = New cMapMatrix.typKachel
+                        udtKachel(intRow, intCol).tx = Nothing
                     End If
                 Next intCol
             Next intRow
@@ -772,6 +772,10 @@ Public Class cMapMatrix : Inherits cDXBase
                 Next intCol
             Next intRow
 
+            For intIdx = 0 To aimg.Length - 1
+                aimg(intIdx).Dispose()
+            Next intIdx
+
 
             For intRow = 0 To intMatrixDim - 1
                 For intCol = 0 To intMatrixDim - 1
@@ -780,13 +784,15 @@ Public Class cMapMatrix : Inherits cDXBase
             Next intRow
 
             'Überzählige Kacheln disposen und löschen
-            For intRow = intMatrixDim To cintMatrixDim_Max - 1
-                For intCol = intMatrixDim To cintMatrixDim_Max - 1
-                    If (Not udtKachel(intRow, intCol).tx Is Nothing) Then
-                        udtKachel(intRow, intCol).tx.Dispose()
-                        udtKachel(intRow, intCol).tx = Nothing
+            For intRow = 0 To cintMatrixDim_Max - 1
+                For intCol = 0 To cintMatrixDim_Max - 1
+                    If (intRow >= intMatrixDim) OrElse (intCol >= intMatrixDim) Then
+                        If (Not udtKachel(intRow, intCol).tx Is Nothing) Then
+                            udtKachel(intRow, intCol).tx.Dispose()
+                            udtKachel(intRow, intCol).tx = Nothing
+                        End If
+                        udtKachel(intRow, intCol).strDateiname = ""
                     End If
-                    udtKachel(intRow, intCol).strDateiname = ""
                 Next intCol
             Next intRow
 
@@ -801,7 +807,7 @@ Public Class cMapMatrix : Inherits cDXBase
                     udtKachel(intRow, intCol).strDateiname = ""
                     If (Not udtKachel(intRow, intCol).tx Is Nothing) Then
                         udtKachel(intRow, intCol).tx.Dispose()
-                        udtKachel(intRow, intCol) = New cMapMatrix.typKachel
+                        udtKachel(intRow, intCol).tx = Nothing
                     End If
                 Next intCol
             Next intRow
