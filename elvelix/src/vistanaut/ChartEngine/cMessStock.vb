@@ -158,7 +158,7 @@ Public Class cMessStock
         End Get
         Set(ByVal value As cGeoPos)
             If value Is Nothing = True Then
-                posGeo = value
+                Exit Property
             Else
                 posGeo.x = value.x
                 posGeo.y = value.y
@@ -167,6 +167,7 @@ Public Class cMessStock
             Me.strText_Position = Me.posGeo.y_Text & vbCrLf & Me.posGeo.x_Text
 
             Me.Update_PixelPos()
+            Me.Update_RWKDistanz()
             oEngine.setUpdateFlag()
         End Set
 
@@ -244,6 +245,7 @@ Public Class cMessStock
         Me.posBezug.x = Me.oEngine.geoRefpunkt.x
         Me.posBezug.y = Me.oEngine.geoRefpunkt.y
 
+        Me.Update_PixelPos()
         Me.Update_RWKDistanz()
     End Sub
 
@@ -307,6 +309,7 @@ Public Class cMessStock
             ' reach a disposed model or line.
             If oEngine Is Nothing = False Then
                 RemoveHandler oEngine.Referenzkachel_Changed, AddressOf Me.On_MapChanged
+                RemoveHandler oEngine.ReferenzPos_Changed, AddressOf Me.On_ReferenzPosChanged
                 RemoveHandler oEngine.dxCore.dxRender, AddressOf Me.On_Render
                 ' The label leaves the viewport before it is disposed.
                 oEngine.ctlViewport.Controls.Remove(lblMess)
