@@ -56,6 +56,7 @@ Namespace vistanaut.ChartEngine
                 blnAktiv = Value
                 ' Switching off restores the default angle of 90.
                 If Not blnAktiv Then sngWinkel = 90
+                Call UpdateLinie()
                 oFlatLine.Aktiv = Value
                 oEngine.setUpdateFlag()
 
