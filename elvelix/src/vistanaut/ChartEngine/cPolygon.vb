@@ -153,6 +153,8 @@ Namespace vistanaut.ChartEngine
             Dim ub As Integer
             Dim i As Integer
 
+            If Me._posObject Is Nothing Then Exit Sub
+
             ub = Me._posObject.GetUpperBound(0)
 
             ' Fewer than two points give no segment.
