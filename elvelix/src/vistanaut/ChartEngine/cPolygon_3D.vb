@@ -123,10 +123,10 @@ Public Class cPolygon_3D
   End If
   Try
    If posPix Is Nothing Then Exit Sub
-   ' Segment i joins point i to point i + 1. An empty start point skips its segment, but an empty
-   ' end point raises, and the catch then ends the whole pass, so later segments are not drawn.
+   ' Segment i joins point i to point i + 1. An empty start or end point skips its segment, and
+   ' later segments are still drawn.
    For intControl As Integer = 0 To posPix.GetUpperBound(0) - 1
-    If posPix(intControl) Is Nothing Then Continue For
+    If posPix(intControl) Is Nothing OrElse posPix(intControl + 1) Is Nothing Then Continue For
     Dim alpha As Double
     Dim dX As Single = posPix(intControl).x - posPix(intControl + 1).x
     Dim dY As Single = posPix(intControl).y - posPix(intControl + 1).y
