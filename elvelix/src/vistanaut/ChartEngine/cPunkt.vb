@@ -171,9 +171,10 @@ Namespace vistanaut.ChartEngine
             Databases.dbWPRouten.OpenConnection()
             With Databases.dbWPRouten
                 Try
-                    .ExecuteCommand("DELETE FROM Wegpunkte WHERE wp_nummer=" & WPNummer, -1)
+                    Return .ExecuteCommand("DELETE FROM Wegpunkte WHERE wp_nummer=" & WPNummer, -1)
                 Catch ex As Exception
                     AppError.Message(ex, True)
+                    Return False
                 Finally
                     .CloseConnection()
                 End Try
