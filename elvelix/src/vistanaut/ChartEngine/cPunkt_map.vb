@@ -215,7 +215,9 @@ Namespace vistanaut.ChartEngine
                 MyBase.Aktiv = Value
                 ' An inactive point cannot stay a MOB point.
                 If Not Value Then MOB = False
-                oEngine.setUpdateFlag()
+                If Not oEngine Is Nothing Then
+                    oEngine.setUpdateFlag()
+                End If
             End Set
         End Property
         Public Overrides Property WPNummer() As Integer
