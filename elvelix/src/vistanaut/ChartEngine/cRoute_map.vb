@@ -31,6 +31,7 @@ Namespace vistanaut.ChartEngine
 
         Private blnInvertiere As Boolean = False        ' = ausgelöst
         Private blnSetAnsteuernWegpunkt As Boolean = False
+        Private sngRWKAnsteuerung As Single = 0         ' RWK beim Setzen des Ziels
 
         Private blnCheckWPEreichtOrtho As Boolean = False
         Private blnCheckWPEreichtDistanz As Boolean = False
@@ -148,6 +149,7 @@ Namespace vistanaut.ChartEngine
 
                 If intAnsteuernWegpunkt < 0 Or intAnsteuernWegpunkt >= Me.AnzahlWegpunkte Then Exit Property
                 Me.Wegpunkt(intAnsteuernWegpunkt).Selected = blnAnsteuerungAktiv
+                sngRWKAnsteuerung = oGeoPos.Rwk(Me.Wegpunkt(intAnsteuernWegpunkt).Position)
 
                 ' While this flag is set, only the call with blnCheckFirst = True is evaluated by
                 ' CheckPoint. Any other call returns False.
@@ -204,6 +206,9 @@ Namespace vistanaut.ChartEngine
 
             If blnSetAnsteuernWegpunkt = True And blnCheckFirst = False Then Exit Function
 
+            ' A negative index means no target yet. The first waypoint becomes the target and this
+            ' call reports False.
+            If intAnsteuernWegpunkt < 0 Then Me.AnsteuernWegpunkt(oGeoPos) = 0 : Exit Function
             blnTest = False
             If blnCheckWPEreichtDistanz = True Then
                 ' With both checks on, being inside the radius is only a precondition; the side
@@ -227,18 +232,13 @@ Namespace vistanaut.ChartEngine
                 End If
             End If
 
-            ' A negative index means no target yet. The first waypoint becomes the target and this
-            ' call reports False.
-            If intAnsteuernWegpunkt < 0 Then Me.AnsteuernWegpunkt(oGeoPos) = 0 : Exit Function
-
             ' Rechtwinkliges KoordSys
             sngRWKBahnsteig1 = Me.RWK(intAnsteuernWegpunkt)
             vecDelta = cGeoPos.vecDelta_GeoSm(oGeoPos, Me.Wegpunkt(intAnsteuernWegpunkt).Position)
             ' A route with a single waypoint has no leg, so the line is taken perpendicular to the
-            ' bearing from the position to the waypoint.
+            ' bearing from the position where the target was set to the waypoint.
             If intAnsteuernWegpunkt = 0 And intAnsteuernWegpunkt = Me.AnzahlWegpunkte - 1 Then
-                sngRWKBahnsteig1 = oGeoPos.Rwk(Me.Wegpunkt(intAnsteuernWegpunkt).Position)
-                sngRWKBahnsteig1 = cGeoPos.Winkel_von_RWK(sngRWKBahnsteig1 / 180 * Math.PI)
+                sngRWKBahnsteig1 = cGeoPos.Winkel_von_RWK(sngRWKAnsteuerung)
                 sngRWKBahnsteig1 = sngRWKBahnsteig1 + 90
             ElseIf intAnsteuernWegpunkt = 0 Then        ' Currentnodenr Kursachse
                 sngRWKBahnsteig1 = cGeoPos.Winkel_von_RWK(sngRWKBahnsteig1)
@@ -270,7 +270,7 @@ Namespace vistanaut.ChartEngine
             ElseIf sngRWKBahnsteig1 < 90 Or sngRWKBahnsteig1 > 270 Then
                 strSektor = "K"
             Else
-                If sngRWKBahnsteig1 > 89.0001 Then
+                If sngRWKBahnsteig1 < 180 Then
                     strSektor = "SR"
                 Else
                     strSektor = "SL"
@@ -287,7 +287,7 @@ Namespace vistanaut.ChartEngine
                     blnTest = True
                 End If
             Else
-                If strSektor = "SR" And vecDelta.X > 0 Or strSektor = "SL" And vecDelta.Y < 0 Then
+                If strSektor = "SR" And vecDelta.X > 0 Or strSektor = "SL" And vecDelta.X < 0 Then
                     blnTest = True
                 End If
             End If
