@@ -181,8 +181,12 @@ Public Class cTGFLoader
 
             ' The first two bytes, read little-endian, select the loader. Closing the BinaryReader
             ' also closes the underlying FileStream.
-            Dim intType As Short = oBR.ReadInt16()
-            oBR.Close()
+            Dim intType As Short
+            Try
+                intType = oBR.ReadInt16()
+            Finally
+                oBR.Close()
+            End Try
             oBR = Nothing
 
             Select Case intType
@@ -221,13 +225,16 @@ Public Class cTGFLoader
                 Try
                     Dim fs As New System.IO.FileStream(strFilename, IO.FileMode.Open, IO.FileAccess.Read)
 
-                    oBmp.ReadFileHeaderFromStream(fs)
-                    oBmp.ReadBitmapInfoFromStream(fs)
-                    ' The night-vision flag is applied while the palette is read, so it takes
-                    ' effect before the data is written to the stream.
-                    oBmp.ReadPaletteFromStream(fs, blnNachtsichtmodus)
-                    oBmp.ReadDataFromStream(fs)
-                    fs.Close()
+                    Try
+                        oBmp.ReadFileHeaderFromStream(fs)
+                        oBmp.ReadBitmapInfoFromStream(fs)
+                        ' The night-vision flag is applied while the palette is read, so it takes
+                        ' effect before the data is written to the stream.
+                        oBmp.ReadPaletteFromStream(fs, blnNachtsichtmodus)
+                        oBmp.ReadDataFromStream(fs)
+                    Finally
+                        fs.Close()
+                    End Try
 
                     intWidth = oBmp.biWidth
                     intHeight = oBmp.biHeight
@@ -297,15 +304,18 @@ Public Class cTGFLoader
             ElseIf intTF = 4 Then
                 Dim fs As New System.IO.FileStream(strFilename, IO.FileMode.Open, IO.FileAccess.Read)
 
-                oBmp.ReadFileHeaderFromStream(fs)
-                oBmp.ReadTGF4InfoFromStream(fs)
-                ' The header is retagged as BMP before it is written back out, so the loader below
-                ' reads the result as a plain bitmap.
-                oBmp.bfType = cBitmap.BFTYPE_BMP   'Force BMP
+                Try
+                    oBmp.ReadFileHeaderFromStream(fs)
+                    oBmp.ReadTGF4InfoFromStream(fs)
+                    ' The header is retagged as BMP before it is written back out, so the loader below
+                    ' reads the result as a plain bitmap.
+                    oBmp.bfType = cBitmap.BFTYPE_BMP   'Force BMP
 
-                oBmp.ReadPaletteFromStream(fs, blnNachtsichtmodus)
-                oBmp.ReadDataFromStream(fs)
-                fs.Close()
+                    oBmp.ReadPaletteFromStream(fs, blnNachtsichtmodus)
+                    oBmp.ReadDataFromStream(fs)
+                Finally
+                    fs.Close()
+                End Try
 
                 Dim mstr_BMP As New System.IO.MemoryStream(oBmp.TotalBytes)
                 oBmp.WriteToStream(mstr_BMP)
@@ -353,13 +363,16 @@ Public Class cTGFLoader
             ElseIf intTF = 3 Then
                 Dim fs As New System.IO.FileStream(strFilename, IO.FileMode.Open, IO.FileAccess.Read)
 
-                oBmp.ReadFileHeaderFromStream(fs)
-                oBmp.ReadTGF3InfoFromStream(fs)
-                oBmp.bfType = cBitmap.BFTYPE_BMP   'Force BMP
+                Try
+                    oBmp.ReadFileHeaderFromStream(fs)
+                    oBmp.ReadTGF3InfoFromStream(fs)
+                    oBmp.bfType = cBitmap.BFTYPE_BMP   'Force BMP
 
-                oBmp.ReadPaletteFromStream(fs, blnNachtsichtmodus)
-                oBmp.ReadDataFromStream(fs)
-                fs.Close()
+                    oBmp.ReadPaletteFromStream(fs, blnNachtsichtmodus)
+                    oBmp.ReadDataFromStream(fs)
+                Finally
+                    fs.Close()
+                End Try
 
                 Dim mstr_BMP As New System.IO.MemoryStream(oBmp.TotalBytes)
                 oBmp.WriteToStream(mstr_BMP)
@@ -479,11 +492,14 @@ Public Class cTGFLoader
                 Try
                     Dim fs As New System.IO.FileStream(strFilename, IO.FileMode.Open, IO.FileAccess.Read)
 
-                    oBmp.ReadFileHeaderFromStream(fs)
-                    oBmp.ReadBitmapInfoFromStream(fs)
-                    oBmp.ReadPaletteFromStream(fs, blnNachtsichtmodus)
-                    oBmp.ReadDataFromStream(fs)
-                    fs.Close()
+                    Try
+                        oBmp.ReadFileHeaderFromStream(fs)
+                        oBmp.ReadBitmapInfoFromStream(fs)
+                        oBmp.ReadPaletteFromStream(fs, blnNachtsichtmodus)
+                        oBmp.ReadDataFromStream(fs)
+                    Finally
+                        fs.Close()
+                    End Try
 
 
                     Dim mstr_BMP2 As New System.IO.MemoryStream(oBmp.TotalBytes)
@@ -497,7 +513,9 @@ Public Class cTGFLoader
                         If intWidth < intSizePixel Then intWidth = intSizePixel
                         If intHeight < intSizePixel Then intHeight = intSizePixel
                     End If
-                    texTemp = System.Drawing.Image.FromStream(mstr_BMP2)
+                    Using imgTmp As System.Drawing.Image = System.Drawing.Image.FromStream(mstr_BMP2)
+                        texTemp = New System.Drawing.Bitmap(imgTmp)
+                    End Using
                     mstr_BMP2.Close()
                     mstr_BMP2.Dispose()
                     oBmp.ResetData()
@@ -542,7 +560,9 @@ Public Class cTGFLoader
                     If intWidth < intSizePixel Then intWidth = intSizePixel
                     If intHeight < intSizePixel Then intHeight = intSizePixel
                 End If
-                texTemp = System.Drawing.Image.FromStream(mstr_BMP)
+                Using imgTmp As System.Drawing.Image = System.Drawing.Image.FromStream(mstr_BMP)
+                    texTemp = New System.Drawing.Bitmap(imgTmp)
+                End Using
                 mstr_BMP.Close()
                 mstr_BMP.Dispose()
                 oBmp.ResetData()
