@@ -24,7 +24,7 @@ Public Class cTextMark
 
     Private colFontColor_Default As Color = Color.Black
     Private colFontColor_Nachsicht As Color = Color.White
-    Private colFontColor_Aktiv As Color
+    Private colFontColor_Aktiv As Color = colFontColor_Default
 
     Private blnDisposed As Boolean = False
 
@@ -103,6 +103,7 @@ Public Class cTextMark
             If value Is Nothing Then
                 posGeo = value
             Else
+                If posGeo Is Nothing Then posGeo = New cGeoPos(0, 0)
                 posGeo.x = value.x
                 posGeo.y = value.y
             End If
@@ -169,7 +170,7 @@ Public Class cTextMark
 
     Private Sub Update_PixelPos()
 
-        If oEngine Is Nothing Then Exit Sub
+        If oEngine Is Nothing OrElse posGeo Is Nothing Then Exit Sub
         posPix = oEngine.mapPix_Geo(Position)
 
         ' The text sits at z 0.2, while the list draws the marker at z 0.
@@ -226,11 +227,10 @@ Public Class cTextMark
         dbWPRouten.OpenConnection()
         With dbWPRouten
             Try
-                .ExecuteCommand("DELETE FROM Textmarkierungen WHERE ID = " & Me.DB_ID.ToString)
-                Exit Function
+                Return .ExecuteCommand("DELETE FROM Textmarkierungen WHERE ID = " & Me.DB_ID.ToString)
             Catch ex As Exception
                 AppError.Message(ex, True)
-                Exit Function
+                Return False
             Finally
                 .CloseConnection()
             End Try
