@@ -56,6 +56,7 @@ Public Class cTextMark_List
                 oEngine.setUpdateFlag()
             End If
             blnAktiv = value
+            If blnAktiv Then Call On_MapChanged(Nothing)
         End Set
     End Property
 
@@ -117,7 +118,7 @@ Public Class cTextMark_List
             Return intCount
         Catch ex As Exception
             AppError.Message(ex, True)
-            Me.intAnzahl = 0
+            Call Clear()
 
             Return -1
         End Try
@@ -239,10 +240,13 @@ Public Class cTextMark_List
             Try
                 ' The row is deleted before the list entry is removed. If the command throws, the
                 ' list stays as it was.
-                .ExecuteCommand("DELETE FROM Textmarkierungen WHERE ID = " & intDB_ID.ToString)
+                DeleteDB = .ExecuteCommand("DELETE FROM Textmarkierungen WHERE ID = " & intDB_ID.ToString)
 
                 Dim intIndex As Integer = IndexFromID(intDB_ID)
-                If intIndex >= 0 Then colTM.Remove(intIndex)
+                If intIndex >= 0 Then
+                    CType(colTM(intIndex), cTextMark).Dispose()
+                    colTM.Remove(intIndex)
+                End If
                 intAnzahl = colTM.Count
                 Exit Function
             Catch ex As Exception
