@@ -142,7 +142,11 @@ Namespace vistanaut.ChartEngine
                 Call Update_PixelPos()
                 oEngine.setUpdateFlag()
 
+                blnErgebnis = True
+
             End If
+
+            Return blnErgebnis
 
         End Function
 
