@@ -280,9 +280,11 @@ Partial Public Class dxButton
                 Dim sz As SizeF = g.MeasureString(Me.Text, Me.Font)
                 ' The caption is drawn only when no image could be drawn, centred: width 120 and
                 ' text width 50 give x = 35.
-                g.DrawString(Me.Text, Me.Font, New SolidBrush(Me.ForeColor), _
-                             CInt((Me.Width - sz.Width) / 2), _
-                             CInt((Me.Height - sz.Height) / 2))
+                Using brText As New SolidBrush(Me.ForeColor)
+                    g.DrawString(Me.Text, Me.Font, brText, _
+                                 CInt((Me.Width - sz.Width) / 2), _
+                                 CInt((Me.Height - sz.Height) / 2))
+                End Using
                 '----------------------------------------------------------------------------
             End If
         ElseIf udtStyle = enumStyle.enLabel Then
@@ -291,13 +293,23 @@ Partial Public Class dxButton
 
             ' A label draws one flat fill and its caption regardless of enSt, so all three state
             ' images look the same.
+            Select Case enSt
+                Case enumButtonStatus.inaktiv
+                    If imgStandard Is Nothing = False Then imgStandard.Dispose()
+                Case enumButtonStatus.mouseover
+                    If imgMouseOver Is Nothing = False Then imgMouseOver.Dispose()
+                Case enumButtonStatus.mouseclick
+                    If imgMouseClick Is Nothing = False Then imgMouseClick.Dispose()
+            End Select
             intOpacity = intOpacity_Inaktiv
             penL1.Color = GetTransparentColor(Color1, intOpacity_Inaktiv + 25)
             DrawButton(g, GetTransparentColor(ButtonColor1, intOpacity_Inaktiv), _
                           penL1, rc)
-            g.DrawString(Me.Text, Me.Font, New SolidBrush(Me.ForeColor), _
-                         CInt((Me.Width - sz.Width) / 2), _
-                         CInt((Me.Height - sz.Height) / 2))
+            Using brText As New SolidBrush(Me.ForeColor)
+                g.DrawString(Me.Text, Me.Font, brText, _
+                             CInt((Me.Width - sz.Width) / 2), _
+                             CInt((Me.Height - sz.Height) / 2))
+            End Using
             '----------------------------------------------------------------------------
         End If
 
@@ -321,6 +333,7 @@ Partial Public Class dxButton
         If Image Is Nothing Then Return False
 
         Dim bmImage As New Bitmap(MyBase.Image)
+        Dim bmCopy As Bitmap = bmImage
         Try
             '----------------------------------------------------------------------------
             If IstGleich(colImageTransparentColor, Color.Transparent) = False Then
@@ -334,6 +347,9 @@ Partial Public Class dxButton
         Catch ex As Exception
             Return False
 
+        Finally
+            If bmImage Is Nothing = False AndAlso bmImage IsNot bmCopy Then bmImage.Dispose()
+            bmCopy.Dispose()
         End Try
     End Function
 
@@ -357,6 +373,7 @@ Partial Public Class dxButton
                 g.FillRectangle(br, rc)
                 g.DrawRectangle(pBorder1, rc)
             End If
+            br.Dispose()
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
@@ -381,6 +398,7 @@ Partial Public Class dxButton
                 g.FillRectangle(br, rc)
                 g.DrawRectangle(pBorder1, rc)
             End If
+            br.Dispose()
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
@@ -406,6 +424,7 @@ Partial Public Class dxButton
                 g.FillRectangle(br, rc)
                 DrawRectangle(g, pBorder1, pBorder2, rc)
             End If
+            br.Dispose()
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
@@ -420,6 +439,7 @@ Partial Public Class dxButton
 
 		' Fill the path.
 		g.FillPath(br, path)
+		path.Dispose()
 	End Sub
 
 	Private Sub DrawRoundedRectangle(ByVal g As Graphics, ByVal p As Pen, _
@@ -429,6 +449,7 @@ Partial Public Class dxButton
 
 		'Draw the path.
 		g.DrawPath(p, path)
+		path.Dispose()
 	End Sub
 
 	''' <summary>
@@ -478,6 +499,8 @@ Partial Public Class dxButton
 		' The clip must be reset here, or the caption and image drawn afterwards into the same
 		' Graphics would be cut to the rounded shape.
 		g.ResetClip()
+		br.Dispose()
+		path.Dispose()
 	End Sub
 
 	Private Sub DrawRectangle(ByVal g As Graphics, ByVal p1 As Pen, ByVal p2 As Pen, _
@@ -681,11 +704,17 @@ Partial Public Class dxButton
     End Sub
 
     ''' <summary>
-    ''' Check buttons change state only on mouse down, so mouse up is ignored for them. The release
-    ''' position is not tested: any release while pressed stops the repeat timer.
+    ''' Check buttons change state only on mouse down, so for them mouse up only stops the repeat
+    ''' timer. The release position is not tested: any release while pressed stops the repeat timer.
     ''' </summary>
     Private Sub Ctl_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
-        If blnCheckButton = True Then Exit Sub
+        If blnCheckButton = True Then
+            If blnPressButton = True Then
+                timerPress.Enabled = False
+                intTickCount = 0
+            End If
+            Exit Sub
+        End If
         '----------------------------------------------------------------------------
         If enStatus = enumButtonStatus.mouseclick Then
             '----------------------------------------------------------------------
@@ -813,6 +842,11 @@ Partial Public Class dxButton
         Set(ByVal Value As enumStyle)
             If udtStyle <> Value Then
                 udtStyle = Value
+                If oEngine Is Nothing = False Then
+                    CreateImage(enumButtonStatus.inaktiv)
+                    CreateImage(enumButtonStatus.mouseclick)
+                    CreateImage(enumButtonStatus.mouseover)
+                End If
                 Update_Button()
             End If
         End Set
@@ -838,6 +872,7 @@ Partial Public Class dxButton
             ' moment.
             blnPressButton = Value
             If Value = True Then
+                If timerPress Is Nothing = False Then timerPress.Dispose()
                 timerPress = New Timer
                 timerPress.Interval = intPressButtonIntervall
             End If
