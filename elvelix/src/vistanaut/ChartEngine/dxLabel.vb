@@ -62,7 +62,9 @@ Public Class dxLabel
     Public WriteOnly Property Engine() As cEngine
         Set(ByVal Value As cEngine)
             ' Each non-null assignment runs Init_Label, which builds new scene objects and
-            ' subscribes the render and mouse handlers again.
+            ' subscribes the render and mouse handlers again; those of the previous engine are
+            ' removed first.
+            Release_Label()
             oEngine = Value
             If Not oEngine Is Nothing Then
                 ' Outside the viewport, the parent's offset is captured once and later moves of
@@ -152,6 +154,19 @@ Public Class dxLabel
         If blnMouseMoveEvent Then AddHandler oEngine.ctlViewport.MouseMove, New MouseEventHandler(AddressOf Ctl_MouseMove)
 
         Update_Label()
+    End Sub
+
+    Private Sub Release_Label()
+        If oEngine Is Nothing Then Return
+        RemoveHandler oEngine.dxCore.dxRender, AddressOf On_Render
+        RemoveHandler oEngine.ctlViewport.MouseMove, New MouseEventHandler(AddressOf Ctl_MouseMove)
+        If Not oRect Is Nothing Then oRect.Dispose()
+        If Not oText Is Nothing Then oText.Dispose()
+    End Sub
+
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then Release_Label()
+        MyBase.Dispose(disposing)
     End Sub
 
     Private Sub Update_Label()
