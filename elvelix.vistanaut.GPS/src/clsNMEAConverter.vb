@@ -101,7 +101,7 @@ Public Class clsNMEAConverter
             strRest = strInput
             ' At most 100 sentences are taken per call, and whatever is left stays in strRest for
             ' the next call.
-            While CheckComplete(strInput, strSatz, strRest) And nRecord < 100
+            While nRecord < 100 AndAlso CheckComplete(strInput, strSatz, strRest)
                 strInput = strRest
                 nRecord += 1
                 blnTempNMEA = False : strKennung = ""
@@ -126,7 +126,7 @@ Public Class clsNMEAConverter
 
                 ' AIS is decoded here, once per sentence, so every completed VDM payload raises
                 ' its event straight away.
-                If blnTempNMEA And strKennung = oAIS_VDM.Kennung Then
+                If blnAISConvert And blnTempNMEA And strKennung = oAIS_VDM.Kennung Then
                     oAIS_VDM.checkTimestamp()
                     If oAIS_VDM.State = clsNMEAString.enumState.enValid Then
                         If oAIS_VDM.IsComplete Then
