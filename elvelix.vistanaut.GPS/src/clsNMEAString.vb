@@ -25,7 +25,7 @@ Public MustInherit Class clsNMEAString
             dat = New DateTime(intYear, intMonth, intDay, CInt(strHour), CInt(strMinute), CInt(strSecond))
             Return dat
         Catch ex As Exception
-            If IsNothing(datDefault) Then
+            If datDefault = DateTime.MinValue Then
                 Throw ex
             Else
                 Return datDefault
@@ -48,7 +48,7 @@ Public MustInherit Class clsNMEAString
             dat = New DateTime(intYear, CInt(strMonth), CInt(strDay), CInt(strHour), CInt(strMinute), CInt(strSecond))
             Return dat
         Catch ex As Exception
-            If IsNothing(datDefault) Then
+            If datDefault = DateTime.MinValue Then
                 Throw ex
             Else
                 Return datDefault
@@ -68,7 +68,7 @@ Public MustInherit Class clsNMEAString
             dat = New DateTime(intYear, CInt(strMonth), CInt(strDay), intHour, intMinute, intSecond)
             Return dat
         Catch ex As Exception
-            If IsNothing(datDefault) Then
+            If datDefault = DateTime.MinValue Then
                 Throw ex
             Else
                 Return datDefault
