@@ -20,6 +20,9 @@ Public Class clsNMEAString_AIS_VDM
     Public oBinaryData As New clsNavDataField_String
 
     Dim blnComplete As Boolean = False
+    Dim intLetzteZeile As Integer = 0      'zuletzt angefügte Zeile der aktuellen Nachricht (0 = keine)
+    Dim intLetzteMessageID As Integer = 0
+    Dim intLetzteAnzahl As Integer = 0
 
     Public Overloads Overrides Sub AnalyseInput(ByVal strInput As String)
         Try
@@ -53,12 +56,20 @@ Public Class clsNMEAString_AIS_VDM
                 'Message Assembly: Fortlaufende Aneinanderreihung der Datenzeilen
                 If oNummerZeile.Value = 1 Then
                     oBinaryData.Value = strDatenzeile
-                Else
+                    intLetzteZeile = 1
+                ElseIf intLetzteZeile <> 0 And oNummerZeile.Value = intLetzteZeile + 1 And oMessageID.Value = intLetzteMessageID And oAnzahlZeilen.Value = intLetzteAnzahl Then
                     oBinaryData.Value = oBinaryData.Value & strDatenzeile
+                    intLetzteZeile = oNummerZeile.Value
+                Else
+                    'Zeile passt nicht zur laufenden Nachricht: verwerfen
+                    oBinaryData.Reset()
+                    intLetzteZeile = 0
                 End If
+                intLetzteMessageID = oMessageID.Value
+                intLetzteAnzahl = oAnzahlZeilen.Value
 
                 'Completion-Status updaten
-                If oNummerZeile.Value = oAnzahlZeilen.Value Then
+                If intLetzteZeile <> 0 And oNummerZeile.Value = oAnzahlZeilen.Value Then
                     blnComplete = True
                 Else
                     blnComplete = False
@@ -94,6 +105,7 @@ Public Class clsNMEAString_AIS_VDM
         oBinaryData.Reset()
         State = clsNMEAString.enumState.enNo
         blnComplete = False
+        intLetzteZeile = 0
     End Sub
 
     Public Overrides ReadOnly Property IsComplete() As Boolean
