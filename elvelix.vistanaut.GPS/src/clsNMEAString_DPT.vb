@@ -55,16 +55,19 @@ Public Class clsNMEAString_DPT
             Me.oTiefe_Relativ.ValueFromString = strStrings(1)
 
 
-            Me.oOffset.ValueFromString = strStrings(2)
+            If intMax >= 2 Then
+                Me.oOffset.ValueFromString = strStrings(2)
 
-            ' With 3.2 below the transducer and offset 0.5 the depth is 3.7.
-            Me.oTiefe.Value = Me.oTiefe_Relativ.Value + Me.oOffset.Value
+                ' With 3.2 below the transducer and offset 0.5 the depth is 3.7.
+                Me.oTiefe.Value = Me.oTiefe_Relativ.Value + Me.oOffset.Value
+            Else
+                Me.oTiefe.Value = Me.oTiefe_Relativ.Value
+            End If
 
             Me.State = clsNMEAString.enumState.enValid
             Me.LastInput = Now
         Catch ex As Exception
-            ' A sentence without the offset field fails on the index and ends here with enNo, not
-            ' enError, so it reads as no data.
+            ' A sentence that cannot be read ends here with enNo, not enError, so it reads as no data.
             Me.State = clsNMEAString.enumState.enNo
         End Try
     End Sub
