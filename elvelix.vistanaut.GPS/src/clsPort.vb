@@ -28,6 +28,7 @@ Public Class clsPort
     Private blnExitThread As Boolean = False
     Private receiveThread As Threading.Thread
     Private strInputBuffer As String = ""
+    Private ReadOnly objBufferLock As New Object
     Const cintBufferLen As Integer = 5000
 #End Region
 
@@ -62,8 +63,11 @@ Public Class clsPort
     ''' </summary>
     Public ReadOnly Property InputBuffer() As String
         Get
-            Dim stTemp As String = strInputBuffer
-            strInputBuffer = ""
+            Dim stTemp As String
+            SyncLock objBufferLock
+                stTemp = strInputBuffer
+                strInputBuffer = ""
+            End SyncLock
             Return stTemp
         End Get
     End Property
@@ -102,13 +106,17 @@ Public Class clsPort
                 ' Reports the combined length before trimming.
                 RaiseEvent OnInputBufferOverrun(Me, intTempLen + intInputLen)
                 Dim intInputBufferRemove As Integer = 3333
-                If intTempLen + intInputBufferRemove > intInputLen Then
-                    strInputBuffer = ""
-                Else
-                    strInputBuffer = strInputBuffer.Remove(0, intTempLen + intInputBufferRemove)
-                End If
+                SyncLock objBufferLock
+                    If intTempLen + intInputBufferRemove > strInputBuffer.Length Then
+                        strInputBuffer = ""
+                    Else
+                        strInputBuffer = strInputBuffer.Remove(0, intTempLen + intInputBufferRemove)
+                    End If
+                End SyncLock
             End If
-            strInputBuffer &= strTemp
+            SyncLock objBufferLock
+                strInputBuffer &= strTemp
+            End SyncLock
             ' Raised on the serial event thread, so Windows Forms handlers must marshal to the
             ' UI thread before touching controls.
             RaiseEvent OnNewData()
