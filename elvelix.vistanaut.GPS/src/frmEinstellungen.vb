@@ -361,6 +361,7 @@ Public Class frmEinstellungen
                 End If
             End If
             If Not (blnOpen) Then
+                oPort_GPS.Close()
                 cmbPortAIS.Focus()
                 oPort_AIS.PortName = strPortname_AISInit
                 oPort_AIS.BaudRate = intBaudrate_AISInit
