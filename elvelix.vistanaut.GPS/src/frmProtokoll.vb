@@ -15,6 +15,11 @@ Public Class frmProtokoll
         Me.DialogResult = Windows.Forms.DialogResult.Cancel
     End Sub
 
+    Private Sub frmProtokoll_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        ' Clearing the WithEvents field unhooks GPSString from this form.
+        oGPS = Nothing
+    End Sub
+
     Private Sub oGPS_GPSString(ByVal strString As String) Handles oGPS.GPSString
         Try
             txtInput.Text = strString + vbCrLf + txtInput.Text
