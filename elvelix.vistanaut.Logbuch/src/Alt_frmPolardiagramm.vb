@@ -104,7 +104,7 @@ Public Class Alt_frmPolardiagramm
 
     Private Function CutDigits(ByVal sngValue As Single, ByVal intDigits As Integer) As Single
         ' Rounds up, not to nearest, to intDigits decimals: 45.875 becomes 45.9.
-        CutDigits = Math.Ceiling(sngValue * (10 ^ intDigits)) / (10 ^ intDigits)
+        CutDigits = Math.Ceiling(CDec(sngValue) * CDec(10 ^ intDigits)) / CDec(10 ^ intDigits)
     End Function
 
     Private Function CheckGeschwindigkeit(ByVal nudV As BelneNix.NumericUpDown_DK, ByVal sngMax As Single) As Boolean
