@@ -289,7 +289,7 @@ Public Class clsLogBuch
                 strMerke_NautikSegelMotor = clsDaten.NautikSegelMotor
                 intMerke_NautikFahrtstatus = clsDaten.NautikFahrtstatus
 
-                If IsNothing(datFilmstart) Then datFilmstart = Today
+                If datFilmstart = Nothing Then datFilmstart = Today
                 RaiseEvent OnFilmStart(datFilmstart)
             End If
 
@@ -416,10 +416,10 @@ Public Class clsLogBuch
                 If udtNavStatus <> enumNavStaus.enGPS And _
                     udtNavStatus <> enumNavStaus.enKoppelNav Then Return False
             Else    ' Pause-Eintrag
-                ' All three conditions must hold. Only then is the pause row built from the last
-                ' recorded point, with the current UTC time and zeroed motion values.
-                If udtNavStatus <> enumNavStaus.enGPS And _
-                   udtNavStatus <> enumNavStaus.enKoppelNav And _
+                ' Without GPS or dead reckoning, or without a valid fix, the pause row is built
+                ' from the last recorded point, with the current UTC time and zeroed motion values.
+                If (udtNavStatus <> enumNavStaus.enGPS And _
+                   udtNavStatus <> enumNavStaus.enKoppelNav) Or _
                    oNavData.strStatus <> "A" Then
 
                     ' Pausendaten nehmen vom letzten Punkt
@@ -834,6 +834,7 @@ Public Class clsLogBuch
                 ' opens one only when it is the first row of the day.
                 If intTrack = enumToernStatus.Start Or intTrack = enumToernStatus.Fahrtaufzeichnung And blnToern Then
                     ReDim Preserve oAufzeichnungszeiten(intAnzahl)
+                    blnToernEnde = False
                     oAufzeichnungszeiten(intAnzahl).datStartLokal = datLokal
                     intAnzahl += 1
                 ElseIf intTrack = enumToernStatus.Inaktiv And intAnzahl > 0 Then
@@ -842,7 +843,7 @@ Public Class clsLogBuch
                 End If
                 blnToern = False
             Loop
-            ' Without any end row, the last interval ends at the latest local time seen.
+            ' When the last interval has no end row, it ends at the latest local time seen.
             If blnToernEnde = False And intAnzahl > 0 Then
                 oAufzeichnungszeiten(intAnzahl - 1).datEndeLokal = datLokalAblauf
             End If
