@@ -11,7 +11,7 @@ Public Class clsTools
     End Function
 
     Public Shared Function TimeStampSQLWhere(ByVal TimeStamp As DateTime, Optional ByVal strTimeStampFeldname As String = "TimeStamp") As String
-        Return "DateValue(" & strTimeStampFeldname & ") = DateValue('" & Format(TimeStamp, "dd.MM.yyyy HH:mm:ss") & "')"
+        Return strTimeStampFeldname & " = #" & Format(TimeStamp, "MM\/dd\/yyyy HH:mm:ss") & "#"
     End Function
 
 #End Region
