@@ -48,12 +48,16 @@ Public Class frmFilmStarten
     End Sub
 
     Private Sub DateEdit_Datum_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DateEdit_Datum.ValueChanged
-        ' Errors while reading the value or loading recordings are ignored without a message.
+        ' Errors while reading the value or loading recordings are not shown; the chosen day is then treated as having no recordings.
         Try
             datStart = DateEdit_Datum.Value
             GetFilm()
         Catch ex As Exception
-
+            audtToern = Nothing
+            blnToernExists = False
+            btnOK.Enabled = False
+            lblNoFilm.Visible = True
+            panFilm.Invalidate()
         End Try
     End Sub
 
@@ -92,7 +96,6 @@ Public Class frmFilmStarten
 
         bru.Dispose()
         pen.Dispose()
-        g.Dispose()
 
     End Sub
 
