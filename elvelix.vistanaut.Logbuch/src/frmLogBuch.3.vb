@@ -205,7 +205,11 @@ Partial Public Class frmLogBuch
                     ' The grid has already been cut back to its header row, so a missing reader
                     ' leaves it empty; the Finally block still runs on this Exit Sub and closes
                     ' the connection.
-                    If dR Is Nothing Then Exit Sub
+                    If dR Is Nothing Then
+                        btnDeleteWetter.Enabled = False
+                        btnEditWetter.Enabled = False
+                        Exit Sub
+                    End If
                     Dim Zeile As Integer = .Rows.Fixed
                     While dR.Read
                         ' The grid grows one row per record, so the row count always equals the
