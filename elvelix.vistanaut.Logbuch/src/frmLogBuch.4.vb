@@ -113,10 +113,14 @@ Partial Public Class frmLogBuch
                 If blnRowDaten Or blnRowAllg Then
                     If blnRowDaten Then
                         FillGridTechnikKontrolle(drTechnik)
+                    Else
+                        FillGridTechnikKontrolle(Nothing)
                     End If
                     FillGridTechnikVerbrauch(drTechnik, drAllgemein)
                     If blnRowDaten Then
                         FillTechnikText(drTechnik)
+                    Else
+                        FillTechnikText(Nothing)
                     End If
                 Else
                     ' With no data at all, every Technik control is cleared and nothing is read.
