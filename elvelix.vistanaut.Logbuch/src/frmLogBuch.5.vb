@@ -75,7 +75,7 @@ Partial Public Class frmLogBuch
         With grdTechnikVerbrauch
             ' Truncates edited consumption values to 10 characters, e.g. "12345678901" becomes
             ' "1234567890".
-            If .Item(e.Row, e.Col).ToString.Length > maxLength Then .Item(e.Row, e.Col) = Mid(.Item(e.Row, e.Col).ToString, 1, maxLength)
+            If .Item(e.Row, e.Col) IsNot Nothing AndAlso .Item(e.Row, e.Col).ToString.Length > maxLength Then .Item(e.Row, e.Col) = Mid(.Item(e.Row, e.Col).ToString, 1, maxLength)
         End With
     End Sub
 
@@ -131,14 +131,16 @@ Partial Public Class frmLogBuch
                     End With
 
                     Dim strError As String = ""
-                    ' On a failed update (no row changed) or insert, the save just stops; the
-                    ' Finally below still closes the connection.
+                    ' On a failed update (no row changed) or insert, the error text is shown
+                    ' and the save stops; the Finally below still closes the connection.
                     If ID >= 0 Then
                         If .UpdateRow("Technik", "ID=" & ID.ToString, row, strError) <= 0 Then
+                            Msg_DK.Message(strError, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1)
                             Exit Sub
                         End If
                     Else
                         If Not .InsertRow("Technik", row, strError) Then
+                            Msg_DK.Message(strError, MessageBoxButtons.OK, MessageBoxDefaultButton.Button1)
                             Exit Sub
                         End If
                     End If
