@@ -148,6 +148,7 @@ Public Class frmLogNautik
                 myDatabase.CloseConnection()
 
             End Try
+            If strLaenge Is Nothing OrElse strBreite Is Nothing Then Exit Sub
         End If
 
         ' Position strings are fixed-width: one direction letter, three degree digits, then seven
@@ -261,7 +262,7 @@ Public Class frmLogNautik
             If intID = -1 Then
                 ' Neuer Logbucheintrag
                 If Not myDatabase.InsertRow("Nautik", myDatensatz, strError) Then
-                    txtBemerkung.Text = strError
+                    MessageBox.Show(strError)
                     Exit Sub
                 Else
                     ' The result of saving the logbook decides whether TurnEintrag runs after the
@@ -271,6 +272,7 @@ Public Class frmLogNautik
             Else
                 ' Vorhandenen Eintrag ändern
                 If myDatabase.UpdateRow("Nautik", " ID =" & intID, myDatensatz, strError) <= 0 Then
+                    MessageBox.Show(strError)
                     Exit Sub
                 End If
             End If
