@@ -209,7 +209,6 @@ Public Class frmLogWetter
 
         grafik.DrawLine(stift, sngX0, sngY0, sngX1, sngY1)
         stift.Dispose()
-        grafik.Dispose()
     End Sub
 
     Private Sub btnWindrichtung_Press(ByVal sender As TeamControls_V2.Button_T, ByVal intTickCount As Integer) Handles btnWindrichtungMinus.Press, btnWindrichtungPlus.Press
