@@ -59,9 +59,9 @@ Public Class frmPD_Liste
                 Next
             End If
         End With
-        ' The previous selection is restored only when the grid still has a current data row;
+        ' A row is selected only when the grid has data rows;
         ' otherwise Delete stays disabled.
-        bZeileGewaehlt = (Me.grd.Row >= Me.grd.Rows.Fixed)
+        bZeileGewaehlt = (Me.grd.Rows.Count > Me.grd.Rows.Fixed)
         If bZeileGewaehlt Then
             ' If the current diagram is not in the list, the first data row is selected instead.
             If iRowSelected = -1 Then
