@@ -161,7 +161,7 @@ Public Class frmPD_ParamEdit
 
     Private Function CutDigits(ByVal sngValue As Single, ByVal intDigits As Integer) As Single
         ' Rounds up to intDigits decimals, so CutDigits(12.34, 1) is 12.4.
-        Return Math.Ceiling(sngValue * (10 ^ intDigits)) / (10 ^ intDigits)
+        Return Math.Ceiling(CDec(sngValue) * CDec(10 ^ intDigits)) / CDec(10 ^ intDigits)
     End Function
 
     Private Function CheckWind() As Boolean
