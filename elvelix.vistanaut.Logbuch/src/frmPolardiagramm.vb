@@ -143,7 +143,7 @@ Public Class frmPolardiagramm
         If BelneNix.Msg_DK.Message(My.Resources.PDPkt_Delete_Hinweis.Replace("%i", oPolardiagramm.Parameter(intS).sngV_Wind.ToString), MessageBoxButtons.YesNo, MessageBoxDefaultButton.Button1) <> Windows.Forms.DialogResult.Yes Then Exit Sub
         oPolardiagramm.Parameter_Delete(intS)
         FillGrid(True)
-        SetSelectID(intS - 1)
+        SetSelectID(Math.Max(intS - 1, 0))
     End Sub
 
     Private Sub btnPD_Load_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPD_Load.Click
@@ -161,8 +161,8 @@ Public Class frmPolardiagramm
             nudLWL.Value = oPolardiagramm.sngLaenge
             FillGrid(True)
             SetSelectID(0)
-            frmPL.Dispose()
         End If
+        frmPL.Dispose()
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
