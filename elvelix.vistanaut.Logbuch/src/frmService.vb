@@ -27,8 +27,8 @@ Public Class frmService
                     If oFI.Name = Config.clsDaten.LogbuchDB Then intDefault = intI
                 Next
             End If
-            ' OK is enabled only when the configured database file is among the files found.
-            btnOK.Enabled = (.Items.Count > 0) And (intDefault >= 0)
+            ' OK is enabled whenever at least one database file is found.
+            btnOK.Enabled = (.Items.Count > 0)
             ' Setting SelectedIndex raises SelectedIndexChanged, which loads the yacht data of
             ' that file.
             If intDefault >= 0 Then .SelectedIndex = intDefault
@@ -142,11 +142,11 @@ Public Class frmService
             If dr.Read Then
                 If oDb.UpdateRow("Allgemein", "", oRow, "") <= 0 Then
                     'Error
-                    Exit Sub
+                    Throw New ApplicationException("Der Datensatz in Allgemein konnte nicht geändert werden.")
                 End If
             Else
                 If Not oDb.InsertRow("Allgemein", oRow, "") Then
-                    Exit Sub
+                    Throw New ApplicationException("Der Datensatz in Allgemein konnte nicht angelegt werden.")
                 End If
             End If
 
