@@ -329,6 +329,10 @@ Public Class ucPolarDiagramm
             Next
 
         End If
+        penKurve.Dispose()
+        pen2.Dispose()
+        penSelect.Dispose()
+        pen2Select.Dispose()
         Me.Redraw()
     End Sub
 
@@ -450,7 +454,7 @@ Public Class ucPolarDiagramm
                         End If
                     Next
                     'add default Select
-                    If i = oPD.intAnzahlParameter - 1 Then
+                    If blnInit AndAlso i = oPD.intAnzahlParameter - 1 Then
                         For j = 0 To 6
                             AddKurve("SelectPkt" & j, xPunkt, yPunkt)
                             FormatKurve("SelectPkt" & j, New Pen(Color.Black, intPenPointWidth))
