@@ -186,4 +186,23 @@ Public Class EngineTests
         Assert.Null(oLoader.LoadFromFile(strTg3))
     End Sub
 
+    <Fact>
+    Public Sub Kachel8Bit_OhneFarbzahl_NachtsichtPalette()
+        ' 8-Bit-Kachel 2 x 2, deren Kopf 0 Farben nennt: die Palette hat trotzdem 256 Einträge
+        Dim strBmp As String = IO.Path.Combine(strDir, "k8.bmp")
+        Using bw As New IO.BinaryWriter(IO.File.Create(strBmp))
+            bw.Write(New Byte() {66, 77}) : bw.Write(1086) : bw.Write(0) : bw.Write(1078)
+            bw.Write(40) : bw.Write(2) : bw.Write(2) : bw.Write(CShort(1)) : bw.Write(CShort(8))
+            bw.Write(0) : bw.Write(8) : bw.Write(0) : bw.Write(0) : bw.Write(0) : bw.Write(0)
+            Dim abytPalette(1023) As Byte
+            abytPalette(4) = 50 : abytPalette(5) = 100 : abytPalette(6) = 200
+            bw.Write(abytPalette)
+            bw.Write(New Byte() {1, 1, 0, 0, 1, 1, 0, 0})
+        End Using
+        Dim colNacht As Color = cTGFLoader.Color_Nachsicht(Color.FromArgb(200, 100, 50))
+        Using img As Bitmap = CType(New cTGFLoader().LoadFromFile(strBmp, blnNachtsichtmodus:=True), Bitmap)
+            Assert.Equal(colNacht.ToArgb() And &HFFFFFF, img.GetPixel(0, 0).ToArgb() And &HFFFFFF)
+        End Using
+    End Sub
+
 End Class
