@@ -29,8 +29,8 @@ Partial Public Class frmLogBuch
 
                 With grdNautik
                     ' Cutting back to the fixed rows drops the previous day's entries. If no
-                    ' reader comes back, the grid stays empty and the edit and delete buttons keep
-                    ' their previous state.
+                    ' reader comes back, the grid stays empty and the edit and delete buttons are
+                    ' disabled.
                     .Rows.Count = .Rows.Fixed
                     If drNautik IsNot Nothing Then
                         intCount = .Rows.Fixed
@@ -73,6 +73,9 @@ Partial Public Class frmLogBuch
                         blnRowCount = (.Rows.Count <> .Rows.Fixed)
                         btnDeleteNautik.Enabled = blnRowCount
                         btnEditNautik.Enabled = blnRowCount
+                    Else
+                        btnDeleteNautik.Enabled = False
+                        btnEditNautik.Enabled = False
                     End If
                 End With
             Catch ex As Exception
