@@ -144,9 +144,10 @@ Public Class frmLogWetter
 
                 ' -1 means a new entry, as set by the constructor's default.
                 If Me.intID = -1 Then
-                    If Not .InsertRow("Wetter", rowData, "") Then
+                    If Not .InsertRow("Wetter", rowData, strSQL) Then
                         ' Exit Sub inside Try still runs the Finally block, so the connection is
                         ' closed and the dialog stays open.
+                        MessageBox.Show(strSQL)
                         Exit Sub
                     End If
                 Else
@@ -154,6 +155,7 @@ Public Class frmLogWetter
                     strSQL = ""
 
                     If .UpdateRow("Wetter", " ID =" & Me.intID.ToString, rowData, strSQL) <= 0 Then
+                        MessageBox.Show(strSQL)
                         Exit Sub
                     End If
 
