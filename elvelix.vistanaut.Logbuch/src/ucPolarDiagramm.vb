@@ -484,6 +484,8 @@ Public Class ucPolarDiagramm
         sngMax += 1
         SetYRange(-1 * sngMax, sngMax)
         SetXRange(0, sngMax)
+        penKurve.Dispose()
+        pen2.Dispose()
         Redraw()
 
     End Sub
