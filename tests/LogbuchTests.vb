@@ -61,6 +61,9 @@ Public Class LogbuchTests
             Ctl(frm, "txtBemerkung").Text = "Regen"
             Klick(frm, "btnSave")
         End Using
+        Dim r As New clsDatabase.clsRow
+        r.SetFields("Datum", "Kommentar") : r.SetValues(clsLogBuch.DatumAuswahl(TeamTools.UTCToDatesetting(Date.UtcNow, 1)), "Ölwechsel")
+        Databases.dbLogbuch.InsertRow("Technik", r)
         Using frm As New frmLogBuch(oLog)
             frm.Show()
             Dim grd As C1FlexGrid = CType(Ctl(frm, "grdNautik"), C1FlexGrid)
@@ -69,6 +72,10 @@ Public Class LogbuchTests
             Assert.StartsWith("N 54°30", CStr(grd(1, 2)))
             grd = CType(Ctl(frm, "grdWetter"), C1FlexGrid)
             Assert.Equal("Regen", grd(grd.Rows.Count - 1, 10))
+            Assert.Equal("Ölwechsel", Ctl(frm, "txtTechnikKommentar").Text)
+            ' ein Tag ohne Technik-Eintrag
+            CType(Ctl(frm, "DateEdit_Datum"), BelneNix.DateEdit_DK).Value = Date.Today.AddDays(-2)
+            Assert.Equal("", Ctl(frm, "txtTechnikKommentar").Text)
         End Using
         Assert.Empty(lstFehler)
     End Sub
@@ -80,9 +87,12 @@ Public Class LogbuchTests
         oLog.Speichern = True
         Assert.False(Pos(54.0003))   ' 33 m
         Assert.True(Pos(54.0006))    ' 67 m
+        ' Fix verloren: die Endzeile nimmt den letzten aufgezeichneten Punkt
+        oLog.SetNavData(Date.UtcNow, 0, 0, "V", 0, 0, 0, 0, 0, 0, 0, 0)
         oLog.Speichern = False
-        Dim t As DataTable = Databases.dbLogbuch.GetDataset("SELECT TrackKennung FROM GPRMC ORDER BY ID").Tables(0)
+        Dim t As DataTable = Databases.dbLogbuch.GetDataset("SELECT TrackKennung, Breite FROM GPRMC ORDER BY ID").Tables(0)
         Assert.Equal({1, 0, -1}, t.Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))))
+        Assert.Equal(t.Rows(1)(1), t.Rows(2)(1))
         Assert.Empty(lstFehler)
     End Sub
 
@@ -163,14 +173,20 @@ Public Class LogbuchTests
         oLog.Speichern = True
         oLog.SetNavData(datTag.AddHours(12), 54.1, 10.0, "A", 0, 6, 0, 0, 0, 0, 0, 0)
         oLog.Speichern = False
+        ' zweite Fahrt ab 14:00, noch ohne Endzeile
+        oLog.SetNavData(datTag.AddHours(14), 54.1, 10.0, "A", 0, 6, 0, 0, 0, 0, 0, 0)
+        oLog.Speichern = True
+        oLog.SetNavData(datTag.AddHours(16), 54.2, 10.0, "A", 0, 6, 0, 0, 0, 0, 0, 0)
         Using frm As New frmFilmStarten(oLog, TeamTools.UTCToDatesetting(datTag.AddHours(18), 1))
             frm.Show()
             Dim pan As Control = Ctl(frm, "panFilm")
             Using bmp As New Bitmap(pan.Width, pan.Height)
                 pan.DrawToBitmap(bmp, New Rectangle(0, 0, bmp.Width, bmp.Height))
-                Dim lokal As Date = TeamTools.UTCToDatesetting(datTag.AddHours(9), 1)
-                Dim x As Integer = CInt(lokal.TimeOfDay.TotalSeconds * pan.Width / 86400)
-                Assert.Equal(Color.ForestGreen.ToArgb, bmp.GetPixel(x, pan.Height \ 2).ToArgb)
+                For Each intStunde As Integer In {9, 15}
+                    Dim lokal As Date = TeamTools.UTCToDatesetting(datTag.AddHours(intStunde), 1)
+                    Dim x As Integer = CInt(lokal.TimeOfDay.TotalSeconds * pan.Width / 86400)
+                    Assert.Equal(Color.ForestGreen.ToArgb, bmp.GetPixel(x, pan.Height \ 2).ToArgb)
+                Next
             End Using
         End Using
         Assert.Empty(lstFehler)
