@@ -62,6 +62,9 @@ Public Class GpsTests
             Assert.Equal("EVER DIADEM", .strSchiffsname) : Assert.Equal("3FOF8", .strRufzeichen)
             Assert.Equal("NEW YORK", .strBestimmungsort) : Assert.Equal(70, .intSchiffstyp)
         End With
+        ' zweiter Teil ohne den ersten wird nicht an die vorige Nachricht gehängt
+        conv.Convert(VDM1 & vbCrLf & VDM5.Split(CChar(vbLf))(1) & vbCrLf, True, n, strRest)
+        Assert.Equal(1, intDyn)
     End Sub
 
     <Fact>
@@ -90,6 +93,18 @@ Public Class GpsTests
         Assert.Equal(0.0, oNav.oMagnVar.Value, 3)
         conv.Convert("$GPVTG,45.0,T,42.5,M,5.0,N,9.3,K,A*2E" & vbCrLf, False, oNav, New clsGPS.clsSatState, strRest)
         Assert.Equal(2.5, oNav.oMagnVar.Value, 3)
+    End Sub
+
+    <Fact>
+    Public Sub DPT_OhneOffset_UndSatzNachDenErsten100()
+        Dim conv As New clsNMEAConverter, oNav As New clsGPS.clsNavData, strRest As String = ""
+        conv.Convert("$SDDPT,3.2*54" & vbCrLf, False, oNav, New clsGPS.clsSatState, strRest)
+        Assert.Equal(3.2, oNav.oTiefe.Value, 3)
+        ' höchstens 100 Sätze je Aufruf, der 101. bleibt im Rest
+        Dim n As Integer
+        conv.Convert(String.Concat(Enumerable.Repeat("$SDDPT,3.2*54" & vbCrLf, 100)) & "$GPGLL,4916.45,N,12311.12,W,225444,A*31" & vbCrLf, False, n, strRest)
+        Assert.Equal(100, n)
+        Assert.StartsWith("$GPGLL", strRest)
     End Sub
 
     <Fact>
