@@ -270,6 +270,20 @@ Public Class MainTests
     End Sub
 
     <Fact>
+    Public Sub Peilung_WinkelAusDemDialog_AmBezugspunkt()
+        ' btnPeilung ist in dieser Ausgabe gesperrt: der Handler des Winkelknopfs im Peilungsmenü direkt
+        Feld(Of BelneNix.ButtonMenu_DK)("btnKarteZentr").Checked = False
+        Engine.setReferencePos_KeepChart(New cGeoPos(10.03!, 54.02!))
+        ImDialog("frmRWK", "btnOK", Sub(f)
+                                        Ctl(Of NumericUpDown)(f, "nudRWK").Value = 120
+                                        Klick(f, "btnOK")
+                                    End Sub)
+        Rufe(frm, "btnPeilungWinkel_Click", Nothing, EventArgs.Empty)
+        Assert.Equal(120.0!, Engine.Peilung.RWK, 3)
+        Assert.Equal(10.03, Engine.Peilung.Position.x, 3) : Assert.Equal(54.02, Engine.Peilung.Position.y, 3)
+    End Sub
+
+    <Fact>
     Public Sub Optionen_InstrumenteDistanzringeKartenobjekte()
         Druecke("btnOptionen")
         Assert.True(Feld(Of Control)("panOptionen").Visible)
