@@ -282,7 +282,7 @@ Public Class Button_T
     End Property
 
     Private _OpacityOnMouseMove As Integer
-    <Category("Team"), Description("Prozentsatz der Durchlssigkeit der Steuerelements beim Fokus"), DefaultValue(0)> _
+    <Category("Team"), Description("Prozentsatz der Durchlssigkeit der Steuerelements beim Fokus"), DefaultValue(100)> _
     Overridable Property OpacityOnMouseMove() As Integer
         Get
             Return _OpacityOnMouseMove
@@ -295,7 +295,7 @@ Public Class Button_T
     End Property
 
     Private _OpacityOnChecked As Integer
-    <Category("Team"), Description("Prozentsatz der Durchlssigkeit der Steuerelements beim Klicken"), DefaultValue(0)> _
+    <Category("Team"), Description("Prozentsatz der Durchlssigkeit der Steuerelements beim Klicken"), DefaultValue(100)> _
     Overridable Property OpacityOnChecked() As Integer
         Get
             Return _OpacityOnChecked
