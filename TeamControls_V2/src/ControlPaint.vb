@@ -214,6 +214,7 @@ Public NotInheritable Class ControlPaint
                 PathGradientBrush.SetSigmaBellShape(1, 1)
                 g.FillPath(PathGradientBrush, Path)
             End Using
+            GraphicsPath.Dispose()
         Catch ex As ApplicationException
             AppError.Message(ex, True)
         End Try
