@@ -19,6 +19,25 @@ Public Class BelneNixTests
     End Sub
 
     <Fact>
+    Public Sub MsgMessage_ZeilenMitCrLf_HoeheWieEinfacheUmbrueche()
+        ' Gemessen wird die Höhe des fertig aufgebauten Dialogs, dann wird er geschlossen
+        Dim Hoehe = Function(strMeldung As String) As Integer
+                        Dim intHoehe As Integer
+                        Dim t As New Timer With {.Interval = 50}
+                        AddHandler t.Tick, Sub()
+                                               For Each f As Form In Application.OpenForms
+                                                   Dim btn As Control() = f.Controls.Find("Button1", True)
+                                                   If btn.Length = 1 AndAlso btn(0).Visible Then t.Stop() : intHoehe = f.Height : f.Close() : Exit For
+                                               Next
+                                           End Sub
+                        t.Start()
+                        Msg_DK.Message(strMeldung)
+                        Return intHoehe
+                    End Function
+        Assert.Equal(Hoehe("Route 1" & vbCr & "Route 2" & vbCr & "Route 3"), Hoehe("Route 1" & vbCrLf & "Route 2" & vbCrLf & "Route 3"))
+    End Sub
+
+    <Fact>
     Public Sub GridDK_HaeltDatenUndCheckzellen()
         Using grd As New Grid_DK
             With grd
