@@ -68,6 +68,17 @@ Public Class BelneNixTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub PanelMenuMove_IgnoreZoomAnUndAus_BehaeltGrundbreite()
+        ' Breite 146 bei Zoom 1: IgnoreZoom an und wieder aus bringt die Tafel auf Zoom 1
+        Using pan As New PanelMenuMove_DK
+            pan.Zoom = 2
+            pan.IgnoreZoom = True
+            pan.IgnoreZoom = False
+            Assert.Equal(146, pan.Width)
+        End Using
+    End Sub
+
     Private Class Diagramm
         Inherits ucDiagrammNet_DK
         Public Function Malen() As Bitmap
