@@ -135,4 +135,23 @@ Public Class BelneNixTests
         Assert.True(strPDF.Contains("/Count 2"))
     End Sub
 
+    <Fact>
+    Public Sub PDFTabelle_ZweiterDruckAmSeitenende_NeueSeite()
+        ' 39 Zeilen füllen die Querseite bis knapp an den unteren Rand: die zweite
+        ' Tabelle mit Titelzeile muss auf einer neuen Seite beginnen, nicht in der Fußzeile
+        Dim strDatei As String = IO.Path.Combine(IO.Path.GetTempPath, "bn_logbuch.pdf")
+        Dim doc As New PDFTableDokument(strDatei, PDFDokument.enumPaperOrientation.Landscape, PDFDokument.enumPaperSize.A4, 2, "Logbuch", "Test")
+        For Each intZeilen As Integer In {39, 1}
+            doc.NewTable(2)
+            doc.Table.ColTitle(0) = "Zeit" : doc.Table.ColTitle(1) = "Ereignis"
+            doc.Table.ColWidth(0) = 30 : doc.Table.ColWidth(1) = 100
+            For i As Integer = 0 To intZeilen - 1
+                doc.Table.AddRow()
+                doc.Table.ItemValue(i, 0) = CStr(i) : doc.Table.ItemValue(i, 1) = "Eintrag " & i
+            Next
+            Assert.True(doc.Print(intZeilen = 1))
+        Next
+        Assert.True(IO.File.ReadAllText(strDatei).Contains("/Count 2"))
+    End Sub
+
 End Class
