@@ -455,8 +455,12 @@ Public Class cTGFLoader
             Dim oFS As New FileStream(strFilename, FileMode.Open, FileAccess.Read)
             Dim oBR As New BinaryReader(oFS)
 
-            Dim intType As Short = oBR.ReadInt16()
-            oBR.Close()
+            Dim intType As Short
+            Try
+                intType = oBR.ReadInt16()
+            Finally
+                oBR.Close()
+            End Try
             oBR = Nothing
 
             Select Case intType
@@ -539,13 +543,16 @@ Public Class cTGFLoader
             ElseIf intTF = 4 Then
                 Dim fs As New System.IO.FileStream(strFilename, IO.FileMode.Open, IO.FileAccess.Read)
 
-                oBmp.ReadFileHeaderFromStream(fs)
-                oBmp.ReadTGF4InfoFromStream(fs)
-                oBmp.bfType = cBitmap.BFTYPE_BMP   'Force BMP
+                Try
+                    oBmp.ReadFileHeaderFromStream(fs)
+                    oBmp.ReadTGF4InfoFromStream(fs)
+                    oBmp.bfType = cBitmap.BFTYPE_BMP   'Force BMP
 
-                oBmp.ReadPaletteFromStream(fs, blnNachtsichtmodus)
-                oBmp.ReadDataFromStream(fs)
-                fs.Close()
+                    oBmp.ReadPaletteFromStream(fs, blnNachtsichtmodus)
+                    oBmp.ReadDataFromStream(fs)
+                Finally
+                    fs.Close()
+                End Try
 
                 Dim mstr_BMP As New System.IO.MemoryStream(oBmp.TotalBytes)
                 oBmp.WriteToStream(mstr_BMP)
@@ -572,13 +579,16 @@ Public Class cTGFLoader
             ElseIf intTF = 3 Then
                 Dim fs As New System.IO.FileStream(strFilename, IO.FileMode.Open, IO.FileAccess.Read)
 
-                oBmp.ReadFileHeaderFromStream(fs)
-                oBmp.ReadTGF3InfoFromStream(fs)
-                oBmp.bfType = cBitmap.BFTYPE_BMP   'Force BMP
+                Try
+                    oBmp.ReadFileHeaderFromStream(fs)
+                    oBmp.ReadTGF3InfoFromStream(fs)
+                    oBmp.bfType = cBitmap.BFTYPE_BMP   'Force BMP
 
-                oBmp.ReadPaletteFromStream(fs, blnNachtsichtmodus)
-                oBmp.ReadDataFromStream(fs)
-                fs.Close()
+                    oBmp.ReadPaletteFromStream(fs, blnNachtsichtmodus)
+                    oBmp.ReadDataFromStream(fs)
+                Finally
+                    fs.Close()
+                End Try
 
                 Dim mstr_BMP As New System.IO.MemoryStream(oBmp.TotalBytes)
                 oBmp.WriteToStream(mstr_BMP)
@@ -593,7 +603,9 @@ Public Class cTGFLoader
                     If intWidth < intSizePixel Then intWidth = intSizePixel
                     If intHeight < intSizePixel Then intHeight = intSizePixel
                 End If
-                texTemp = System.Drawing.Image.FromStream(mstr_BMP)
+                Using imgTmp As System.Drawing.Image = System.Drawing.Image.FromStream(mstr_BMP)
+                    texTemp = New System.Drawing.Bitmap(imgTmp)
+                End Using
                 mstr_BMP.Close()
                 mstr_BMP.Dispose()
                 oBmp.ResetData()
