@@ -205,4 +205,15 @@ Public Class EngineTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Route_EinWegpunkt_GiltErstBeimPassierenAlsErreicht()
+        Dim oEngine As cEngine = NeueEngine()
+        ' Kurs Ost, 0,1 sm nördlich am einzigen Wegpunkt vorbei
+        oEngine.Route.Add(New cGeoPos(10.1, 54))
+        oEngine.Route.AnsteuernWegpunkt(New cGeoPos(10.0, 54.0017)) = 0
+        Assert.False(oEngine.Route.CheckPoint(New cGeoPos(10.05, 54.0017)))
+        Assert.True(oEngine.Route.CheckPoint(New cGeoPos(10.104, 54.0017)))
+        Assert.Empty(lstFehler)
+    End Sub
+
 End Class
