@@ -760,8 +760,9 @@ Public Class TeamTools
         g.DrawImageUnscaled(source, 0, 0)
         g.Dispose()
 
+        Dim bmd As System.Drawing.Imaging.BitmapData = Nothing
         Try
-            Dim bmd As System.Drawing.Imaging.BitmapData = target.LockBits(New Rectangle(0, 0, target.Width, target.Height), System.Drawing.Imaging.ImageLockMode.ReadWrite, target.PixelFormat)
+            bmd = target.LockBits(New Rectangle(0, 0, target.Width, target.Height), System.Drawing.Imaging.ImageLockMode.ReadWrite, target.PixelFormat)
             Dim p(target.Width * target.Height * 4 - 1) As Byte
 
             Runtime.InteropServices.Marshal.Copy(bmd.Scan0, p, 0, p.Length)
@@ -783,6 +784,8 @@ Public Class TeamTools
             Return (target)
 
         Catch ex As Exception
+            If bmd IsNot Nothing Then target.UnlockBits(bmd)
+            target.Dispose()
             MsgBox(ex.ToString)
             Return (Nothing)
         End Try
