@@ -36,6 +36,17 @@ Public Class KernelTests
         Assert.True(sp.Interpolation_Y2X(x, y))
         Assert.Equal(61, y.Length)
         Assert.Equal(2.0, x(40), 9) : Assert.Equal(1.5, x(30), 6)
+        ' Polardiagramm mit 0 kn beim ersten Winkel: wiederholter Punkt (0, 0), Kurve ohne NaN
+        sp = New clsSpline(New Double() {0, 0, 3, 0}, New Double() {0, 0, 4, -5})
+        Assert.True(sp.Interpolation_Y2X(x, y))
+        Assert.Equal(0.0, x(10), 9)
+    End Sub
+
+    <Fact>
+    Public Sub Farbe_RotBleibtBeimAbdunkelnRot()
+        ' Punktfarbe im Polardiagramm: Farbton 0 darf nicht zu 360 (Magenta) werden
+        Dim col As Color = TeamTools.Color_Abdunkeln(TeamTools.Color_SaettigungPlus(Color.IndianRed, 20), 50)
+        Assert.Equal(Color.FromArgb(155, 58, 58).ToArgb(), col.ToArgb())
     End Sub
 
     <Fact>
