@@ -79,6 +79,17 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
+    Public Sub Anweisung_NachFehlerBleibtDieNaechsteGespeichert()
+        Dim db As New clsDatabase(Datei("WPundRouten.mdb"))
+        Assert.True(db.ExecuteCommand("INSERT INTO Routen (ID, Bezeichnung) VALUES (1, 'R1')"))
+        ' doppelter Schlüssel: die Transaktion wird zurückgenommen, die nächste Anweisung bleibt gespeichert
+        Assert.False(db.ExecuteCommand("INSERT INTO Routen (ID, Bezeichnung) VALUES (1, 'R2')"))
+        Assert.True(db.ExecuteCommand("INSERT INTO Routen (ID, Bezeichnung) VALUES (2, 'R2')"))
+        Assert.Equal(2, CInt(Wert(db, "SELECT Count(*) FROM Routen")))
+        Assert.Single(lstFehler)
+    End Sub
+
+    <Fact>
     Public Sub GespeicherteAbfrage_FiltertNachDatumauswahl()
         Dim db As New clsDatabase(Datei("Log_Standard.mdb"))
         For Each strTag As String In {"01052024", "02052024", "01052024"}
