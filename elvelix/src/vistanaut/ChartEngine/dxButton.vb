@@ -164,6 +164,20 @@ Partial Public Class dxButton
 
     End Function
 
+    Private Sub Detach_Engine()
+        If oEngine Is Nothing Then Exit Sub
+        RemoveHandler oEngine.dxCore.dxRender, AddressOf Me.On_Render
+        RemoveHandler oEngine.ctlViewport.MouseMove, AddressOf Me.Ctl_MouseMove
+        RemoveHandler oEngine.ctlViewport.MouseClick, AddressOf Me.Ctl_MouseClick
+        RemoveHandler oEngine.ctlViewport.MouseDown, AddressOf Me.Ctl_MouseDown
+        RemoveHandler oEngine.ctlViewport.MouseUp, AddressOf Me.Ctl_MouseUp
+    End Sub
+
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then Detach_Engine()
+        MyBase.Dispose(disposing)
+    End Sub
+
     ''' <summary>
     ''' Subscribes to the engine's render event and the viewport mouse events; all mouse coordinates
     ''' arrive in viewport client space.
@@ -773,7 +787,7 @@ Partial Public Class dxButton
     <System.ComponentModel.Browsable(False)> _
     Public WriteOnly Property Engine() As cEngine
         Set(ByVal Value As cEngine)
-
+            Detach_Engine()
             oEngine = Value
             If oEngine Is Nothing = False Then
                 If TypeOf Me Is dxButton Then
