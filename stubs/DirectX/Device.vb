@@ -62,12 +62,6 @@ Namespace Microsoft.DirectX.Direct3D
         Directional = 3
     End Enum
 
-    Public Enum ResultCode
-        Success = 0
-        DeviceLost = -2005530520
-        DeviceNotReset = -2005530519
-    End Enum
-
     Public Enum PrimitiveType
         PointList = 1
         LineList = 2
@@ -218,11 +212,6 @@ Namespace Microsoft.DirectX.Direct3D
         Public Sub Present()
         End Sub
 
-        ''' <summary>Das gedachte Gerät geht nie verloren.</summary>
-        Public Function CheckCooperativeLevel(ByRef result As Integer) As Boolean
-            result = ResultCode.Success
-            Return True
-        End Function
     End Class
 
 End Namespace

@@ -789,23 +789,9 @@ Public Class cDXCore
 
     Private Sub tryRecovery()
 
-        Dim intResult As Integer = 0
-        Try
-            ' If the check throws, intResult stays 0.
-            d3dDevice.CheckCooperativeLevel(intResult)
-        Catch ex As Exception
-        End Try
-
-        Dim result As Direct3D.ResultCode = CType(intResult, Direct3D.ResultCode)
         ' A lost device, one waiting for reset and any other error all get the full rebuild
         ' through setDeviceReset.
-        If (result = ResultCode.DeviceLost) Then
-            setDeviceReset()
-        ElseIf (result = ResultCode.DeviceNotReset) Then
-            setDeviceReset()
-        Else
-            setDeviceReset()
-        End If
+        setDeviceReset()
 
     End Sub
 
