@@ -53,15 +53,11 @@ Public Class cAlarmZone_List
   Public WriteOnly Property Aktiv() As Boolean
     Set(ByVal Value As Boolean)
       If blnAktiv <> Value Then
-        ' The refresh runs while blnAktiv is still True; if the flag were set first, On_MapChanged
-        ' would return at once. Switching on sets the flag first and then refreshes, so zones match
-        ' the current map.
-        If blnAktiv Then
-          On_MapChanged(Nothing)
-        Else
-          blnAktiv = Value
-          On_MapChanged(Nothing)
-        End If
+        ' The refresh runs only while blnAktiv is True, else On_MapChanged returns at once.
+        ' Switching off refreshes before the flag is cleared, switching on after it is set, so
+        ' zones match the current map.
+        If Not blnAktiv Then blnAktiv = Value
+        On_MapChanged(Nothing)
         Me.oEngine.setUpdateFlag()
       End If
       blnAktiv = Value
