@@ -116,6 +116,25 @@ Public Class EngineTests
     End Sub
 
     <Fact>
+    Public Sub Alarmzone_KlickAufStartpunkt_SchliesstUngespeichert()
+        Dim oEngine As cEngine = NeueEngine()
+        KachelAnlegen()
+        Assert.True(oEngine.setReferencePos(New cGeoPos(10.05, 54.05), "T1.BMP"))
+        oEngine.Alarmzonen.EditIndex = oEngine.Alarmzonen.AddNew()
+        Dim oZone As cAlarmZone = oEngine.Alarmzonen.AlarmZoneEdit
+        For Each p In {New cGeoPos(10.02, 54.02), New cGeoPos(10.08, 54.04), New cGeoPos(10.04, 54.08)}
+            oZone.Add(p)
+        Next
+        oZone.Saved = True
+        ' Klick auf den Startpunkt schließt die Zone: ungespeichert, Umriss mit Schlusslinie
+        oZone.Add(New cGeoPos(10.02, 54.02))
+        Assert.True(oZone.Closed)
+        Assert.False(oZone.Saved)
+        Dim oPolygon As cPolygon_3D = CType(GetType(cAlarmZone).GetField("oPolygon", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(oZone), cPolygon_3D)
+        Assert.Equal(3, oPolygon.NoPoints)
+    End Sub
+
+    <Fact>
     Public Sub Kacheln256_NachbarkachelWirdMitGeladen()
         Dim oEngine As cEngine = NeueEngine()
         KachelAnlegen() : KachelAnlegen("T2", 10.1)

@@ -366,7 +366,7 @@ Namespace vistanaut.ChartEngine
           If intIndex = 0 And intAlsIndexNr = -1 Then
             If Me.intAnzahlPunkte > 2 Then
               blnAktiv = False
-              blnClosed = True
+              Me.Closed = True
             End If
             blnEnthalten = True '20.09.2010; Mausklick auf Startpunkt bei geschlosser Hからchigkeitszone: Neuen Punkt nicht zulassen
           Else
