@@ -112,9 +112,9 @@ Namespace vistanaut.ChartEngine
           txWind(9) = getSymbolTexture(My.Resources.Wind_42) 'Geschwindigkeit: 09-10 (>= 42-47kt)
           txWind(10) = getSymbolTexture(My.Resources.Wind_47) 'Geschwindigkeit: 10-11 (>= 48-51kt)
           txWind(11) = getSymbolTexture(My.Resources.Wind_52) 'Geschwindigkeit: 11-12 (>= 52-56kt)
-          txWind(12) = getSymbolTexture(My.Resources.Wind_52) 'Geschwindigkeit: 12-13 (>= 57-61kt)
-          txWind(13) = getSymbolTexture(My.Resources.Wind_57) 'Geschwindigkeit: 13-14 (>= 62-71kt)
-          txWind(14) = getSymbolTexture(My.Resources.Wind_62) 'Geschwindigkeit: 14-15 (>= 72-76kt)
+          txWind(12) = getSymbolTexture(My.Resources.Wind_57) 'Geschwindigkeit: 12-13 (>= 57-61kt)
+          txWind(13) = getSymbolTexture(My.Resources.Wind_62) 'Geschwindigkeit: 13-14 (>= 62-66kt)
+          txWind(14) = getSymbolTexture(My.Resources.Wind_67) 'Geschwindigkeit: 14-15 (>= 67-71kt)
           txWind(15) = getSymbolTexture(My.Resources.Wind_72) 'Geschwindigkeit: 15-16 (>= 77-80kt)
           txWind(16) = getSymbolTexture(My.Resources.Wind_77) 'Geschwindigkeit: 16-17 (>= 81-86kt)
         End If
