@@ -130,6 +130,10 @@ Public Class OptTests
         Assert.True(oWetter.Calc(udt, New cGeoPos(11, 55), New Date(2024, 5, 1), sngV, sngRWK))
         Assert.Equal(5 * 3600 / 1852.0, sngV, 3)
         Assert.Equal(270, sngRWK, 3)
+        ' Anzeige: auf dem Gitterpunkt 11°E / 55°N (5. Wert) gilt sein eigener Druck
+        oWetter.Aktiv = True
+        Assert.True(oWetter.Load(New cGeoPos(10, 56), New cGeoPos(12, 54), oWetter.Time(0)))
+        Assert.Equal(1000.08, oWetter.Calc(New cGeoPos(11, 55)).oPressure.sngValue, 2)
     End Sub
 
     <Fact>

@@ -510,7 +510,7 @@ Public Class cWetter
         sngSum = 0
 
         For i = 0 To aoGRIB_Pnt.GetUpperBound(0)
-            sngSum += aoGRIB_Pnt(i).Position.Distanz_Sm(oPnt.Position)
+            sngSum += 1.0F / Math.Max(aoGRIB_Pnt(i).Position.Distanz_Sm(oPnt.Position), 0.000001F)
         Next
 
         If blnFlowFile Then
@@ -529,9 +529,10 @@ Public Class cWetter
 
         For i = 0 To aoGRIB_Pnt.GetUpperBound(0)
             sngDist = aoGRIB_Pnt(i).Position.Distanz_Sm(oPnt.Position)
-            ' Same weighting as the route version: distance over the sum of distances. A point at
-            ' 3 of a total 6 nautical miles contributes half its value.
-            sngSumDist = sngDist / sngSum
+            ' Inverse distance over the sum of the inverse distances, so a nearer point counts
+            ' more. The floor of 0.000001 sm keeps a grid point's own distance of 0 from dividing by
+            ' zero and gives that point practically its own value.
+            sngSumDist = 1.0F / Math.Max(sngDist, 0.000001F) / sngSum
             If blnFlowFile Then
                 CalcPointValue(oPnt.oFlow0, aoGRIB_Pnt(i).oFlow0.sngValue _
                     * sngSumDist, aoGRIB_Pnt(i).oFlow0.blnExist)
