@@ -198,6 +198,24 @@ Public Class DialogTestsA
     End Sub
 
     <Fact>
+    Public Sub Routen_UmkehrenUndAbbrechen_RouteBleibtWieSie()
+        Route("Belt", 10.5, 54.2, 11, 54.6).SaveDB(False)
+        Route("", 10, 54, 10.2, 54.1, 10.4, 54.2).CopyTo(oEngine.Route)
+        For i As Integer = 0 To 2 : oEngine.Route.Wegpunkt(i).Name = "P" & i : Next
+        ' Laden: die Box dreht nur die gespeicherten Routen, Speichern: Namen bleiben bei ihren Punkten
+        For Each enTyp In {frmRouten.enumTyp.enLoad, frmRouten.enumTyp.enSave}
+            Dialog(Of frmRouten)(Sub() Call New frmRouten(enTyp, oEngine.Route, Nothing, oEngine, Nothing).ShowDialog(),
+                Sub(f)
+                    Ctl(Of CheckBox)(f, "chkInverse").Checked = True
+                    Klick(f, "btnCancel")
+                End Sub)
+            Assert.Equal(10, oEngine.Route.Wegpunkt(0).Position.x, 4)
+            Assert.Equal("P0", oEngine.Route.Wegpunkt(0).Name)
+        Next
+        Assert.Empty(lstFehler)
+    End Sub
+
+    <Fact>
     Public Sub Routen_InfoSchenkelUndZumGPS()
         ' Nord 30 sm, dann Ost: Kursänderung 90° nach Steuerbord
         Route("Info", 10, 54, 10, 54.5, 10.5, 54.5).CopyTo(oEngine.Route)

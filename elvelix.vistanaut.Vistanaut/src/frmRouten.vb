@@ -583,16 +583,16 @@ Public Class frmRouten
         End If
     End Sub
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
-        ' In save mode each toggle of chkInverse has already reversed oRoute, so reversing once
-        ' more while it is checked gives the caller the original direction. In info mode the
-        ' reversal is kept.
-        If chkInverse.Checked And udtTyp <> enumTyp.enInfo Then
-            oRoute.Inverse()
-        End If
         ' Edited waypoint names are written back even on cancel, except in load mode, where oRoute
         ' is not the route shown in the grid.
         If udtTyp <> enumTyp.enLoad Then
             SaveWPNamen()
+        End If
+        ' In save mode each toggle of chkInverse has already reversed oRoute, so reversing once
+        ' more while it is checked gives the caller the original direction. In info mode the
+        ' reversal is kept; in load mode the box reversed only the saved routes.
+        If chkInverse.Checked And udtTyp = enumTyp.enSave Then
+            oRoute.Inverse()
         End If
         Me.DialogResult = Windows.Forms.DialogResult.Cancel
     End Sub
