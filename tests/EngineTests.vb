@@ -135,6 +135,16 @@ Public Class EngineTests
     End Sub
 
     <Fact>
+    Public Sub Schiff2D_ZeigtNachDemZeichnenSeinBild()
+        Dim oEngine As cEngine = NeueEngine()
+        Dim oSchiff As New cSchiff_2D(oEngine)
+        oEngine.doUpdateImmediate()
+        Dim BF As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Dim oSymbol As Object = GetType(cSchiff_2D).GetField("oSymbol", BF).GetValue(oSchiff)
+        Assert.NotNull(GetType(cRectSymbol).GetField("img", BF).GetValue(oSymbol))
+    End Sub
+
+    <Fact>
     Public Sub Kacheln256_NachbarkachelWirdMitGeladen()
         Dim oEngine As cEngine = NeueEngine()
         KachelAnlegen() : KachelAnlegen("T2", 10.1)

@@ -169,6 +169,11 @@ Namespace vistanaut.ChartEngine
             If intEbene <> cintEbene Then Exit Sub
 
             If blnAktiv Then
+                ' Das Bild zum Schiffstyp wird beim ersten Zeichnen in das Symbol geladen.
+                If enLoadedSchifftyp <> enSchifftyp Then
+                    oSymbol.PictureSymbol(System.Drawing.Imaging.ImageFormat.Png) = If(enSchifftyp = enumSchifftyp.motor, imgSchiff_m, imgSchiff_s)
+                    enLoadedSchifftyp = enSchifftyp
+                End If
                 oSymbol.Draw()
             End If
         End Sub
