@@ -95,9 +95,9 @@ Public Class OptTests
     Private Shared Function GribDatei() As String
         Dim strFile As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".grb")
         Dim lst As New List(Of Byte)
-        ' Druck: 100000 Pa + 2 * Index; Wind Ost 5 m/s, Nord 0 (ohne Bits: alle gleich dem Referenzwert)
+        ' Druck: 100000 Pa + 2 * Index; Wind Ost 5 m/s + 2 * Index, Nord 0 (ohne Bits: alle gleich dem Referenzwert)
         lst.AddRange(Meldung(2, {&H45, &H18, &H6A, 0}, 8, {0, 1, 2, 3, 4, 5, 6, 7, 8}))
-        lst.AddRange(Meldung(33, {&H41, &H50, 0, 0}, 0, {}))
+        lst.AddRange(Meldung(33, {&H41, &H50, 0, 0}, 8, {0, 1, 2, 3, 4, 5, 6, 7, 8}))
         lst.AddRange(Meldung(34, {0, 0, 0, 0}, 0, {}))
         IO.File.WriteAllBytes(strFile, lst.ToArray)
         Return strFile
@@ -128,7 +128,8 @@ Public Class OptTests
         Dim sngV, sngRWK As Single
         Assert.True(oWetter.LoadRoutenOptDaten(New cGeoPos(10, 56), New cGeoPos(12, 54), udt))
         Assert.True(oWetter.Calc(udt, New cGeoPos(11, 55), New Date(2024, 5, 1), sngV, sngRWK))
-        Assert.Equal(5 * 3600 / 1852.0, sngV, 3)
+        ' auf dem Gitterpunkt 11°E / 55°N (5. Wert) gilt sein eigener Wind: 13 m/s
+        Assert.Equal(13 * 3600 / 1852.0, sngV, 3)
         Assert.Equal(270, sngRWK, 3)
         ' Anzeige: auf dem Gitterpunkt 11°E / 55°N (5. Wert) gilt sein eigener Druck
         oWetter.Aktiv = True

@@ -398,7 +398,7 @@ Public Class cWetter
         sngDist = 0
 
         For i = 0 To aoGRIB_Pnt.GetUpperBound(0)
-            sngSum += aoGRIB_Pnt(i).Position.Distanz_Sm(oPos)
+            sngSum += 1.0F / Math.Max(aoGRIB_Pnt(i).Position.Distanz_Sm(oPos), 0.000001F)
         Next
 
         CalcPointValue(udtValue0, 0.0F, True, True)
@@ -406,11 +406,11 @@ Public Class cWetter
 
         For i = 0 To aoGRIB_Pnt.GetUpperBound(0)
             sngDist = aoGRIB_Pnt(i).Position.Distanz_Sm(oPos)
-            ' Each point is weighted by its own distance divided by the sum of all four distances,
-            ' so the weights add up to 1 and a farther point counts more. Example: distances 1, 1,
-            ' 1 and 3 give a sum of 6 and weights 1/6, 1/6, 1/6 and 1/2. If all four distances are
-            ' 0, Single division gives NaN weights.
-            sngSumDist = sngDist / sngSum
+            ' Each point is weighted by its inverse distance divided by the sum of all four inverse
+            ' distances, so the weights add up to 1 and a nearer point counts more. Example:
+            ' distances 1, 1, 1 and 3 give weights 3/10, 3/10, 3/10 and 1/10. The floor of 0.000001
+            ' sm keeps a distance of 0 on a grid point from dividing by zero.
+            sngSumDist = 1.0F / Math.Max(sngDist, 0.000001F) / sngSum
             If blnFlowFile Then
                 CalcPointValue(udtValue0, aoGRIB_Pnt(i).oFlow0.sngValue _
                     * sngSumDist, aoGRIB_Pnt(i).oFlow0.blnExist)
