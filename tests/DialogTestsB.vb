@@ -282,9 +282,26 @@ Public Class DialogTestsB
             ' nicht Dispose: die Timer des Kurspiloten fragen den Port weiter ab
             gps.NavDatasource = clsGPS.enumGPSDatasource.enNo
         End Try
-        Using ucW As New ucWindlupe
+        Using ucW As New ucWindlupe With {.Size = New Size(250, 390)}
+            ' Nadel nach Nordost: Punkt (158, 58) auf halber Länge; Neuzeichnen über panBild.Invalidated
+            Dim Nadel As Func(Of Boolean) = Function()
+                                                Using bmp As New Bitmap(250, 390), g As Graphics = Graphics.FromImage(bmp)
+                                                    GetType(ucWindlupe).GetMethod("pan_Paint", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(ucW, {Nothing, New PaintEventArgs(g, New Rectangle(0, 0, 250, 390))})
+                                                    Return bmp.GetPixel(158, 58).A <> 0
+                                                End Using
+                                            End Function
+            Dim intNeu As Integer
+            ucW.CreateControl()
+            AddHandler C(ucW, "panBild").Invalidated, Sub() intNeu += 1
             ucW.NewWindData(45, 12.5, 60, 10.1, 5.5, 12.3)
             Assert.Equal(12.5.ToString("0.0"), C(ucW, "lblSWG").Text) : Assert.Equal(12.3.ToString("0.0"), C(ucW, "lblTiefe").Text)
+            Assert.True(Nadel())
+            ' ohne Daten keine Nadel, mit denselben Daten wieder eine
+            ucW.NewWindData()
+            Assert.False(Nadel())
+            intNeu = 0
+            ucW.NewWindData(45, 12.5, 60, 10.1, 5.5, 12.3)
+            Assert.True(intNeu > 0 AndAlso Nadel())
         End Using
     End Sub
 

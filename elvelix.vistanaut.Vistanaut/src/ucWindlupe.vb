@@ -8,11 +8,12 @@ Public Class ucWindlupe
     Private sngFaktor As Single = 1
 
     Public Sub NewWindData(ByVal dblneuSWR As Double, ByVal dblneuSWG As Double, ByVal dblneuWWR As Double, ByVal dblneuWWG As Double, ByVal dblneuLog As Double, ByVal dblneuTiefe As Double)
-        Dim blnRefresh As Boolean
+        ' After the no-data overload the hidden needle must be drawn again.
+        Dim blnRefresh As Boolean = Not blnValid
 
         blnValid = True
 
-        ' Only a direction change repaints the needle; the other values only update label text.
+        ' Otherwise only a direction change repaints the needle; other values only update labels.
         If dblSWR <> dblneuSWR Then
             blnRefresh = True
         End If
@@ -62,10 +63,10 @@ Public Class ucWindlupe
         Dim intRadius As Integer
 
         ' The needle length is 40% of the control width, e.g. width 250 gives 100 pixels; zero
-        ' speed draws no needle.
+        ' speed or no valid data draws no needle.
         intRadius = 0.4 * Width
 
-        If dblSWG = 0 Then
+        If dblSWG = 0 Or Not blnValid Then
             intRadius = 0
         End If
 
