@@ -302,6 +302,10 @@ Public Class DialogTestsB
             intNeu = 0
             ucW.NewWindData(45, 12.5, 60, 10.1, 5.5, 12.3)
             Assert.True(intNeu > 0 AndAlso Nadel())
+            ' Flaute bei gleicher Richtung: die Nadel verschwindet
+            intNeu = 0
+            ucW.NewWindData(45, 0, 60, 10.1, 5.5, 12.3)
+            Assert.True(intNeu > 0 AndAlso Not Nadel())
         End Using
     End Sub
 

@@ -13,8 +13,9 @@ Public Class ucWindlupe
 
         blnValid = True
 
-        ' Otherwise only a direction change repaints the needle; other values only update labels.
-        If dblSWR <> dblneuSWR Then
+        ' Otherwise only a direction change, or a speed change to or from zero, repaints the
+        ' needle; other values only update labels.
+        If dblSWR <> dblneuSWR Or (dblSWG = 0) <> (dblneuSWG = 0) Then
             blnRefresh = True
         End If
 
