@@ -72,8 +72,13 @@ Public Class HafenTests
         Databases.dbDetailPlan.InsertRow("detail1", r)
         r.SetValues("ohne.tgf", "Ohne", "N", DBNull.Value, "E", DBNull.Value, 0)
         Databases.dbDetailPlan.InsertRow("detail1", r)
+        ' Position anzeigen, aber ohne Breite
+        r.SetValues("halb.tgf", "Halb", "N", DBNull.Value, "E", 10, 1)
+        Databases.dbDetailPlan.InsertRow("detail1", r)
         Using frm As New frmDetPlan(10, 54)
             Dim grd As C1FlexGrid = CType(LogbuchTests.Ctl(frm, "grd"), C1FlexGrid)
+            grd.Row = grd.FindRow("Halb", 0, 1, False, True, False)
+            Assert.False(LogbuchTests.Ctl(frm, "btnZurKarte").Enabled)
             grd.Row = grd.FindRow("Ohne", 0, 1, False, True, False)
             LogbuchTests.Klick(frm, "btnZurKarte")
             Assert.Equal(DialogResult.None, frm.DialogResult)

@@ -367,7 +367,8 @@ Public Class frmDetPlan
 
                 End If
 
-                If BelneNix.DKTools.GridCellChecked2Boolean(.GetCellCheck(intRow, 13)) Then
+                ' A row without both degree values shows dashes, as btnZurKarte_Click refuses it.
+                If BelneNix.DKTools.GridCellChecked2Boolean(.GetCellCheck(intRow, 13)) And Convert.ToString(.Item(intRow, 12)) <> "" And Convert.ToString(.Item(intRow, 10)) <> "" Then
 
                     '-----Zusammensetzung für Länge in Dir, Grad und Min--------------------
                     strLaenge = TeamKernel.TeamTools.DoubleToNMEALaenge(CDbl(.Item(intRow, 12).ToString))
