@@ -106,6 +106,9 @@ Public Class EngineTests
         Dim pAus As cPixPos = oEngine.mapPix_Geo(New cGeoPos(10.079, 54.07))
         Assert.True(oZone.Contains(pIn.x, pIn.y))
         Assert.False(oZone.Contains(pAus.x, pAus.y))
+        ' innen nahe der Schlusslinie vom letzten zum ersten Punkt
+        Dim pLinks As cPixPos = oEngine.mapPix_Geo(New cGeoPos(10.035, 54.05))
+        Assert.True(oZone.Contains(pLinks.x, pLinks.y))
         Assert.Equal(10.08!, oZone.OR.x, 4)
         Assert.True(oZone.SaveDB())
         With Neustart().Alarmzonen

@@ -203,15 +203,15 @@ Namespace vistanaut.ChartEngine
         Dim rectD As New RectangleF(Math.Min(x, sngXMin), Math.Min(y, sngYMin), Math.Abs(x - sngXMin), Math.Abs(y - sngYMin))
         Dim gerade As New TeamKernel.Geometrie2D.Gerade2D(x, y, sngXMin, sngYMin)
 
-        'Vektoren neu dimensionieren
-        ReDim avecPunkte_rel2D(Me.intAnzahlPunkte - 1)
+        'Vektoren neu dimensionieren; eine geschlossene Zone endet wieder am ersten Punkt
+        ReDim avecPunkte_rel2D(If(blnClosed, Me.intAnzahlPunkte, Me.intAnzahlPunkte - 1))
 
         'Pixelarray zuweisen
         Dim lngI As Integer
         For lngI = 0 To avecPunkte_rel2D.GetUpperBound(0)
-          avecPunkte_rel2D(lngI).X = Me.aoPunktePix(lngI).x
+          avecPunkte_rel2D(lngI).X = Me.aoPunktePix(lngI Mod intAnzahlPunkte).x
           ' Same pixel space (map pixels) as the test line and the bounds.
-          avecPunkte_rel2D(lngI).Y = Me.aoPunktePix(lngI).y
+          avecPunkte_rel2D(lngI).Y = Me.aoPunktePix(lngI Mod intAnzahlPunkte).y
         Next 'lngI
 
         'Schnittpunkte überprüfen
