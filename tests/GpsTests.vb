@@ -86,6 +86,26 @@ Public Class GpsTests
     End Sub
 
     <Fact>
+    Public Sub Track_OhneDatum_SpieltDenHeutigenTag()
+        ComOrdner("")
+        Dim db As New TeamKernel.clsDatabase(LogbuchTests.Kopie("LogVorlage.mdb"))
+        elvelix.vistanaut.VistaCore.Databases.dbLogbuch = db
+        Dim r As New TeamKernel.clsDatabase.clsRow
+        r.SetFields("Datum", "TimeStamp_T")
+        r.SetValues(Date.Today.ToString("ddMMyyyy"), Date.Today.ToString("yyyyMMdd") & "100000")
+        db.InsertRow("GPRMC", r)
+        Dim gps As New clsGPS("-1", 4800, "-1", 4800)
+        Dim intAnzahl As Integer = -1
+        AddHandler gps.FilmStart, Sub(n) intAnzahl = n
+        Try
+            gps.NavDatasource = clsGPS.enumGPSDatasource.enTrack
+            Assert.Equal(1, intAnzahl)
+        Finally
+            gps.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub VTG_OhneMagnetischenKurs_GibtKeineMissweisung()
         Dim conv As New clsNMEAConverter, oNav As New clsGPS.clsNavData, strRest As String = ""
         conv.Convert("$GPVTG,45.0,T,,M,5.0,N,9.3,K,A*33" & vbCrLf, False, oNav, New clsGPS.clsSatState, strRest)

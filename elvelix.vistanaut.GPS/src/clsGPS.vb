@@ -234,7 +234,7 @@ Public Class clsGPS
                     If StartGPSBetrieb() = False Then enDatasource = bisherigeDatasource
                 Case enumGPSDatasource.enKoppelNav : StartKoppelNavigationBetrieb()
                 Case enumGPSDatasource.enTrack
-                    If IsNothing(datTrackDate) Then datTrackDate = Date.Today
+                    If datTrackDate = Nothing Then datTrackDate = Date.Today
                     StartTrackBetrieb(datTrackDate)
                 Case enumGPSDatasource.enNo : StartKeinBetrieb()
             End Select
