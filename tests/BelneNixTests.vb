@@ -108,6 +108,15 @@ Public Class BelneNixTests
     End Sub
 
     <Fact>
+    Public Sub Diagramm_SkalaSetzen_MeldetAblehnung()
+        ' Feiner Intervall größer als der grobe: abgelehnt mit -1
+        Using d As New Diagramm With {.Size = New Size(300, 200)}
+            d.SetXRange(0, 100)
+            Assert.Equal(-1, d.SetXScale(10, 20))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub LayoutWechsel_AendertFarbenUndNachtsicht()
         Layouts.clsLayout.SetLayout(1)
         Assert.Equal(Color.FromArgb(205, 212, 204), DKConst.BackColorForm)

@@ -846,7 +846,7 @@ Partial Public Class ucDiagrammNet_DK
         ' Text is measured with the scale factors of the last paint, so the outcome depends on the
         ' current layout.
         Dim gBild As Graphics = CreateGraphics()
-        SetXScale(gBild, vNewValueXLarge, vNewValueXSmall)
+        SetXScale = SetXScale(gBild, vNewValueXLarge, vNewValueXSmall)
         gBild.Dispose()
     End Function
     '**************************************************
