@@ -113,6 +113,8 @@ Public Class BelneNixTests
         Using d As New Diagramm With {.Size = New Size(300, 200)}
             d.SetXRange(0, 100)
             Assert.Equal(-1, d.SetXScale(10, 20))
+            d.SetYRange(0, 100)
+            Assert.Equal(-1, d.SetYScale(10, 20))
         End Using
     End Sub
 

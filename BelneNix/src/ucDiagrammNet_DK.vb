@@ -916,7 +916,7 @@ Partial Public Class ucDiagrammNet_DK
     Public Function SetYScale(ByVal dblNewValueYLarge As Double, ByVal dblNewValueYSmall As Double) As Integer
         'Y-Skalierung ändern
         Dim gBild As Graphics = CreateGraphics()
-        SetYScale(gBild, dblNewValueYLarge, dblNewValueYSmall)
+        SetYScale = SetYScale(gBild, dblNewValueYLarge, dblNewValueYSmall)
         gBild.Dispose()
     End Function
     '**************************************************
