@@ -18,6 +18,15 @@ Public Class KernelTests
     End Sub
 
     <Fact>
+    Public Sub GeradeParameterForm_LiefertRichtungUndAufpunkt()
+        ' y = 2x + 3: Richtung (1, 2), Aufpunkt auf der y-Achse (0, 3)
+        Dim p, q As Vektor2D
+        Assert.True(Gerade2D.ParameterForm(New Gerade2D(2.0, 3.0), p, q))
+        Assert.Equal(1.0, p.x, 9) : Assert.Equal(2.0, p.y, 9)
+        Assert.Equal(0.0, q.x, 9) : Assert.Equal(3.0, q.y, 9)
+    End Sub
+
+    <Fact>
     Public Sub EllipsenSektorStauchen_SeitenSchneidenSichAusserhalbInnenkreis()
         ' Viertelsektor ohne Loch: die eingerückten Seiten schneiden sich nahe der Mitte, beide Innenecken fallen darauf
         Dim es As New EllipsenSektor(New Vektor2D(0, 0), 0, 90, 100, 100, 0)

@@ -430,7 +430,7 @@ Partial Public Class Geometrie2D
         Public Shared Function Geradenrichtungsvektor(ByVal Gerade As Gerade2D) As Vektor2D
             Return New Vektor2D(-(Gerade.b), Gerade.a)
         End Function
-        Public Shared Function ParameterForm(ByVal Gerade As Gerade2D, ByVal p As Vektor2D, ByVal q As Vektor2D) As Boolean
+        Public Shared Function ParameterForm(ByVal Gerade As Gerade2D, ByRef p As Vektor2D, ByRef q As Vektor2D) As Boolean
             p = New Vektor2D(-(Gerade.b), Gerade.a)
             If Gerade.b = 0 Then
 
