@@ -117,4 +117,23 @@ Public Class KernelTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub MultipleCirleButton_GesperrterSektorWirdGesperrtGezeichnet()
+        Using b As New TeamControls_V2.MultipleCirleButton With {.Size = New Size(100, 100)}
+            Dim aNormal As Integer() = Bild(b)
+            ' Ein freigegebener Sektor sieht aus wie vorher, ein gesperrter anders
+            b.SectorEnabled(1) = True
+            Assert.Equal(aNormal, Bild(b))
+            b.SectorEnabled(1) = False
+            Assert.NotEqual(aNormal, Bild(b))
+        End Using
+    End Sub
+
+    Private Shared Function Bild(ByVal ctl As Control) As Integer()
+        Using bmp As New Bitmap(ctl.Width, ctl.Height)
+            ctl.DrawToBitmap(bmp, New Rectangle(0, 0, ctl.Width, ctl.Height))
+            Return (From x In Enumerable.Range(0, ctl.Width) From y In Enumerable.Range(0, ctl.Height) Select bmp.GetPixel(x, y).ToArgb()).ToArray()
+        End Using
+    End Function
+
 End Class

@@ -320,7 +320,7 @@ Partial Public Class MultipleCirleButton
             If Sector Is Nothing Then
                 ReDim Sector(_SectorNumber)
                 For i = 0 To _SectorNumber
-                    Sector(i) = Nothing
+                    Sector(i) = New SectorData With {.Enabled = True}
                 Next
             Else
                 UB = Sector.GetUpperBound(0)
@@ -329,7 +329,7 @@ Partial Public Class MultipleCirleButton
                 If UB < _SectorNumber Then
                     ReDim Preserve Sector(_SectorNumber)
                     For i = UB + 1 To _SectorNumber
-                        Sector(i) = Nothing
+                        Sector(i) = New SectorData With {.Enabled = True}
                     Next
                 End If
             End If
@@ -353,7 +353,8 @@ Partial Public Class MultipleCirleButton
 
     ''' <summary>
     ''' Holds per-sector settings. Color.Empty or enmBlendMode.None / enmButtonMode.None means
-    ''' "inherit the control-wide value", so a zeroed entry behaves like the control defaults.
+    ''' "inherit the control-wide value", so a new entry, zeroed but Enabled, behaves like the
+    ''' control defaults.
     ''' </summary>
     Private Structure SectorData
         Public ButtonMode As enmButtonMode
@@ -1019,7 +1020,7 @@ Partial Public Class MultipleCirleButton
 
     Private Function GetSectorState(ByVal Nr As Integer) As ControlPaint.enmButtonState
         Dim ButtonState As ControlPaint.enmButtonState
-        If SectorEnabled(Nr) = True Then
+        If SectorEnabled(Nr) = False Then
             ButtonState = ControlPaint.enmButtonState.Disabled
         Else
             ButtonState = 0
