@@ -101,7 +101,13 @@ Public Class EngineTests
         For Each p In {New cGeoPos(10.02, 54.02), New cGeoPos(10.08, 54.04), New cGeoPos(10.04, 54.08)}
             oZone.Add(p)
         Next
-        oZone.Closed = True
+        oZone.Saved = True
+        ' Klick auf den Startpunkt schließt die Zone: ungespeichert, Umriss mit Schlusslinie
+        oZone.Add(New cGeoPos(10.02, 54.02))
+        Assert.True(oZone.Closed)
+        Assert.False(oZone.Saved)
+        Dim oPolygon As cPolygon_3D = CType(GetType(cAlarmZone).GetField("oPolygon", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(oZone), cPolygon_3D)
+        Assert.Equal(3, oPolygon.NoPoints)
         Dim pIn As cPixPos = oEngine.mapPix_Geo(New cGeoPos(10.05, 54.045))
         Dim pAus As cPixPos = oEngine.mapPix_Geo(New cGeoPos(10.079, 54.07))
         Assert.True(oZone.Contains(pIn.x, pIn.y))
@@ -116,25 +122,6 @@ Public Class EngineTests
             Assert.Equal(3, .AlarmZone_ByIndex(0).AnzahlPunkte)
         End With
         Assert.Empty(lstFehler)
-    End Sub
-
-    <Fact>
-    Public Sub Alarmzone_KlickAufStartpunkt_SchliesstUngespeichert()
-        Dim oEngine As cEngine = NeueEngine()
-        KachelAnlegen()
-        Assert.True(oEngine.setReferencePos(New cGeoPos(10.05, 54.05), "T1.BMP"))
-        oEngine.Alarmzonen.EditIndex = oEngine.Alarmzonen.AddNew()
-        Dim oZone As cAlarmZone = oEngine.Alarmzonen.AlarmZoneEdit
-        For Each p In {New cGeoPos(10.02, 54.02), New cGeoPos(10.08, 54.04), New cGeoPos(10.04, 54.08)}
-            oZone.Add(p)
-        Next
-        oZone.Saved = True
-        ' Klick auf den Startpunkt schließt die Zone: ungespeichert, Umriss mit Schlusslinie
-        oZone.Add(New cGeoPos(10.02, 54.02))
-        Assert.True(oZone.Closed)
-        Assert.False(oZone.Saved)
-        Dim oPolygon As cPolygon_3D = CType(GetType(cAlarmZone).GetField("oPolygon", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(oZone), cPolygon_3D)
-        Assert.Equal(3, oPolygon.NoPoints)
     End Sub
 
     <Fact>
