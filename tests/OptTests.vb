@@ -131,10 +131,30 @@ Public Class OptTests
         ' auf dem Gitterpunkt 11°E / 55°N (5. Wert) gilt sein eigener Wind: 13 m/s
         Assert.Equal(13 * 3600 / 1852.0, sngV, 3)
         Assert.Equal(270, sngRWK, 3)
+        ' Gitter mit leerer Zelle neben dem Fundort: kein Wind, aber auch keine Fehlermeldung
+        Dim lstFehler As New List(Of String)
+        AppError.ErrorDialog = Function(ex As Exception, t As String, n As Integer, b As Boolean)
+                                   lstFehler.Add(ex.Message)
+                                   Return False
+                               End Function
+        Dim aoLuecke(2, 1) As cGRIB_Point_Light
+        aoLuecke(0, 0) = New cGRIB_Point_Light(False) With {.Position = New cGeoPos(10, 54)}
+        aoLuecke(1, 0) = New cGRIB_Point_Light(False) With {.Position = New cGeoPos(11, 54)}
+        aoLuecke(1, 1) = New cGRIB_Point_Light(False) With {.Position = New cGeoPos(11, 55)}
+        Dim udtLuecke() As cWetter.structRoutenOptDaten = {New cWetter.structRoutenOptDaten With {.aoGRIB_Points = aoLuecke, .strDatum = udt(0).strDatum}}
+        Assert.False(oWetter.Calc(udtLuecke, New cGeoPos(10.5, 54.5), New Date(2024, 5, 1), sngV, sngRWK))
+        Assert.Empty(lstFehler)
         ' Anzeige: auf dem Gitterpunkt 11°E / 55°N (5. Wert) gilt sein eigener Druck
         oWetter.Aktiv = True
+        ' Karte verschoben, bevor eine Zeit gewählt ist: es wird nichts geladen
+        CType(GetType(cEngine).GetField("Referenzkachel_ChangedEvent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(oEngine), [Delegate]).DynamicInvoke(oEngine)
         Assert.True(oWetter.Load(New cGeoPos(10, 56), New cGeoPos(12, 54), oWetter.Time(0)))
         Assert.Equal(1000.08, oWetter.Calc(New cGeoPos(11, 55)).oPressure.sngValue, 2)
+        ' Streckendaten laden, während das Gitter gezeigt wird: die Anzeigemaske bleibt
+        Assert.True(oWetter.LoadRoutenOptDaten(New cGeoPos(10, 56), New cGeoPos(12, 54), udt))
+        Assert.True(oWetter.GRIB_PointMask.oWind0.blnExist)
+        ' Strömung ohne eine einzige Zeit: keine Streckendaten
+        Assert.False(New cWetter(oEngine, True).LoadRoutenOptDaten(New cGeoPos(10, 56), New cGeoPos(12, 54), udt))
     End Sub
 
     <Fact>

@@ -230,8 +230,8 @@ Public Class cWetter
     End Function
 
     'Zweite Methode zur Berechnung der Nachbarn unter Berücksichtigung von Punktebereichen größer 1
-    'Die Punktebereiche bei dieser Methode sind meistens kleiner als 1, der Nachteil aber ist das 
-    'Abstürze auftreten, wenn diese benutzt wird.
+    'Die Punktebereiche bei dieser Methode sind meistens kleiner als 1; fehlt einer der vier Nachbarn,
+    'wird Nothing zurückgegeben.
     Public Shared Function GetGRIB_PointNachbarn(ByVal oGeoPos As cGeoPos, ByVal aoGRIB_Points(,) As cGRIB_Point_Light) As cGRIB_Point_Light()
         If aoGRIB_Points Is Nothing Then Return Nothing
         If aoGRIB_Points.GetUpperBound(0) <= 0 Or aoGRIB_Points.GetUpperBound(1) <= 0 Then Return Nothing
@@ -284,8 +284,7 @@ Public Class cWetter
             Next
 
             ' Stops after the first row that has any two adjacent non-empty points, whether or not
-            ' the position was bracketed there. Later rows are never searched. The returned
-            ' neighbours may include Nothing entries.
+            ' the position was bracketed there. Later rows are never searched.
             If blnPointExist Then Exit For
 
         Next
@@ -303,6 +302,9 @@ Public Class cWetter
         oGRIB_PntNachbarn(1) = aoGRIB_Points(i - intX, y)
         oGRIB_PntNachbarn(2) = aoGRIB_Points(i, y - intY)
         oGRIB_PntNachbarn(3) = aoGRIB_Points(i - intX, y - intY)
+        For i = 0 To 3
+            If oGRIB_PntNachbarn(i) Is Nothing Then Return Nothing
+        Next
         Return oGRIB_PntNachbarn
     End Function
 
@@ -631,10 +633,10 @@ Public Class cWetter
     End Sub
     '----------------------------------------------------------------------------------------------
     Private Sub On_MapChanged(ByVal sender As Object)
-        If Not blnAktiv Then Exit Sub
+        If Not blnAktiv Or intTimeID < 0 Then Exit Sub
 
         ' Needs a valid TimeID. After Aktiv is switched on, intTimeID is -1 until the TimeID
-        ' setter runs.
+        ' setter runs, and until then a moved map loads nothing.
         Load(oEngine.MapRegionGeoOL, oEngine.MapRegionGeoUR, astrTime(intTimeID))
     End Sub
     Private Sub On_Render(ByVal sender As Object, ByVal intEbene As Integer)
@@ -787,6 +789,7 @@ Public Class cWetter
         sngDY = Get_DY()
 
         LoadDB_Time()
+        If astrTime Is Nothing Then Return False
 
         oGeoOL.x = oGeoOL.x - (sngDX * 1.5F)
         oGeoOL.y = oGeoOL.y + (sngDY * 1.5F)
@@ -1003,9 +1006,9 @@ Public Class cWetter
                 aParam(4) = strDatum
 
                 oDR = .GetOleDatareader("SELECT * FROM " & strV_GRIB_DatenImBereich & " ORDER BY x desc", aOpCriteria, aParam, "", "")
-                ' Clears the display mask, which this loop never refills, so loading route data
-                ' leaves every mask flag False.
-                InitGRIBPointMask()
+                ' The display mask belongs to the shown grid and this loop never refills it, so it
+                ' is cleared only while no grid is shown.
+                If aoGRIB_Points Is Nothing Then InitGRIBPointMask()
                 blnAtLeast = False
 
                 If oDR Is Nothing Then Return Nothing
