@@ -137,6 +137,7 @@ Public Class LogbuchTests
         Assert.Equal("Bavaria", pd2.strName)
         Assert.Equal(1, pd2.intAnzahlParameter)
         Assert.Equal(6.5!, pd2.Parameter(0).Values(2).sngV_Schiff)
+        Assert.True(pd2.DeleteDB())
         Assert.Empty(lstFehler)
     End Sub
 

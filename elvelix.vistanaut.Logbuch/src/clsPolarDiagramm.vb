@@ -441,7 +441,7 @@ Public Class clsPolarDiagramm
         oDB = GetDB()
 
         Try
-            oDB.ExecuteCommand("DELETE FROM Polardiagramm WHERE ID=" & intID)
+            Return oDB.ExecuteCommand("DELETE FROM Polardiagramm WHERE ID=" & intID)
         Catch ex As Exception
             AppError.Message(ex)
             Exit Function
