@@ -6,7 +6,7 @@ Public Class cDESCoding
 #Region " DECLARATIONS "
 	Private Const cstrGlobalKey As String = "CHECKER_KEY_PLACEHOLDER"
 
-	Private oDES As SymmetricAlgorithm
+	Protected oDES As SymmetricAlgorithm
 	Private blnLogin As Boolean = False
 	Private abKey As Byte()
 	Private abIV As Byte()

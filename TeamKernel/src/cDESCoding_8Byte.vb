@@ -24,6 +24,9 @@ Public Class cDESCoding_8Byte
 			strPlainText = System.Text.Encoding.ASCII.GetString(abKey)
 			Me.Key_String = strPlainText
 
+			' A value is exactly one block. No padding block, which the ULong could not hold.
+			oDES.Padding = System.Security.Cryptography.PaddingMode.None
+
 		Catch ex As Exception
 
 		End Try
