@@ -105,6 +105,17 @@ Public Class BelneNixTests
             Next
             Assert.True(n > 100, "rote Pixel: " & n)
         End Using
+        ' Logarithmische Y-Achse von 100 bis 1000: Gitterlinie bei 1000 (Zeile (3,1 - 3) / 1,2 * 200 = 17)
+        ' und der Titel im Rand darüber
+        Using d As New Diagramm With {.Size = New Size(300, 200), .ScalYLogarithm = True}
+            d.AddKurve("K", {1.0, 5, 10}, {100.0, 500, 1000})
+            d.AutoSetXRange() : d.AutoSetYRange()
+            Dim bmpOhneTitel As Bitmap = d.Malen()
+            d.Beschriftung = "Polare"
+            Dim bmp As Bitmap = d.Malen()
+            Assert.True(Enumerable.Range(14, 7).Any(Function(y) Enumerable.Range(0, 300).Count(Function(x) bmp.GetPixel(x, y).A > 0) > 150))
+            Assert.True(Enumerable.Range(0, 13).Any(Function(y) Enumerable.Range(0, 300).Any(Function(x) bmp.GetPixel(x, y) <> bmpOhneTitel.GetPixel(x, y))))
+        End Using
     End Sub
 
     <Fact>

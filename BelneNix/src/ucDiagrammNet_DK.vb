@@ -1007,9 +1007,9 @@ Partial Public Class ucDiagrammNet_DK
         Abrunden = IIf((dblWert < 0), Int(dblWert), -1 * Fix(-1 * dblWert))
     End Function
     '**************************************************
-    Private Function LinToLog(ByVal dblLinWert As Double) As Double
-        ' The choice follows blnScalXLogarithm alone, whichever axis the value comes from.
-        If blnScalXLogarithm Then
+    Private Function LinToLog(ByVal dblLinWert As Double, Optional ByVal blnYAchse As Boolean = False) As Double
+        ' The choice follows the log flag of the axis the value comes from.
+        If If(blnYAchse, blnScalYLogarithm, blnScalXLogarithm) Then
             LinToLog = Log10(dblLinWert)
         Else
             LinToLog = dblLinWert
@@ -1199,7 +1199,7 @@ Partial Public Class ucDiagrammNet_DK
                         DrawString(g, strText, fntDraw, brDraw, dblWertX, dblY)
                     End If
                 End If
-            Loop Until dblTX - (dblLimitXMax - dblLimitXMin) >= -1 * cdblAbweichung
+            Loop Until dblTX - dblLimitXMax >= -1 * cdblAbweichung
 
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Critical, "Komponente TCKurve [SkaliereXLog]")
@@ -1340,7 +1340,7 @@ Partial Public Class ucDiagrammNet_DK
                         DrawString(g, strText, fntDraw, brDraw, dblX, dblWertY)
                     End If
                 End If
-            Loop Until dblTY - (dblLimitYMax - dblLimitYMin) >= -1 * cdblAbweichung
+            Loop Until dblTY - dblLimitYMax >= -1 * cdblAbweichung
 
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Critical, "Komponente TCKurve [SkaliereYLog]")
@@ -1504,25 +1504,25 @@ Partial Public Class ucDiagrammNet_DK
                 Dim pDraw As New Pen(Color.Black, 1)
                 x = xmin + dblRandX / 5
                 strText = CStr(GetShowValueY(dblYMax))
-                y = LinToLog(dblYMax) - TextSizeScale(g, strText, fntDraw).Height / 2
+                y = LinToLog(dblYMax, True) - TextSizeScale(g, strText, fntDraw).Height / 2
 
                 DrawString(g, strText, fntDraw, brDraw, x, y)
 
                 x = xmin + dblRandX / 5
                 strText = CStr(GetShowValueY(dblYMin))
-                y = LinToLog(dblYMin) - TextSizeScale(g, strText, fntDraw).Height / 2
+                y = LinToLog(dblYMin, True) - TextSizeScale(g, strText, fntDraw).Height / 2
 
                 DrawString(g, strText, fntDraw, brDraw, x, y)
                 pDraw.Width = 3
-                FillEllipse(g, brDraw, xmin, LinToLog(dblYMin), 2, 2)
-                FillEllipse(g, brDraw, xmin, LinToLog(dblYMax), 2, 2)
+                FillEllipse(g, brDraw, xmin, LinToLog(dblYMin, True), 2, 2)
+                FillEllipse(g, brDraw, xmin, LinToLog(dblYMax, True), 2, 2)
             End If
 
             'Beschriftung der Y-Achse
             x = xmin - TextSizeScale(g, strYValuesLabel, fntDraw).Width / 2
             ' The caption is centred on the axis, with its bottom half a text height above the top
             ' limit.
-            y = LinToLog(ymax) + (TextSizeScale(g, strYValuesLabel, fntDraw).Height) * 1.5
+            y = LinToLog(ymax, True) + (TextSizeScale(g, strYValuesLabel, fntDraw).Height) * 1.5
 
             DrawString(g, strYValuesLabel, fntDraw, brDraw, x, y)
         Catch ex As Exception
@@ -1881,7 +1881,7 @@ Partial Public Class ucDiagrammNet_DK
             ' Puts the title top at dblYMax + (margin + height) / 2, which centres it in the
             ' margin above dblYMax. Example: margin 10 and height 4 give a top at dblYMax + 7 and
             ' a bottom at dblYMax + 3.
-            dblTY = LinToLog(dblYMax) + sngLen + (dblRandY - sngLen) / 2
+            dblTY = LinToLog(dblYMax, True) + sngLen + (dblRandY - sngLen) / 2
             DrawString(g, strBeschriftung, fntBeschriftung, bbrush, dblTX, dblTY)
 
         Catch ex As Exception
